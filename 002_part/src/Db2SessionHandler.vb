@@ -1,0 +1,17 @@
+Imports IBM.Data.DB2
+
+''' <summary>
+''' isOpen, retryCount and transaction belong to each handler, while the id list, connection pool
+''' and gate are Shared across all handlers.
+''' </summary>
+Friend Class Db2SessionHandler
+    Inherits DbHandlerBase
+
+    Private isOpen As Boolean
+    Private retryCount As Integer
+    Private transaction As DB2Transaction
+    Private Shared sessionIds As New SharedList(Of Integer)(False)
+    Private Shared connections As New SharedPool(Of AppConfig.ConnectionInfo)(False)
+    Private Shared gate As New SyncGate()
+
+End Class

@@ -1,0 +1,59 @@
+''' <summary>
+''' Table entries, schema and gate are Shared, so all instances use the same ones.
+''' </summary>
+Friend Class SessionManager
+    Inherits SessionBase
+    Implements ISessionTable
+
+    Private Shared sessionEntry As TableRegistry.TableEntry
+    Private Shared recordEntry As TableRegistry.TableEntry
+    Private Shared modeEntry As TableRegistry.TableEntry
+    Private Shared stampEntry As TableRegistry.TableEntry
+    Private Shared historyEntry As TableRegistry.TableEntry
+    Private Shared schema As TableSchema
+    Public Shared ReadOnly MaxRetries As Integer = 8
+    Public Shared DefaultIndexes As Integer() = {0}
+    Private Shared gate As New SyncGate()
+
+    ''' <summary>
+    ''' Members have explicit values, so inserting a member does not renumber the existing ones.
+    ''' </summary>
+    Public Enum SessionLevel As Integer
+        Idle = 0
+        Connecting = 1
+        Authenticating = 2
+        Ready = 3
+        Busy = 4
+        Suspended = 5
+        Closing = 6
+        Closed = 7
+    End Enum
+
+    Public Structure SessionRecord
+        ''' <summary>
+        ''' Port and Timeout are signed 16-bit and hold at most 32767; Attempts is a Byte, 0 to 255.
+        ''' </summary>
+        Public Port As Short
+        Public Timeout As Short
+        Public Attempts As Byte
+        Public StartTicks As Long
+        Public EndTicks As Long
+        Public LastTicks As Long
+        Public Code As Short
+        Public Bytes As Long
+    End Structure
+
+    Public Enum SessionMode As Integer
+        Read = 0
+        Write = 1
+        ReadWrite = 2
+    End Enum
+
+    Public Structure SessionStamp
+        Public StartTicks As Long
+        Public EndTicks As Long
+        Public Priority As Byte
+        Public Retries As Byte
+    End Structure
+
+End Class

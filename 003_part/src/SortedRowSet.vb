@@ -1,0 +1,797 @@
+Imports RENVEDOR.Common.RENVEDORDefine
+
+Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
+    Implements IRecordSet
+
+    Protected _orderState As OrderState
+    Protected _isLoaded As Boolean
+    Protected _clearStores As Boolean
+    Protected _isTracked As Boolean
+    Protected _stateFlags As Short
+    Protected _rowCounter As Integer
+    Protected _rowValues As ItemCache(Of FieldValue)
+    Protected _keyIndex As KeyIndex(Of RowKey, Integer)
+    Protected _rowHistory As ItemCache(Of RowHistoryEntry)
+    Protected _rows As RowCollection(Of Cell)
+    Protected _sortMode As RecordFormat
+    Protected _filterColumns As Integer()
+    Protected _singleIndex As IdTable(Of TKey1, Integer)
+    Protected _pairIndex As IdTable(Of CompositeKey2(Of TKey1, TKey2), Integer)
+    Protected _tripleIndex As IdTable(Of CompositeKey3(Of TKey1, TKey2, TKey3), Integer)
+    Protected _sortColumns As Integer()
+    Protected _comparer As IComparer(Of Cell)
+    Protected _indexState As IndexState
+    Protected _isEditing As Boolean
+    Protected _editIndex As Integer = -1
+    Protected _editSnapshotIndex As Integer = -1
+    Protected _editRow As Cell
+    Protected _originalRow As Cell
+    Protected _editMode As SortState
+    Protected _editRowsByKey As IdTable(Of Integer, Cell)
+    Protected _hasPendingIndex As Boolean
+    Protected _pendingIndex As IdTable(Of Integer, Boolean)
+    Protected _suspendCount As Integer
+    Protected _cascadeDelete As Boolean
+    Protected _cascadeUpdate As Boolean
+    Protected _rowIndexMap As IdTable(Of Integer, Integer())
+    Protected _snapshotCount As Integer
+    Protected _lockManager As LockManager
+    Private _isLockEnabled As Boolean
+    Protected _pendingRowKeys As Integer()
+    Private _isDisposed As Boolean = False
+    Private _label As String
+
+    Public Property Scale As Short Implements IRecordSet.Scale
+        Get
+            Return _stateFlags
+        End Get
+        Set(ByVal value As Short)
+            _stateFlags = value
+        End Set
+    End Property
+
+    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As FieldValue Implements IRecordReader.GetFieldValue
+        Get
+            Return _rowValues.Item(index)
+        End Get
+    End Property
+
+    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As FieldValue Implements IRecordReader.GetFieldValueByKey
+        Get
+            Dim key As RowKey
+            key.FieldId = fieldId
+            key.KeyId = keyId
+            Return _rowValues.Item(_keyIndex.Item(key))
+        End Get
+    End Property
+
+    Public ReadOnly Property FindKeyIndex(ByVal fieldId As Short, ByVal keyId As Short) As Integer Implements IRecordReader.FindKeyIndex
+        Get
+            Dim index As Integer
+            Dim key As RowKey
+            key.FieldId = fieldId
+            key.KeyId = keyId
+            If Not _keyIndex.TryGetValue(key, index) Then
+                Return -1
+            End If
+            Return index
+        End Get
+    End Property
+
+    Public ReadOnly Property FieldCount As Integer Implements IRecordReader.__ne06e2020a86b0addebef1fd3
+        Get
+            Return _rowValues.Count
+        End Get
+    End Property
+
+    Public Overridable ReadOnly Property Length As Integer Implements IRecordReader.Length
+        Get
+            Return _rows.Count
+        End Get
+    End Property
+
+    Public Overridable ReadOnly Property GetRow(ByVal index As Integer) As Cell Implements IRecordReader.GetRow
+        Get
+            Return _rows(index)
+        End Get
+    End Property
+
+    Public ReadOnly Property Offsets As Integer() Implements IRecordReader.Offsets
+        Get
+            Return _sortColumns
+        End Get
+    End Property
+
+    Public Property Layout As RecordFormat Implements IRecordSet.Layout
+        Get
+            Return _sortMode
+        End Get
+        Set(ByVal value As RecordFormat)
+            _sortMode = value
+        End Set
+    End Property
+
+    Public ReadOnly Property Indexes As Integer() Implements IRecordSet.Indexes
+        Get
+            Return _filterColumns
+        End Get
+    End Property
+
+    Public Sub New()
+        _clearStores = True
+        _rowValues = New ItemCache(Of FieldValue)(False)
+        _keyIndex = New KeyIndex(Of RowKey, Integer)(False)
+        _rows = New RowCollection(Of Cell)(False)
+        _indexState = New IndexState()
+    End Sub
+
+    Public Sub New(ByVal skipInit As Boolean)
+    End Sub
+
+    Public Sub Assign(ByVal index As Integer) Implements IRecordSet.Assign
+        Assign(New Integer() {index})
+    End Sub
+
+    Public Sub Assign(ByVal indexes As Integer()) Implements IRecordSet.Assign
+        ' The index tables are rebuilt only when the column set differs from the current one, so
+        ' assigning the same columns again keeps the existing entries.
+        If _filterColumns Is Nothing OrElse Not CompareUtil.Matches(_filterColumns, indexes) Then
+            _filterColumns = indexes
+            ' A table is created only for one, two or three columns. Other lengths still replace
+            ' the filter columns but build no table. The tables for the other lengths keep
+            ' whatever they held before.
+            If indexes.Length = 1 Then
+                _singleIndex = New IdTable(Of TKey1, Integer)(False)
+            ElseIf indexes.Length = 2 Then
+                _pairIndex = New IdTable(Of CompositeKey2(Of TKey1, TKey2), Integer)(False)
+            ElseIf indexes.Length = 3 Then
+                _tripleIndex = New IdTable(Of CompositeKey3(Of TKey1, TKey2, TKey3), Integer)(False)
+            End If
+            If _indexState Is Nothing Then
+                _indexState = New IndexState()
+            End If
+        End If
+    End Sub
+
+    Public Sub Remove(ByVal index As Integer) Implements IRecordReader.Remove
+        SetOrignalSort(New Integer() {index})
+    End Sub
+
+    Public Sub Write(ByVal value As FieldValue, ByVal resetTracking As Boolean) Implements IRecordReader.Write
+        ' Clearing IsTracked first means the value is stored and keyed but gets no history entry.
+        If resetTracking AndAlso value.IsTracked Then
+            value.IsTracked = False
+        End If
+        Dim key As RowKey
+        If value.IsTracked Then
+            Dim entry As RowHistoryEntry = Nothing
+            If _rowHistory Is Nothing Then
+                _rowHistory = New ItemCache(Of RowHistoryEntry)(False)
+            End If
+            entry.FieldId = value.FieldId
+            ' The position is taken before the Add, so it equals the index the value receives. For
+            ' example, with three values already stored, the new entry records position 3. Compare
+            ' uses this position as the column index into a row.
+            entry.Position = _rowValues.Count
+            _rowHistory.Add(entry)
+        End If
+        _rowValues.Add(value)
+        key.FieldId = value.FieldId
+        key.KeyId = value.KeyId
+        _keyIndex.Add(key, _rowValues.Count - 1)
+    End Sub
+
+    Public Sub Write(ByVal fieldId As Short, ByVal dataType As DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
+        Dim value As New FieldValue()
+        Dim key As RowKey
+        If tracked Then
+            Dim entry As RowHistoryEntry = Nothing
+            If _rowHistory Is Nothing Then
+                _rowHistory = New ItemCache(Of RowHistoryEntry)(False)
+            End If
+            entry.FieldId = fieldId
+            entry.Position = _rowValues.Count
+            _rowHistory.Add(entry)
+        End If
+        value.FieldId = fieldId
+        value.KeyId = keyId
+        value.DataType = dataType
+        value.IsTracked = tracked
+        _rowValues.Add(value)
+        key.FieldId = fieldId
+        key.KeyId = keyId
+        _keyIndex.Add(key, _rowValues.Count - 1)
+    End Sub
+
+    Public Sub Store(ByVal row As Cell, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
+        Dim lockTaken As Boolean
+        If _isTracked Then
+            ' The write lock is taken only when locking has been enabled. Both the Catch block and
+            ' the normal path release it, and the error is rethrown wrapped with the same message.
+            lockTaken = _lockManager.AcquireWrite()
+        End If
+        Dim position, rowId As Integer
+        Try
+            position = _rows.Count
+            ' The row id is read before the hook runs, so the RowMap entry uses the id the row had
+            ' on entry.
+            rowId = row.RowId
+            If _filterColumns IsNot Nothing Then
+                OnRowChanged(row, rowId)
+            End If
+            If _indexState IsNot Nothing Then
+                With _indexState
+                    ' The stored position is the row count, less the pair list count, plus the key
+                    ' list count. For example, 10 rows with 2 pairs and 1 key store 9. It is
+                    ' recorded before the row is added.
+                    position -= .PairList.Count
+                    position += .KeyList.Count
+                    .RowMap.Add(rowId, position)
+                End With
+            End If
+            _rows.Add(row)
+            If _indexState IsNot Nothing Then
+                OnRowChanged(row, notify, validate, position, replace)
+            End If
+        Catch ex As Exception
+            If _isTracked Then
+                _lockManager.ReleaseWrite(lockTaken)
+            End If
+            Throw New Exception(ex.Message, ex)
+        End Try
+        If _isTracked Then
+            _lockManager.ReleaseWrite(lockTaken)
+        End If
+    End Sub
+
+    Protected Overridable Sub OnRowChanged(ByVal row As Cell, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal replace As Boolean)
+    End Sub
+
+    Protected Overridable Function OnRowChanged(ByVal row As Cell, ByVal position As Integer, ByVal flag As Boolean) As Integer
+        Return position
+    End Function
+
+    Public Function IndexOf(ByVal row As Cell) As Integer Implements IRecordSet.IndexOf
+        ' This relies on the rows being sorted by _comparer. A match returns a negative value
+        ' (found at 2 gives -3). A miss returns the insertion point, because the complement of
+        ' BinarySearch's negative result is that point (-5 becomes 4).
+        Dim index As Integer = _rows.BinarySearch(row, _comparer)
+        If index >= 0 Then
+            Return -index - 1
+        End If
+        Return Not index
+    End Function
+
+    Public Function IndexOf(ByVal value As Object) As Integer Implements IRecordSet.IndexOf
+        Dim index As Integer
+        ' The probe is sized to the field count and fills only the first sort column, so
+        ' _sortColumns must be set and the comparer must order on that column.
+        Dim probe As New Cell(0, _rowValues.Count)
+        probe.Item(_sortColumns(0)) = value
+        index = _rows.BinarySearch(probe, _comparer)
+        If index >= 0 Then
+            Return -index - 1
+        End If
+        Return Not index
+    End Function
+
+    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As Cell, ByVal notify As Boolean, ByVal validate As Boolean, ByVal count As Integer)
+    End Sub
+
+    Public Function Search(ByVal value As Object, ByVal column As Integer) As Cell Implements IRecordReader.Search
+        ' A Nothing value returns Nothing without searching.
+        If value Is Nothing Then
+            Return Nothing
+        End If
+        Dim index As Integer = Match(value, column, False)
+        If index < 0 Then
+            Return Nothing
+        End If
+        Return _rows(index)
+    End Function
+
+    Public Function FindRow(ByVal values As Object(), ByVal columns As Integer()) As Cell
+        Dim index As Integer = Match(values, columns)
+        If index < 0 Then
+            Return Nothing
+        End If
+        Return _rows(index)
+    End Function
+
+    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As Cell)
+    End Sub
+
+    Protected Overridable Sub OnReset()
+    End Sub
+
+    Public Sub Seek(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
+        OnRowChanged(index, 1, False, dispose)
+    End Sub
+
+    Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
+        OnRowChanged(start, count, False, True)
+    End Sub
+
+    Public Overridable Sub Commit() Implements IRecordReader.Commit
+        Dim lockTaken As Boolean
+        If _isTracked Then
+            lockTaken = _lockManager.AcquireWrite()
+        End If
+        Try
+            ' Only the rows, the row counter and the index entries are cleared. The field catalog,
+            ' filter columns and sort settings stay, and the index tables are emptied but kept.
+            OnClearing()
+            OnRowChanged(0, _rows.Count, True, True)
+            _rowCounter = 0
+            If _rowIndexMap IsNot Nothing Then
+                _rowIndexMap.Reset()
+                _rowIndexMap = Nothing
+            End If
+            If _singleIndex IsNot Nothing Then
+                _singleIndex.Reset()
+            End If
+            If _pairIndex IsNot Nothing Then
+                _pairIndex.Reset()
+            End If
+            If _tripleIndex IsNot Nothing Then
+                _tripleIndex.Reset()
+            End If
+        Catch ex As Exception
+            If _isTracked Then
+                _lockManager.ReleaseWrite(lockTaken)
+            End If
+            Throw New Exception(ex.Message, ex)
+        End Try
+        If _isTracked Then
+            _lockManager.ReleaseWrite(lockTaken)
+        End If
+    End Sub
+
+    Protected Overridable Sub OnClearing()
+    End Sub
+
+    Public Overridable Sub Restore(ByVal clearAll As Boolean) Implements IRecordReader.Restore
+        Dim lockTaken As Boolean
+        If _isTracked Then
+            lockTaken = _lockManager.AcquireWrite()
+        End If
+        Try
+            OnResetting()
+            OnRowChanged(0, _rows.Count, True, True)
+            _stateFlags = 0
+            _rowCounter = 0
+            _orderState = OrderState.None
+            _sortMode = RecordFormat.None
+            ' Without clearAll, the filter columns and index tables are kept, emptied, so the same
+            ' key layout can be reused.
+            If clearAll Then
+                _filterColumns = Nothing
+            End If
+            _sortColumns = Nothing
+            _comparer = Nothing
+            If _rowIndexMap IsNot Nothing Then
+                _rowIndexMap.Reset()
+                _rowIndexMap = Nothing
+            End If
+            If _pendingIndex IsNot Nothing Then
+                _pendingIndex.Reset()
+                If clearAll Then
+                    _pendingIndex = Nothing
+                End If
+            End If
+            _hasPendingIndex = False
+            If _singleIndex IsNot Nothing Then
+                _singleIndex.Reset()
+                If clearAll Then
+                    _singleIndex = Nothing
+                End If
+            End If
+            If _pairIndex IsNot Nothing Then
+                _pairIndex.Reset()
+                If clearAll Then
+                    _pairIndex = Nothing
+                End If
+            End If
+            If _tripleIndex IsNot Nothing Then
+                _tripleIndex.Reset()
+                If clearAll Then
+                    _tripleIndex = Nothing
+                End If
+            End If
+            ' _clearStores is set only by the parameterless constructor. An instance built with
+            ' New(skipInit) keeps its field catalog across Restore.
+            If _clearStores Then
+                _snapshotCount = 0
+                _rowValues.Reset()
+                _keyIndex.Reset()
+                If _rowHistory IsNot Nothing Then
+                    _rowHistory.Reset()
+                    _rowHistory = Nothing
+                End If
+            End If
+            _label = Nothing
+        Catch ex As Exception
+            If _isTracked Then
+                _lockManager.ReleaseWrite(lockTaken)
+            End If
+            Throw New Exception(ex.Message, ex)
+        End Try
+        If _isTracked Then
+            _lockManager.ReleaseWrite(lockTaken)
+        End If
+    End Sub
+
+    Protected Overridable Sub OnResetting()
+    End Sub
+
+    Public Sub Rewind() Implements IRecordSet.Rewind
+        Rewind(Nothing)
+    End Sub
+
+    Public ReadOnly Property Cells As Cell() Implements IRecordReader.Cells
+        Get
+            Return _rows.ToArray()
+        End Get
+    End Property
+
+    Public Function ReadAt(ByVal index As Integer, ByVal editing As Boolean) As Cell Implements IRecordSet.ReadAt
+        If _isTracked Then
+            ' BeginChange for Edit is ended only in Compare, so every ReadAt must be followed by a
+            ' Compare call.
+            _lockManager.BeginChange(RecordChange.Edit)
+        End If
+        _isEditing = editing
+        If _editMode = SortState.None Then
+            SetEditIndex(index)
+        Else
+            _editIndex = index
+        End If
+        ' Edits go to a clone, and the stored row is unchanged until Compare commits it.
+        _editRow = DirectCast(_rows(_editIndex).Clone(), Cell)
+        Return _editRow
+    End Function
+
+    Protected Overridable Sub SetEditIndex(ByVal index As Integer)
+        _editIndex = index
+    End Sub
+
+    Public Function Compare(ByVal cancel As Boolean, ByVal flag As Boolean) As Integer Implements IRecordSet.Compare
+        _originalRow = _rows(_editIndex)
+        Dim originalId As Integer = _originalRow.RowId
+        Dim newId As Integer
+        If Not cancel Then
+            ' The edited row is put in place before GetEditedKey, so overrides see the new row at
+            ' _editIndex.
+            _rows(_editIndex) = _editRow
+            newId = GetEditedKey()
+            If _editMode = SortState.None Then
+                Dim oldValue As Object
+                Dim i As Integer
+                Dim columns As Integer()
+                Dim staleValue As Object
+                Dim j As Integer
+                If _rowHistory IsNot Nothing Then
+                    For i = 0 To _rowHistory.Count - 1
+                        Dim entry As RowHistoryEntry = _rowHistory.Item(i)
+                        ' For each tracked field whose value changed, the replaced value is
+                        ' disposed. A non-Nothing value that is not IDisposable makes the
+                        ' DirectCast throw.
+                        If Not CompareUtil.Matches(_editRow.Item(entry.Position), _originalRow.Item(entry.Position)) Then
+                            oldValue = _originalRow.Item(entry.Position)
+                            If oldValue IsNot Nothing Then
+                                DirectCast(oldValue, IDisposable).Dispose()
+                            End If
+                        End If
+                    Next
+                End If
+                If _rowIndexMap IsNot Nothing Then
+                    columns = Nothing
+                    ' The map entry for the original row id is consumed here. Its changed column
+                    ' values are disposed and the entry is removed, and the map is dropped once
+                    ' empty.
+                    If _rowIndexMap.TryGetValue(originalId, columns) Then
+                        For j = 0 To columns.Length - 1
+                            If Not CompareUtil.Matches(_editRow.Item(columns(j)), _originalRow.Item(columns(j))) Then
+                                staleValue = _originalRow.Item(columns(j))
+                                If staleValue IsNot Nothing Then
+                                    DirectCast(staleValue, IDisposable).Dispose()
+                                End If
+                            End If
+                        Next
+                        _rowIndexMap.Remove(originalId)
+                        If _rowIndexMap.Count = 0 Then
+                            _rowIndexMap = Nothing
+                        End If
+                    End If
+                End If
+                ' Columns queued by Move while this row was being edited are now recorded under
+                ' the edited row's id.
+                If _pendingRowKeys IsNot Nothing Then
+                    Move(_editRow.RowId, _pendingRowKeys)
+                End If
+            End If
+        End If
+        ' The edit state is cleared on both commit and cancel.
+        _isEditing = False
+        _editIndex = -1
+        _editSnapshotIndex = -1
+        _editRow = Nothing
+        _originalRow = Nothing
+        _pendingRowKeys = Nothing
+        If _isTracked Then
+            _lockManager.EndChange(RecordChange.Edit)
+        End If
+        If originalId <> newId Then
+            Return newId
+        End If
+        Return originalId
+    End Function
+
+    Protected Overridable Function GetEditedKey() As Integer
+        Return _editRow.RowId
+    End Function
+
+    Public Property Capacity As Integer Implements IRecordSet.Capacity
+        Get
+            Return _suspendCount
+        End Get
+        Set(ByVal value As Integer)
+            _suspendCount = value
+        End Set
+    End Property
+
+    Public Sub BeginIndexing() Implements IRecordSet.__n00ee7ee00aec17261ecbe0a2
+        If _isTracked Then
+            ' This BeginChange for Index is ended in Prune.
+            _lockManager.BeginChange(RecordChange.Index)
+        End If
+        If _indexState IsNot Nothing Then
+            _hasPendingIndex = True
+        End If
+    End Sub
+
+    Protected Sub RebuildIndex()
+        Dim i As Integer
+        With _indexState
+            ' Each row id is mapped to its current position in the row collection.
+            .Clear()
+            For i = 0 To _rows.Count - 1
+                .RowMap.Item(_rows(i).RowId) = i
+            Next
+            OnIndexRebuilt()
+        End With
+    End Sub
+
+    Protected Overridable Sub OnIndexRebuilt()
+    End Sub
+
+    Public Sub Prune() Implements IRecordSet.Prune
+        If _pendingIndex IsNot Nothing Then
+            _pendingIndex.Reset()
+            _pendingIndex = Nothing
+        End If
+        _hasPendingIndex = False
+        If _isTracked Then
+            _lockManager.EndChange(RecordChange.Index)
+        End If
+    End Sub
+
+    Public Sub Configure(ByVal cascadeDelete As Boolean, ByVal cascadeUpdate As Boolean) Implements IRecordSet.Configure
+        _cascadeDelete = cascadeDelete
+        _cascadeUpdate = cascadeUpdate
+    End Sub
+
+    Public ReadOnly Property GetIndexPairs(ByVal withLock As Boolean) As IdTable(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
+        Get
+            ' Without the lock flag, or when locking is off, the live map is returned. Otherwise
+            ' the caller gets the result of Clone taken under a read lock, or Nothing when there
+            ' is no map.
+            If Not withLock OrElse Not _isTracked Then
+                Return _rowIndexMap
+            End If
+            Dim copy As IdTable(Of Integer, Integer()) = Nothing
+            _lockManager.EnterRead(RecordChange.Read)
+            If _rowIndexMap IsNot Nothing Then
+                copy = DirectCast(_rowIndexMap.Clone(), IdTable(Of Integer, Integer()))
+            End If
+            _lockManager.ExitRead(RecordChange.Read)
+            Return copy
+        End Get
+    End Property
+
+    Protected Overridable Sub DisposeCore(ByVal disposing As Boolean)
+        If Not _isDisposed Then
+            ' Restore runs first because it needs the stores and the lock manager still in place.
+            ' The _isDisposed flag makes any later call skip cleanup.
+            Restore(True)
+            _rowValues = Nothing
+            _keyIndex = Nothing
+            _rowHistory = Nothing
+            _rows = Nothing
+            _indexState = Nothing
+            If _lockManager IsNot Nothing Then
+                _lockManager.Reset()
+                _lockManager = Nothing
+            End If
+        End If
+        _isDisposed = True
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DisposeCore(True)
+        GC.SuppressFinalize(Me)
+    End Sub
+
+    Public Sub Truncate() Implements IRecordSet.Truncate
+        ' The snapshot count is set to the number of field entries stored so far.
+        _snapshotCount = _rowValues.Count
+    End Sub
+
+    Public Sub Refresh() Implements IRecordSet.Refresh
+        ' Refresh and Flush must be called in pairs. They do nothing when locking is off.
+        If _isTracked Then
+            _lockManager.EnterRead(RecordChange.Read)
+        End If
+    End Sub
+
+    Public Sub Flush() Implements IRecordSet.Flush
+        If _isTracked Then
+            _lockManager.ExitRead(RecordChange.Read)
+        End If
+    End Sub
+
+    Public Property IsLocked As Boolean Implements IRecordSet.IsLocked
+        Get
+            Return _isLockEnabled
+        End Get
+        Set(ByVal value As Boolean)
+            _isLockEnabled = value
+            ' Setting the flag to True turns tracking on and creates the lock manager once.
+            ' Setting it to False clears only the flag, and tracking stays on.
+            If value AndAlso Not _isTracked Then
+                _isTracked = True
+                _lockManager = New LockManager()
+            End If
+        End Set
+    End Property
+
+    Public Sub Move(ByVal rowId As Integer, ByVal columns As Integer()) Implements IRecordSet.Move
+        If _rowIndexMap Is Nothing Then
+            _rowIndexMap = New IdTable(Of Integer, Integer())(False)
+        End If
+        Dim changed As Boolean
+        If Not _rowIndexMap.ContainsKey(rowId) Then
+            ' A new row id stores the array as passed, without removing duplicates.
+            _rowIndexMap.Add(rowId, columns)
+        Else
+            Dim current As Integer() = _rowIndexMap.Item(rowId)
+            Dim i As Integer
+            For i = 0 To columns.Length - 1
+                ' Only columns not already listed are appended. For example, current {2, 5} with
+                ' columns {5, 7} becomes {2, 5, 7}.
+                If Not CompareUtil.Matches(columns(i), current) Then
+                    changed = True
+                    ReDim Preserve current(current.Length)
+                    current(current.Length - 1) = columns(i)
+                End If
+            Next
+            If changed Then
+                _rowIndexMap.Item(rowId) = current
+            End If
+        End If
+    End Sub
+
+    Public Sub Swap(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Swap
+        If _rowIndexMap IsNot Nothing Then
+            Dim columns As Integer() = Nothing
+            If _rowIndexMap.TryGetValue(rowId, columns) Then
+                ' A column not listed for the row leaves the map unchanged.
+                Dim position As Integer = CompareUtil.IndexOf(column, columns)
+                If position >= 0 Then
+                    Dim remaining As Integer()
+                    ' The row id must resolve through Find, because a result of -1 would index
+                    ' outside the rows. The value is disposed before the column is dropped.
+                    Dim value As Object = _rows(Find(rowId)).Item(columns(position))
+                    If value IsNot Nothing Then
+                        DirectCast(value, IDisposable).Dispose()
+                    End If
+                    If columns.Length = 1 Then
+                        _rowIndexMap.Remove(rowId)
+                        If _rowIndexMap.Count = 0 Then
+                            _rowIndexMap = Nothing
+                            Return
+                        End If
+                    Else
+                        ' The column is removed by copying around it. For example, {3, 8, 9} with
+                        ' the column at position 1 becomes {3, 9}.
+                        remaining = New Integer(columns.Length - 2) {}
+                        If position > 0 Then
+                            Array.Copy(columns, remaining, position)
+                        End If
+                        If columns.Length - 2 >= position Then
+                            Array.Copy(columns, position + 1, remaining, position, columns.Length - position - 1)
+                        End If
+                        _rowIndexMap.Item(rowId) = remaining
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    Public Sub Move(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Move
+        Dim current As Integer()
+        ' While this row is being edited, columns are queued in _pendingRowKeys and not in the
+        ' map. Compare moves them under the edited row's id.
+        If _editRow IsNot Nothing AndAlso _editIndex = Find(rowId) Then
+            If _pendingRowKeys Is Nothing Then
+                _pendingRowKeys = New Integer() {column}
+                Return
+            End If
+            If Not CompareUtil.Matches(column, _pendingRowKeys) Then
+                ReDim Preserve _pendingRowKeys(_pendingRowKeys.Length)
+                _pendingRowKeys(_pendingRowKeys.Length - 1) = column
+            End If
+            Return
+        End If
+        If _rowIndexMap Is Nothing Then
+            _rowIndexMap = New IdTable(Of Integer, Integer())(False)
+        End If
+        If Not _rowIndexMap.ContainsKey(rowId) Then
+            _rowIndexMap.Add(rowId, New Integer() {column})
+        Else
+            current = _rowIndexMap.Item(rowId)
+            If Not CompareUtil.Matches(column, current) Then
+                ReDim Preserve current(current.Length)
+                current(current.Length - 1) = column
+                _rowIndexMap.Item(rowId) = current
+            End If
+        End If
+    End Sub
+
+    Public Sub Sort() Implements IRecordSet.Sort
+        ' The map and history are dropped without disposing any stored values.
+        If _rowIndexMap IsNot Nothing Then
+            _rowIndexMap.Reset()
+            _rowIndexMap = Nothing
+        End If
+        If _rowHistory IsNot Nothing Then
+            _rowHistory.Reset()
+            _rowHistory = Nothing
+        End If
+    End Sub
+
+    Public Function Find(ByVal rowId As Integer) As Integer Implements IRecordSet.Find
+        Dim position As Integer
+        With _indexState
+            ' An unknown row id gives -1.
+            If Not .RowMap.TryGetValue(rowId, position) Then
+                Return -1
+            End If
+            Return .ResolvePosition(position, rowId)
+        End With
+    End Function
+
+    Public ReadOnly Property First As Cell Implements IRecordSet.First
+        Get
+            ' First and Last are meaningful only between ReadAt and Compare. First is the stored
+            ' row and Last is the edited clone.
+            Return _rows(_editIndex)
+        End Get
+    End Property
+
+    Public ReadOnly Property Last As Cell Implements IRecordSet.Last
+        Get
+            Return _editRow
+        End Get
+    End Property
+
+    Public Property Label As String Implements IRecordReader.Label
+        Get
+            Return _label
+        End Get
+        Set(ByVal value As String)
+            _label = value
+        End Set
+    End Property
+
+End Class

@@ -1,0 +1,61 @@
+Partial Friend Class GameData
+    ''' <summary>
+    ''' These Private Shared fields are writable and shared by every thread in the process. Nothing
+    ''' in their declarations serializes access, so code that updates them from more than one thread
+    ''' has to coordinate itself.
+    ''' </summary>
+    Private Shared storedNumber1 As Integer
+    Private Shared storedNumber2 As Integer
+    Private Shared storedNumber3 As Integer
+    Private Shared storedNumber4 As Integer
+    Private Shared storedNumber5 As Integer
+    Private Shared storedNumber6 As Integer
+
+    Private Shared storedDirection As Direction
+
+    Private Shared storedNumber7 As Integer
+    Private Shared storedRate1 As Double
+    Private Shared storedNumber8 As Integer
+    Private Shared storedNumber9 As Integer
+    Private Shared storedNumber10 As Integer
+    Private Shared storedRate2 As Double
+    Private Shared storedText1 As String
+    Private Shared storedVisibility As Visibility
+    Private Shared storedPriority As LookupCodes.Priority
+    ''' <summary>
+    ''' storedBytes1 and storedBytes2 are array references. Assigning one to another variable shares
+    ''' the same bytes rather than copying them, and both stay Nothing until an array is assigned.
+    ''' </summary>
+    Private Shared storedBytes1() As Byte
+    Private Shared storedBytes2() As Byte
+    Private Shared storedNumber11 As Integer
+    Private Shared storedNumber12 As Integer
+    Private Shared storedNumber13 As Integer
+    Private Shared storedNumber14 As Integer
+    Private Shared storedText2 As String
+    Private Shared storedText3 As String
+    Private Shared storedDifficulty As Difficulty
+    Private Shared storedFlags As FlagRecord
+    Private Shared storedNumber15 As Integer
+    Private Shared storedSession As SessionManager
+    Private Shared storedFlag As Boolean
+    Private Shared storedText4 As String
+    Private Shared storedNumber16 As Integer
+    Private Shared storedHandle As IntPtr
+    Private Shared storedText5 As String
+
+    ''' <summary>
+    ''' These follow the same Shared ReadOnly rule as the other GameData constants: they are set
+    ''' only during type initialization. TextList2 still allows its elements to be changed.
+    ''' </summary>
+    Public Shared ReadOnly Text156 As String
+    Public Shared ReadOnly Text157 As String
+    Public Shared ReadOnly Text158 As String
+    Public Shared ReadOnly Text159 As String
+    Public Shared ReadOnly Text160 As String
+    Public Shared ReadOnly Number16 As Integer
+    Public Shared ReadOnly LongValue12 As Long
+    Public Shared ReadOnly ByteValue7 As Byte
+    Public Shared ReadOnly ByteValue8 As Byte
+    Public Shared ReadOnly TextList2() As String
+End Class

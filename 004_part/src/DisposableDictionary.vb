@@ -1,0 +1,115 @@
+''' <summary>
+''' Dictionary that can dispose its values on reset and deep-clone them when the first non-null
+''' value is ICloneable.
+''' </summary>
+Friend Class DisposableDictionary(Of TKey, TValue)
+    Inherits Dictionary(Of TKey, TValue)
+    Implements IKeyValueCollection(Of TKey, TValue)
+
+
+    ''' <summary>
+    ''' When True, every value must implement IDisposable, or the DirectCast in Reset2 throws
+    ''' InvalidCastException.
+    ''' </summary>
+    Protected _disposeValues As Boolean
+
+
+    Public Sub New(ByVal disposeValues As Boolean)
+        _disposeValues = disposeValues
+    End Sub
+
+    Public Sub Reset2() Implements IResettable.Reset2
+        If _disposeValues Then
+            Dim value As TValue
+            For Each value In Me.Values
+                If value IsNot Nothing Then
+                    DirectCast(value, IDisposable).Dispose()
+                End If
+            Next
+        End If
+        ' Clear runs only after disposal, so every value is still reachable through Values while
+        ' it is disposed.
+        MyBase.Clear()
+    End Sub
+
+    Public Shadows Function ContainsKey(ByVal key As TKey) As Boolean Implements IKeyValueCollection(Of TKey, TValue).ContainsKey
+        If _disposeValues Then
+            Dim value As TValue = Nothing
+            If Me.TryGetValue(key, value) Then
+                DirectCast(value, IDisposable).Dispose()
+            End If
+        End If
+        Return MyBase.Remove(key)
+    End Function
+
+    Public Function Clone() As Object Implements ICloneable.Clone
+        Dim isCloneable As Boolean = False
+        Dim flag As Boolean = False
+        ' The copy never owns its values, so resetting it leaves shared or cloned items
+        ' undisposed.
+        Dim cloneClone As New DisposableDictionary(Of TKey, TValue)(False)
+        Dim kvpair As KeyValuePair(Of TKey, TValue)
+        For Each kvpair In Me
+            ' Only the first non-null value decides the mode; if a later value is not ICloneable,
+            ' its CType cast throws.
+            If Not flag AndAlso Not kvpair.Value Is Nothing Then
+                flag = True
+                If TypeOf kvpair.Value Is ICloneable Then
+                    isCloneable = True
+                End If
+            End If
+            If isCloneable AndAlso kvpair.Value IsNot Nothing Then
+                cloneClone.Add(kvpair.Key, DirectCast(CType(kvpair.Value, ICloneable).Clone, TValue))
+            Else
+                cloneClone.Add(kvpair.Key, kvpair.Value)
+            End If
+        Next
+        Return cloneClone
+    End Function
+
+    Public Function GetKeyList() As BufferList(Of TKey)
+        Dim i As Integer
+        ' A non-reserve BufferList starts with Count equal to Size, so keys are written by index
+        ' instead of added.
+        Dim returnList As New BufferList(Of TKey)(Me.Size(), False, False)
+        Dim key As TKey
+        i = 0
+        For Each key In Me.GetKeys()
+            returnList(i) = key
+            i += 1
+        Next
+        Return returnList
+    End Function
+
+    Public Shadows Sub Add(ByVal key As TKey, ByVal value As TValue) Implements IKeyValueCollection(Of TKey, TValue).Add
+        MyBase.Add(key, value)
+    End Sub
+
+    Public Shadows Function Remove(ByVal key As TKey) As Boolean Implements IKeyValueCollection(Of TKey, TValue).Remove
+        Return MyBase.ContainsKey(key)
+    End Function
+
+    Public Function Size() As Integer Implements IKeyValueCollection(Of TKey, TValue).Size
+        Return Count
+    End Function
+
+    Public Function GetValue(ByVal key As TKey) As TValue Implements IKeyValueCollection(Of TKey, TValue).GetValue
+        Return MyBase.Item(key)
+    End Function
+
+    Public Sub SetValue(ByVal key As TKey, ByVal value As TValue) Implements IKeyValueCollection(Of TKey, TValue).SetValue
+        MyBase.Item(key) = value
+    End Sub
+
+    Public Function GetKeys() As IEnumerable(Of TKey) Implements IKeyValueCollection(Of TKey, TValue).GetKeys
+        Return Keys
+    End Function
+
+    Public Sub CopyKeysTo(ByVal array() As TKey, ByVal arrayIndex As Integer) Implements IKeyValueCollection(Of TKey, TValue).CopyKeysTo
+        Keys.CopyTo(array, arrayIndex)
+    End Sub
+
+    Public Function GetValues() As IEnumerable(Of TValue) Implements IKeyValueCollection(Of TKey, TValue).GetValues
+        Return Values
+    End Function
+End Class

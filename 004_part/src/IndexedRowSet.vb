@@ -1,0 +1,675 @@
+Imports RENVEDOR.Common
+
+Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
+    Implements IBitVector
+
+#Region " Class Members(Field) "
+
+    ''' <summary>
+    ''' IndexedRowSet holds column definitions and rows, with lookups on one, two or three key
+    ''' columns. When tracking is on, reads and writes are serialized through _changeTracker.
+    ''' </summary>
+    Protected _statusFlags As GameData.RowStatus
+    Protected _isDirty As Boolean
+    Protected _ownsStorage As Boolean
+    Protected _trackingEnabled As Boolean
+    Protected KeyWidth2 As Short
+    Protected _recordCountMark As Integer
+    Protected _records As BufferList(Of ColumnDescriptor)
+    Protected _recordIndexMap As ArrayMap(Of GameData.SizePair, Integer)
+    Protected _changeLog As BufferList(Of GameData.SkillEntry)
+    Protected _rows As CloneableList(Of DataRow)
+    Protected _sortOrder As GameData.SortOrder
+    Protected _indexColumns As Integer()
+    Protected _index1 As DisposableDictionary(Of TKey1, Integer)
+    Protected _index2 As DisposableDictionary(Of GameData.DualKeyEntry(Of TKey1, TKey2), Integer)
+    Protected _index3 As DisposableDictionary(Of GameData.TripleKeyEntry(Of TKey1, TKey2, TKey3), Integer)
+    Protected _sortColumns As Integer()
+    Protected _rowComparer As IComparer(Of DataRow)
+    Protected _indexState As IndexState
+    Protected _preferClone As Boolean
+    Protected _currentIndex As Integer = -1
+    Protected _pendingIndex As Integer = -1
+    Protected _currentRow As DataRow
+    Protected _originalRow As DataRow
+    Protected _currentMode As GameData.RowMode
+    Protected _rowById As DisposableDictionary(Of Integer, DataRow)
+    Protected _hasFilter As Boolean
+    Protected _filterMap As DisposableDictionary(Of Integer, Boolean)
+    Protected ChangeCount2 As Integer
+    Protected _allowAdd As Boolean
+    Protected _allowRemove As Boolean
+    Protected _lookupMap As DisposableDictionary(Of Integer, Integer())
+    Protected _rowCountMark As Integer
+    Protected _changeTracker As SessionCache
+    Private _isOpen As Boolean
+    Protected _pendingKeys As Integer()
+    Private _disposed As Boolean = False
+
+#End Region
+
+#Region " Class Members(Property) "
+
+    Public Function Width() As Short Implements IBitVector.Width
+        Return KeyWidth2
+    End Function
+
+    Public Sub Width(ByVal value As Short) Implements IBitVector.Width
+        KeyWidth2 = value
+    End Sub
+
+    Public Function ItemAt(ByVal index As Integer) As ColumnDescriptor Implements IRecordSet.ItemAt
+        Return _records.GetAt(index)
+    End Function
+
+    Public Function ItemByKey(ByVal key As Short, ByVal subKey As Short) As ColumnDescriptor Implements IRecordSet.ItemByKey
+        Dim pair As GameData.SizePair
+        pair.Key = key
+        pair.SubKey = subKey
+        Return _records.GetAt(_recordIndexMap.GetValue(pair))
+    End Function
+
+    Public Function IndexOfItem(ByVal key As Short, ByVal subKey As Short) As Integer Implements IRecordSet.IndexOfItem
+        Dim index As Integer
+        Dim pair As GameData.SizePair
+        pair.Key = key
+        pair.SubKey = subKey
+        If Not _recordIndexMap.TryGetValue(pair, index) Then
+            Return -1
+        End If
+        Return index
+    End Function
+
+    Public Function Length() As Integer Implements IRecordSet.Length
+        Return _records.Count()
+    End Function
+
+    Public Overridable Function RowCount() As Integer Implements IRecordSet.RowCount
+        Return _rows.Count
+    End Function
+
+    Public Overridable Function RowAt(ByVal index As Integer) As DataRow Implements IRecordSet.RowAt
+        Return _rows(index)
+    End Function
+
+    Public Function Positions() As Integer() Implements IBitVector.Positions
+        Return _sortColumns
+    End Function
+
+    Public Function Kind() As GameData.SortOrder Implements IBitVector.Kind
+        Return _sortOrder
+    End Function
+
+    Public Sub Kind(ByVal value As GameData.SortOrder) Implements IBitVector.Kind
+        _sortOrder = value
+    End Sub
+
+    Public Function Indices() As Integer() Implements IBitVector.Indices
+        Return _indexColumns
+    End Function
+
+#End Region
+
+#Region " Class Develop "
+
+    Public Sub New()
+        ' Only this constructor sets _ownsStorage, and Reset clears column definitions only when
+        ' it is True.
+        _ownsStorage = True
+        _records = New BufferList(Of ColumnDescriptor)(False)
+        _recordIndexMap = New ArrayMap(Of GameData.SizePair, Integer)(False)
+        _rows = New CloneableList(Of DataRow)(False)
+        _indexState = New IndexState()
+    End Sub
+
+    Public Sub New(ByVal lightweight As Boolean)
+
+    End Sub
+
+#End Region
+
+#Region " Method "
+
+    Public Sub SetBits(ByVal column As Integer) Implements IBitVector.SetBits
+        Me.SetBits(New Integer() {column})
+    End Sub
+
+    Public Sub SetBits(ByVal columns As Integer()) Implements IBitVector.SetBits
+        ' The dictionaries are rebuilt only when the column set changes. Dictionaries of other
+        ' widths are kept, and a length outside 1 to 3 records the columns without creating any
+        ' dictionary.
+        If _indexColumns Is Nothing OrElse Not ValueComparer.ArraysEqual(_indexColumns, columns) Then
+            _indexColumns = columns
+            If columns.Length = 1 Then
+                _index1 = New DisposableDictionary(Of TKey1, Integer)(False)
+            ElseIf columns.Length = 2 Then
+                _index2 = New DisposableDictionary(Of GameData.DualKeyEntry(Of TKey1, TKey2), Integer)(False)
+            ElseIf columns.Length = 3 Then
+                _index3 = New DisposableDictionary(Of GameData.TripleKeyEntry(Of TKey1, TKey2, TKey3), Integer)(False)
+            End If
+            If _indexState Is Nothing Then
+                _indexState = New IndexState()
+            End If
+        End If
+    End Sub
+
+    Public Sub Remove(ByVal column As Integer) Implements IBitVector.Remove
+        Me.Remove(New Integer() {column})
+    End Sub
+
+    Public Sub Assign(ByVal column As ColumnDescriptor, ByVal clearKey As Boolean) Implements IRecordSet.Assign
+        ' With clearKey the key flag is dropped before the check below, so no change-log entry is
+        ' written for this column.
+        If clearKey AndAlso column.IsKey() Then
+            column.IsKey(False)
+        End If
+        Dim pair As GameData.SizePair
+        If column.IsKey() Then
+            Dim entry As New GameData.SkillEntry()
+            If _changeLog Is Nothing Then
+                _changeLog = New BufferList(Of GameData.SkillEntry)(False)
+            End If
+            entry.Key = column.Id()
+            ' This is read before the Add, so it equals the index the column gets in _records, the
+            ' same value stored in _recordIndexMap.
+            entry.Position = _records.Count()
+            _changeLog.Add(entry)
+        End If
+        _records.Add(column)
+        ' Lookups use the (Id, Size) pair, so the same id with a different size is a separate
+        ' entry.
+        pair.Key = column.Id()
+        pair.SubKey = column.Size()
+        _recordIndexMap.Add(pair, _records.Count() - 1)
+    End Sub
+
+    Public Sub Assign(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordSet.Assign
+        Dim column As New ColumnDescriptor()
+        Dim pair As GameData.SizePair
+        If isKey Then
+            Dim entry As New GameData.SkillEntry()
+            If _changeLog Is Nothing Then
+                _changeLog = New BufferList(Of GameData.SkillEntry)(False)
+            End If
+            entry.Key = id
+            entry.Position = _records.Count()
+            _changeLog.Add(entry)
+        End If
+        column.Id(id)
+        column.Size(size)
+        column.DataType(dataType)
+        column.IsKey(isKey)
+        _records.Add(column)
+        pair.Key = id
+        pair.SubKey = size
+        _recordIndexMap.Add(pair, _records.Count() - 1)
+    End Sub
+
+    Public Sub AddRow(ByVal row As DataRow, ByVal notify As Boolean, ByVal validate As Boolean, ByVal deferred As Boolean) Implements IRecordSet.AddRow
+        ' The tracker is released on both exit paths. Exceptions are rethrown wrapped, with the
+        ' original kept as InnerException.
+        Dim locked As Boolean
+        If _trackingEnabled Then
+            locked = _changeTracker.TryLock()
+        End If
+        Dim position, rowId As Integer
+        Try
+            ' This is read before _rows.Add, so the count excludes the new row.
+            position = _rows.Count
+            rowId = row.Id()
+            If _indexColumns IsNot Nothing Then
+                OnRowChanged(row, rowId)
+            End If
+            If _indexState IsNot Nothing Then
+                With _indexState
+                    ' For example, 10 rows, 2 entries and 1 removed key give position 9, the value
+                    ' mapped to rowId.
+                    position -= .Entries().Count()
+                    position += .RemovedKeys().Count()
+                    .KeyMap().Add(rowId, position)
+                End With
+            End If
+            _rows.Add(row)
+            If _indexState IsNot Nothing Then
+                OnRowChanged(row, notify, validate, position, deferred)
+            End If
+        Catch ex As Exception
+            If _trackingEnabled Then
+                _changeTracker.Unlock(locked)
+            End If
+            Throw New Exception(ex.Message, ex)
+        End Try
+        If _trackingEnabled Then
+            _changeTracker.Unlock(locked)
+        End If
+    End Sub
+
+    Protected Overridable Sub OnRowChanged(ByVal row As DataRow, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal deferred As Boolean)
+    End Sub
+
+    Protected Overridable Function OnRowChanged(ByVal row As DataRow, ByVal rowId As Integer, ByVal replace As Boolean) As Integer
+        Return rowId
+    End Function
+
+    Public Function IndexOf(ByVal row As DataRow) As Integer Implements IBitVector.IndexOf
+        ' If the row is found at index 3, this returns -4. If it is absent with insertion point 2,
+        ' BinarySearch returns -3 and Not -3 gives 2. A negative result therefore means the row is
+        ' already present.
+        Dim index As Integer = _rows.BinarySearch(row, _rowComparer)
+        If index >= 0 Then
+            Return -index - 1
+        End If
+        Return Not index
+    End Function
+
+    Public Function IndexOf(ByVal value As Object) As Integer Implements IBitVector.IndexOf
+        Dim index As Integer
+        ' The probe has one field per column and only the first sort column is filled.
+        ' _sortColumns must be set, and _rowComparer must order rows the way _rows is sorted.
+        Dim probe As New DataRow(0, _records.Count())
+        probe.SetValue(_sortColumns(0), value)
+        index = _rows.BinarySearch(probe, _rowComparer)
+        If index >= 0 Then
+            Return -index - 1
+        End If
+        Return Not index
+    End Function
+
+    Protected Overridable Sub OnRowChanged(ByVal index As Integer, ByVal row As DataRow, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer)
+    End Sub
+
+    Public Function Extract(ByVal value As Object, ByVal column As Integer) As DataRow Implements IBitVector.Extract
+        ' A Nothing value returns Nothing without calling Store.
+        If value Is Nothing Then
+            Return Nothing
+        End If
+        Dim index As Integer = Store(value, column, False)
+        If index < 0 Then
+            Return Nothing
+        End If
+        Return _rows(index)
+    End Function
+
+    Public Function Extract(ByVal values As Object(), ByVal columns As Integer()) As DataRow Implements IBitVector.Extract
+        Dim index As Integer = Store(values, columns)
+        If index < 0 Then
+            Return Nothing
+        End If
+        Return _rows(index)
+    End Function
+
+    Protected Overridable Sub OnRowChanged(ByVal index As Integer, ByVal row As DataRow)
+    End Sub
+
+    Protected Overridable Sub OnRefresh()
+    End Sub
+
+    Public Sub Mark(ByVal index As Integer, ByVal deferred As Boolean) Implements IRecordSet.Mark
+        OnRowChanged(index, 1, False, deferred)
+    End Sub
+
+    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal deferred As Boolean) Implements IRecordSet.Move
+        OnRowChanged(index, total, False, True)
+    End Sub
+
+    ''' <summary>
+    ''' Unlike Reset, this keeps column definitions, the filter and the index dictionaries, which
+    ''' are emptied but not dropped.
+    ''' </summary>
+    Public Overridable Sub Empty() Implements IRecordSet.Empty
+        Dim locked As Boolean
+        If _trackingEnabled Then
+            locked = _changeTracker.TryLock()
+        End If
+        Try
+            OnClearing()
+            OnRowChanged(0, _rows.Count, True, True)
+            _recordCountMark = 0
+            If _lookupMap IsNot Nothing Then
+                _lookupMap.Reset2()
+                _lookupMap = Nothing
+            End If
+            If _index1 IsNot Nothing Then
+                _index1.Reset2()
+            End If
+            If _index2 IsNot Nothing Then
+                _index2.Reset2()
+            End If
+            If _index3 IsNot Nothing Then
+                _index3.Reset2()
+            End If
+        Catch ex As Exception
+            If _trackingEnabled Then
+                _changeTracker.Unlock(locked)
+            End If
+            Throw New Exception(ex.Message, ex)
+        End Try
+        If _trackingEnabled Then
+            _changeTracker.Unlock(locked)
+        End If
+    End Sub
+
+    Protected Overridable Sub OnClearing()
+    End Sub
+
+    ''' <summary>
+    ''' With full False the index dictionaries and filter map are emptied but kept for reuse. With
+    ''' full True they are dropped.
+    ''' </summary>
+    Public Overridable Sub Reset(ByVal full As Boolean) Implements IRecordSet.Reset
+        Dim locked As Boolean
+        If _trackingEnabled Then
+            locked = _changeTracker.TryLock()
+        End If
+        Try
+            OnReset()
+            OnRowChanged(0, _rows.Count, True, True)
+            KeyWidth2 = 0
+            _recordCountMark = 0
+            _statusFlags = GameData.RowStatus.None
+            _sortOrder = GameData.SortOrder.None
+            If full Then
+                _indexColumns = Nothing
+            End If
+            _sortColumns = Nothing
+            _rowComparer = Nothing
+            If _lookupMap IsNot Nothing Then
+                _lookupMap.Reset2()
+                _lookupMap = Nothing
+            End If
+            If _filterMap IsNot Nothing Then
+                _filterMap.Reset2()
+                If full Then
+                    _filterMap = Nothing
+                End If
+            End If
+            _hasFilter = False
+            If _index1 IsNot Nothing Then
+                _index1.Reset2()
+                If full Then
+                    _index1 = Nothing
+                End If
+            End If
+            If _index2 IsNot Nothing Then
+                _index2.Reset2()
+                If full Then
+                    _index2 = Nothing
+                End If
+            End If
+            If _index3 IsNot Nothing Then
+                _index3.Reset2()
+                If full Then
+                    _index3 = Nothing
+                End If
+            End If
+            ' Column definitions and the change log are cleared only when this instance created
+            ' its own storage.
+            If _ownsStorage Then
+                _rowCountMark = 0
+                _records.Reset2()
+                _recordIndexMap.Reset2()
+                If _changeLog IsNot Nothing Then
+                    _changeLog.Reset2()
+                    _changeLog = Nothing
+                End If
+            End If
+        Catch ex As Exception
+            If _trackingEnabled Then
+                _changeTracker.Unlock(locked)
+            End If
+            Throw New Exception(ex.Message, ex)
+        End Try
+        If _trackingEnabled Then
+            _changeTracker.Unlock(locked)
+        End If
+    End Sub
+
+    Protected Overridable Sub OnReset()
+    End Sub
+
+    Public Sub Clear() Implements IBitVector.Clear
+        Me.Clear(Nothing)
+    End Sub
+
+    Public Function Blocks() As DataRow() Implements IBitVector.Blocks
+        Return _rows.ToArray()
+    End Function
+
+    Public Function GetBlock(ByVal index As Integer, ByVal preferClone As Boolean) As DataRow Implements IBitVector.GetBlock
+        If _trackingEnabled Then
+            ' No Leave matches this Enter inside the method, so the exclusive hold lasts past the
+            ' return.
+            _changeTracker.Enter(GameData.AccountStatus.Exclusive)
+        End If
+        _preferClone = preferClone
+        ' In mode None the index goes through SetCurrentIndex so overrides run. Otherwise the
+        ' field is set directly.
+        If _currentMode = GameData.RowMode.None Then
+            SetCurrentIndex(index)
+        Else
+            _currentIndex = index
+        End If
+        ' _currentRow holds the Clone result, not the stored row. Current returns the stored row
+        ' at _currentIndex, and Last returns this clone.
+        _currentRow = CType(_rows(_currentIndex).Clone(), DataRow)
+        Return _currentRow
+    End Function
+
+    Protected Overridable Sub SetCurrentIndex(ByVal index As Integer)
+        _currentIndex = index
+    End Sub
+
+    Protected Overridable Function GetCurrentKey() As Integer
+        Return _currentRow.Id()
+    End Function
+
+    Public Function Count() As Integer Implements IBitVector.Count
+        Return ChangeCount2
+    End Function
+
+    Public Sub Count(ByVal value As Integer) Implements IBitVector.Count
+        ChangeCount2 = value
+    End Sub
+
+    Public Sub Flush() Implements IBitVector.Flush
+        ' This Enter of Update is matched by the Leave in Close, so calls must come in pairs.
+        If _trackingEnabled Then
+            _changeTracker.Enter(GameData.AccountStatus.Update)
+        End If
+        If _indexState IsNot Nothing Then
+            _hasFilter = True
+        End If
+    End Sub
+
+    Protected Sub RebuildIndexes()
+        Dim i As Integer
+        ' Each row id is mapped to its present position in _rows, so this must run after any
+        ' reordering of rows.
+        With _indexState
+            .Reset()
+            For i = 0 To _rows.Count - 1
+                .KeyMap().SetValue(_rows(i).Id(), i)
+            Next
+            OnIndexesRebuilt()
+        End With
+    End Sub
+
+    Protected Overridable Sub OnIndexesRebuilt()
+    End Sub
+
+    Public Sub Close() Implements IBitVector.Close
+        If _filterMap IsNot Nothing Then
+            _filterMap.Reset2()
+            _filterMap = Nothing
+        End If
+        _hasFilter = False
+        If _trackingEnabled Then
+            _changeTracker.Leave(GameData.AccountStatus.Update)
+        End If
+    End Sub
+
+    Public Sub Sort(ByVal allowAdd As Boolean, ByVal allowRemove As Boolean) Implements IBitVector.Sort
+        _allowAdd = allowAdd
+        _allowRemove = allowRemove
+    End Sub
+
+    Public Function Split(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IBitVector.Split
+        ' Without safe or tracking, this returns the live map, which may be Nothing. Otherwise it
+        ' returns a clone taken under shared access.
+        If Not safe OrElse Not _trackingEnabled Then
+            Return _lookupMap
+        End If
+        Dim copy As DisposableDictionary(Of Integer, Integer()) = Nothing
+        _changeTracker.BeginAccess(GameData.AccountStatus.Shared)
+        If _lookupMap IsNot Nothing Then
+            copy = CType(_lookupMap.Clone(), DisposableDictionary(Of Integer, Integer()))
+        End If
+        _changeTracker.EndAccess(GameData.AccountStatus.Shared)
+        Return copy
+    End Function
+
+    ''' <summary>
+    ''' Reset(True) runs first because it reads the fields nulled below. The _disposed flag makes a
+    ''' second call do nothing.
+    ''' </summary>
+    Protected Overridable Sub ReleaseResources(ByVal disposing As Boolean)
+        If Not _disposed Then
+            Reset(True)
+            _records = Nothing
+            _recordIndexMap = Nothing
+            _changeLog = Nothing
+            _rows = Nothing
+            _indexState = Nothing
+            If _changeTracker IsNot Nothing Then
+                _changeTracker.Reset2()
+                _changeTracker = Nothing
+            End If
+        End If
+        _disposed = True
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ReleaseResources(True)
+        GC.SuppressFinalize(Me)
+    End Sub
+
+    Public Sub Trim() Implements IBitVector.Trim
+        _rowCountMark = _records.Count()
+    End Sub
+
+    Public Sub Commit() Implements IBitVector.Commit
+        ' BeginAccess here is matched by EndAccess in Rewind, so the two must be called in pairs.
+        If _trackingEnabled Then
+            _changeTracker.BeginAccess(GameData.AccountStatus.Shared)
+        End If
+    End Sub
+
+    Public Sub Rewind() Implements IBitVector.Rewind
+        If _trackingEnabled Then
+            _changeTracker.EndAccess(GameData.AccountStatus.Shared)
+        End If
+    End Sub
+
+    Public Function IsOpen() As Boolean Implements IBitVector.IsOpen
+        Return _isOpen
+    End Function
+
+    Public Sub IsOpen(ByVal value As Boolean) Implements IBitVector.IsOpen
+        _isOpen = value
+        ' Once on, tracking stays on. Setting False does not remove the tracker.
+        If value AndAlso Not _trackingEnabled Then
+            _trackingEnabled = True
+            _changeTracker = New SessionCache()
+        End If
+    End Sub
+
+    Public Sub Replace(ByVal key As Integer, ByVal values As Integer()) Implements IBitVector.Replace
+        If _lookupMap Is Nothing Then
+            _lookupMap = New DisposableDictionary(Of Integer, Integer())(False)
+        End If
+        Dim changed As Boolean = False
+        If Not _lookupMap.Remove(key) Then
+            _lookupMap.Add(key, values)
+        Else
+            Dim existing As Integer() = _lookupMap.GetValue(key)
+            Dim i As Integer
+            For i = 0 To values.Length - 1
+                If Not ValueComparer.Contains(values(i), existing) Then
+                    changed = True
+                    ' This grows the array by one slot for each new value. Values already present
+                    ' are not added again.
+                    ReDim Preserve existing(existing.Length)
+                    existing(existing.Length - 1) = values(i)
+                End If
+            Next
+            If changed Then
+                _lookupMap.SetValue(key, existing)
+            End If
+        End If
+    End Sub
+
+    Public Sub Replace(ByVal key As Integer, ByVal value As Integer) Implements IBitVector.Replace
+        Dim existing As Integer()
+        ' While a fetched row is current and key resolves to its index, values are collected in
+        ' _pendingKeys instead of _lookupMap, without duplicates.
+        If _currentRow IsNot Nothing AndAlso _currentIndex = Find(key) Then
+            If _pendingKeys Is Nothing Then
+                Me._pendingKeys = New Integer() {value}
+                Return
+            End If
+            If Not ValueComparer.Contains(value, _pendingKeys) Then
+                ReDim Preserve _pendingKeys(_pendingKeys.Length)
+                _pendingKeys(_pendingKeys.Length - 1) = value
+            End If
+            Return
+        End If
+        If _lookupMap Is Nothing Then
+            _lookupMap = New DisposableDictionary(Of Integer, Integer())(False)
+        End If
+        If Not _lookupMap.Remove(key) Then
+            _lookupMap.Add(key, New Integer() {value})
+        Else
+            existing = _lookupMap.GetValue(key)
+            If Not ValueComparer.Contains(value, existing) Then
+                ReDim Preserve existing(existing.Length)
+                existing(existing.Length - 1) = value
+                _lookupMap.SetValue(key, existing)
+            End If
+        End If
+    End Sub
+
+    Public Sub Reverse() Implements IBitVector.Reverse
+        ' This also discards the change-log entries written for key columns by Assign.
+        If _lookupMap IsNot Nothing Then
+            _lookupMap.Reset2()
+            _lookupMap = Nothing
+        End If
+        If _changeLog IsNot Nothing Then
+            _changeLog.Reset2()
+            _changeLog = Nothing
+        End If
+    End Sub
+
+    Public Function Find(ByVal key As Integer) As Integer Implements IBitVector.Find
+        Dim slot As Integer
+        With _indexState
+            ' A key missing from the key map gives -1. Otherwise the stored slot is passed through
+            ' Resolve.
+            If Not .KeyMap().TryGetValue(key, slot) Then
+                Return -1
+            End If
+            Return .Resolve(slot, key)
+        End With
+    End Function
+
+    Public Function Current() As DataRow Implements IBitVector.Current
+        Return _rows(_currentIndex)
+    End Function
+
+    Public Function Last() As DataRow Implements IBitVector.Last
+        Return _currentRow
+    End Function
+
+#End Region
+
+End Class

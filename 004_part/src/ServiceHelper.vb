@@ -1,0 +1,3 @@
+Friend Class ServiceHelper
+
+End Class

@@ -1,0 +1,5 @@
+Friend Class TextReaderHolder
+
+    Private _sr As System.IO.StringReader
+
+End Class

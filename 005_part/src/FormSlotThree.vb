@@ -1,0 +1,118 @@
+Partial Class FormSlotThree
+    Inherits System.Windows.Forms.Form
+
+#Region "変数"
+    ''' <summary>ユーザーの選択区分</summary>
+    Private uiSelect As ComparingUserSelect = ComparingUserSelect.NO_SELECT
+    ''' <summary>新しいファイルの日時</summary>
+    Private newFileDate As DateTime
+    ''' <summary>ファイルパス</summary>
+    Private filePath As String
+#End Region
+
+#Region "コンストラクタ"
+    ''' <summary>
+    ''' デフォルトコンストラクタ
+    ''' </summary>
+    Public Sub New()
+
+        ' この呼び出しは、Windows フォーム デザイナに必要です。
+        InitializeComponent()
+
+    End Sub
+
+#End Region
+
+#Region "フォームのOnLoadイベントをオーバーライド"
+    ''' <summary>
+    ''' フォームのOnLoadイベントをオーバーライド
+    ''' </summary>
+    ''' <param name="e">イベントパラメータ</param>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+
+        ' entry is read below for LastWriteTime, so GetEntryInfo must fill it before that point.
+        Dim entry As ItemEntry = Nothing
+
+        ' Unlike FormSlotTwo, the Load event is raised before the compare table is checked.
+        MyBase.OnLoad(e)
+
+        ' The dialog bails out only when the compare table is both unloaded and marked Failed. Any
+        ' other state goes on to fill the form.
+        If Not SessionCacheRegistry.IsLoaded(TableKey.Compare) AndAlso _
+           SessionCacheRegistry.GetState(TableKey.Compare) = CacheState.Failed Then
+            AppMain.GetController().ExecuteProcess(ProcessKind.None, Nothing)
+            ' Returning here leaves the labels at their designer values, skips the Question
+            ' notification and does not close the form.
+            Return
+        End If
+
+        Me.Icon = WindowResource.GetFormIcon()
+        Me.Text = SessionCacheRegistry.GetText(RowKey.Text, 280)
+
+        imgIcon.Image = CType(SessionCacheRegistry.GetItem(RowKey.Image, _
+                                                           2, _
+                                                           TableKey.Default, _
+                                                           -1, _
+                                                           0), System.Drawing.Image)
+        ' The message receives two parts of filePath, its folder and its file name, both split at
+        ' backslashes.
+        lblMessage.Text = ValueComparison.FormatText(SessionCacheRegistry.GetText(RowKey.Message, 130), _
+                                                     New String() {FlagHelpers.GetPathPart(filePath, PathPart.Folder, False, "\"c), _
+                                                                   FlagHelpers.GetPathPart(filePath, PathPart.FileName, True, "\"c)})
+        label1.Text = SessionCacheRegistry.GetText(RowKey.Text, 281)
+        lblNewFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, 282)
+
+        btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, 17) & StringTable.SuffixText()
+        btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 283) & StringTable.TextAt1416Len10()
+        btnSelect3.Text = SessionCacheRegistry.GetText(RowKey.Text, 18) & StringTable.TextAt1508Len10()
+        btnSelect4.Text = SessionCacheRegistry.GetText(RowKey.Text, 284) & StringTable.TextAt1902Len10()
+        ' This is the only one of the five buttons with no suffix appended.
+        btnSelect5.Text = SessionCacheRegistry.GetText(RowKey.Text, 47)
+
+        ' 既存ファイルの情報
+        FlagHelpers.GetEntryInfo(FlagHelpers.ToFullPath(filePath), entry, EntryInfoKind.Full, False)
+        ' The same path gives both icons. False marks the existing file and True the new one.
+        imgIconOldFile.Image = FileIconHelper.GetFileIcon(filePath, False)
+        lblOldFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, 26) & _
+                              CStr(LabelSeparator) & _
+                              CStr(LabelSpacer) & _
+                              entry.LastWriteTime.ToString(SessionCacheRegistry.GetText(RowKey.Format, 2))
+
+        ' 新しいファイルの情報
+        imgIconNewFile.Image = FileIconHelper.GetFileIcon(filePath, True)
+        ' Both date labels use text 26 and format 2, so the two times line up for comparison.
+        lblNewFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, 26) & _
+                              CStr(LabelSeparator) & _
+                              CStr(LabelSpacer) & _
+                              newFileDate.ToString(SessionCacheRegistry.GetText(RowKey.Format, 2))
+
+        ' 新しい方の日時を赤で表示
+        If newFileDate < entry.LastWriteTime Then
+            ' The later time turns red. With old 10:00 and new 10:05 the new label is red, and
+            ' equal times leave both labels in their designer colour.
+            lblOldFileInfo.ForeColor = Color.Red
+        ElseIf newFileDate > entry.LastWriteTime Then
+            lblNewFileInfo.ForeColor = Color.Red
+        End If
+
+        AppMain.NotifyMessage(MessageKind.Question)
+
+    End Sub
+#End Region
+
+#Region "キー押下操作をオーバーライド"
+    ''' <summary>
+    ''' OnKeyDownをオーバーライド
+    ''' </summary>
+    ''' <param name="e">KeyEvent</param>
+    Protected Overrides Sub OnKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs)
+        ' Escape closes the dialog, so a modal caller gets Cancel.
+        If e.KeyCode = Keys.Escape Then
+            Me.Close()
+            e.Handled = True
+        End If
+        MyBase.OnKeyDown(e)
+    End Sub
+#End Region
+
+End Class

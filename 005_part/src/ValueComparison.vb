@@ -1,0 +1,6 @@
+''' <summary>
+''' It supplies CompareValues, which every row comparer calls for each key.
+''' </summary>
+Friend Class ValueComparison
+
+End Class

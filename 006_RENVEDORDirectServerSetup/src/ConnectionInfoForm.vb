@@ -1,0 +1,83 @@
+Option Explicit On
+Option Strict On
+
+Imports RENVEDOR.Common.RENVEDORDefine
+
+Partial Class ConnectionInfoForm
+
+    Public Sub New()
+
+        ' この呼び出しは、Windows フォーム デザイナで必要です。
+        InitializeComponent()
+
+        ' InitializeComponent() 呼び出しの後で初期化を追加します
+
+    End Sub
+    ''' <summary>
+    ''' The mode decides the labels, the title and which text boxes receive the account data.
+    ''' </summary>
+    Private mWhatKindOfDialogNumber As ConnectionInfoMode
+    ''' <summary>
+    ''' OnLoad reads Account, Password, TargetPath and DisplayComment from this, so it must be set
+    ''' before the form loads.
+    ''' </summary>
+    Private mDirectoryContents As AppConfig.SetupState
+
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+
+        ' Only Single mode labels the boxes as user name and password. Other modes relabel them as
+        ' none and user name.
+        If (mWhatKindOfDialogNumber = ConnectionInfoMode.[Single]) Then
+            Label3.Text = Localizer.GetResource(LangResourceIds.UserName)
+            Label4.Text = Localizer.GetResource(LangResourceIds.Password)
+        Else
+            Label3.Text = Localizer.GetResource(LangResourceIds.None)
+            Label4.Text = Localizer.GetResource(LangResourceIds.UserName)
+        End If
+        Label2.Text = Localizer.GetResource(LangResourceIds.FolderPath)
+        Label1.Text = Localizer.GetResource(LangResourceIds.Comment)
+        btnOK.Text = String.Concat(Localizer.GetResource(LangResourceIds.OK), BlobStrings.BlobText018())
+        btnCancel.Text = Localizer.GetResource(LangResourceIds.Cancel)
+        Me.Button1.Text = String.Concat(Localizer.GetResource(LangResourceIds.Browse), BlobStrings.BlobText046())
+        lblDirectory.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Directory, 26)
+        ' Default and Dual both fall through to the change-directory title.
+        If (mWhatKindOfDialogNumber = ConnectionInfoMode.[Single]) Then
+            Me.Text = Localizer.GetResource(LangResourceIds.AddDirectoryToShare)
+        ElseIf (mWhatKindOfDialogNumber = ConnectionInfoMode.Triple) Then
+            Me.Text = Localizer.GetResource(LangResourceIds.SelectSyncDownFolder)
+        ElseIf (mWhatKindOfDialogNumber = ConnectionInfoMode.Quad) Then
+            Me.Text = Localizer.GetResource(LangResourceIds.SelectSyncUpFolder)
+        Else
+            Me.Text = Localizer.GetResource(LangResourceIds.ChangeDirectory)
+        End If
+
+        Me.MinimizeBox = False
+        Me.MaximizeBox = False
+
+
+        ' Outside Single mode, the account goes into txtPassword, which is labelled user name
+        ' above. txtUser keeps its designer text.
+        If (mWhatKindOfDialogNumber = ConnectionInfoMode.[Single]) Then
+            txtUser.Text = mDirectoryContents.Account
+            txtPassword.Text = mDirectoryContents.Password
+        Else
+            txtPassword.Text = mDirectoryContents.Account
+        End If
+        txtDirectoryChange.Text = mDirectoryContents.TargetPath
+        txtDisplayComment.Text = Me.mDirectoryContents.DisplayComment
+
+    End Sub
+
+    ''' <summary>
+    ''' The values are compared directly against mWhatKindOfDialogNumber, so renumbering changes
+    ''' which captions and fields each dialog uses.
+    ''' </summary>
+    Public Enum ConnectionInfoMode As Short
+        [Default] = 0
+        [Single] = 1
+        Dual = 2
+        Triple = 3
+        Quad = 4
+    End Enum
+End Class

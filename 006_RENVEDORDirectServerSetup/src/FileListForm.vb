@@ -1,0 +1,79 @@
+Option Explicit On
+Option Strict On
+
+Imports RENVEDOR.Common.RENVEDORDefine
+Imports RENVEDOR.DirectServerSetup.Define2
+
+Partial Class FileListForm
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        ' この呼び出しは、Windows フォーム デザイナで必要です。
+        InitializeComponent()
+        ' InitializeComponent() 呼び出しの後で初期化を追加します
+    End Sub
+
+    Private mImageVersion As String
+    Private mAccessDate As String
+    Private mImageSize As Long
+    Private mServerDirectory As String
+
+    ''' <summary>
+    ''' Lists only share entries that are files, folders or shared folders and whose Info matches
+    ''' either file pattern. All other entries are skipped.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+        ColumnHeader1.Text = Localizer.GetResource(LangResourceIds.Name)
+        ColumnHeader2.Text = Localizer.GetResource(LangResourceIds.Type)
+        ColumnHeader3.Text = Localizer.GetResource(LangResourceIds.Size)
+        ColumnHeader4.Text = Localizer.GetResource(LangResourceIds.Modified)
+
+        Me.Text = Localizer.GetResource(LangResourceIds.SelectFileFromServer)
+        Me.Icon = SetupPlaceholder.ToIcon(DirectCast(Localizer.GetResource(ImageIds.EXEIcon, ArrayHelpers.DataKind.Normal, 0), Bitmap))
+        btnOK.Text = String.Concat(Localizer.GetResource(LangResourceIds.OK), BlobStrings.BlobText018())
+        btnCancel.Text = Localizer.GetResource(LangResourceIds.Cancel)
+
+        Dim oFileSharingExportConfig As ManagedArrayList(Of ArrayHelpers.ShareEntry)
+        Dim oIoFindFileSize As ArrayHelpers.TextIndex
+        oFileSharingExportConfig = SetupReserve.GetShareEntries()
+        For iCounter As Integer = 0 To oFileSharingExportConfig.GetCount() - 1
+            Dim eachConfig As ArrayHelpers.ShareEntry = oFileSharingExportConfig.ItemAt(iCounter)
+            If (eachConfig.Kind = ArrayHelpers.EntryKind.File) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
+                If (ObjectHelper.IsMatch(eachConfig.Info, ArrayHelpers.FilePattern1)) OrElse (ObjectHelper.IsMatch(eachConfig.Info, ArrayHelpers.FilePattern2)) Then
+                    Dim oListitem As New ListViewItem
+                    oListitem.Text = eachConfig.Name
+                    Dim oSubItem As New ListViewItem.ListViewSubItem
+                    ' oIoFindFileSize is declared outside the loop. The outer kind check
+                    ' guarantees that one branch assigns it on every pass, so no value carries
+                    ' over from the previous entry. Folder and shared folder share the folder
+                    ' label.
+                    If eachConfig.Kind = ArrayHelpers.EntryKind.File Then
+                        oIoFindFileSize = ArrayHelpers.TextIndex.File
+                    ElseIf (eachConfig.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
+                        oIoFindFileSize = ArrayHelpers.TextIndex.Folder
+                    End If
+                    oSubItem.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.FileAndFolder, CShort(oIoFindFileSize))
+                    oListitem.SubItems.Add(oSubItem)
+
+                    oSubItem = New ListViewItem.ListViewSubItem
+                    ' Size is divided by 1,000,000 before rounding. For example, a Size of
+                    ' 2,500,000 becomes 2.5 before RoundSize and SizeFormat apply.
+                    oSubItem.Text = ObjectHelper.RoundSize(eachConfig.Size / 1000000.0).ToString(ArrayHelpers.SizeFormat)
+                    oListitem.SubItems.Add(oSubItem)
+
+                    oSubItem = New ListViewItem.ListViewSubItem
+                    ' The last column holds the Info text that matched the pattern filter above.
+                    oSubItem.Text = eachConfig.Info
+
+                    oListitem.SubItems.Add(oSubItem)
+                    ListView1.Items.Add(oListitem)
+                End If
+            End If
+        Next
+        ' Preselects the first row. An empty list leaves nothing selected.
+        If ListView1.Items.Count > 0 Then
+            ListView1.Items(0).Selected = True
+        End If
+    End Sub
+End Class

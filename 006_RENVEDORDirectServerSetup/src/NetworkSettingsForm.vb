@@ -1,0 +1,70 @@
+Imports RENVEDOR.Common
+
+Friend Class NetworkSettingsForm
+
+    Private isLoaded As Boolean
+    Private isChanged As Boolean
+    Private isPortChanged As Boolean
+
+    Private portData() As Byte
+
+    Private isDnsEnabled As Boolean
+    Private isDnsChanged As Boolean
+    Private isDnsRemoved As Boolean
+    Private dnsHost As String
+    Private dnsPort As Short
+    Private connectionType As ArrayHelpers.bt
+
+    Public Sub New()
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+
+    End Sub
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+        rdbPublish.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.ADVANCE_MODE)
+        rdbNotPublish.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.SIMPLE_MODE1)
+        Label1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.AUTHCODE)
+        Label3.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.NETWORK_DEVICE)
+        Label4.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.CONNECT_TYPE)
+        Label5.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.DNS_USER)
+        Label6.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.DNS_PASSWORD)
+        Label7.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.PORT)
+        Label2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.DEVICE_NAME)
+        chkLocalNetwork.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.LOCAL_NETWORK)
+        chkInternet.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.INTERNET)
+        Button1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.OPTION)
+        chkDnsAdd.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.ADD_DNS)
+        chkPublicUPnPPort.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.PUBLIC_UPNP_PORT)
+
+        ' The input filters are attached before the user can type into either box.
+        txtDomain.lqc(CType(3, ArrayHelpers.InputValidator))
+        txtPort.lqc(CType(1, ArrayHelpers.InputValidator))
+
+        Dim portNames As ManagedArrayList(Of String)
+        Dim portList As js
+        Dim i As Integer
+
+        portList = CType(Me.lqm().objPortSettingPage.GetList(AppConfig.kza), js)
+        ' The list is sized to Count up front, so SetItemAt fills every index from 0 to Count - 1.
+        ' An empty portList leaves cmbDsn empty.
+        portNames = New ManagedArrayList(Of String)(DirectCast(portList, jt).Count, False, False)
+
+        For i = 0 To DirectCast(portList, jt).Count - 1
+            portNames.SetItemAt(i, portList.GetItem(i).rl(1))
+        Next
+
+        ' The sort must come before AddRange, because the combo shows items in the order it
+        ' receives them.
+        portNames.SortItems(New k())
+
+        cmbDsn.Items.AddRange(portNames.ToTrimmedArray())
+
+        ' portData is loaded only after the combo is filled.
+        portData = ArrayHelpers.aha()
+    End Sub
+
+End Class
