@@ -10,8 +10,8 @@ Friend Class Db2SessionHandler
     Private isOpen As Boolean
     Private retryCount As Integer
     Private transaction As DB2Transaction
-    Private Shared sessionIds As New SharedList(Of Integer)(False)
-    Private Shared connections As New SharedPool(Of AppConfig.ConnectionInfo)(False)
-    Private Shared gate As New SyncGate()
+    Private Shared sessionIds As New BufferList(Of Integer)(False)
+    Private Shared connections As New BufferList(Of AppConfig.ConnectionInfo)(False)
+    Private Shared gate As New SyncHolder()
 
 End Class

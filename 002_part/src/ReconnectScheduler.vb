@@ -24,10 +24,10 @@ Friend Class ReconnectScheduler
         ''' thread, so they must not touch controls directly.
         ''' </summary>
         Private retryTimer As System.Threading.Timer
-        Private gate As StateGate
+        Private gate As SyncHolder
 
         Public Sub New()
-            gate = New StateGate()
+            gate = New SyncHolder()
         End Sub
 
         Public Delegate Sub StateChangedHandler(ByVal flag As AppConfig.ConfigFlag)

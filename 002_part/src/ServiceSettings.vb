@@ -1,4 +1,4 @@
-Friend Class ServiceSettings
+Partial Friend Class ServiceSettings
     Inherits TableBase
 
     Public Shared ReadOnly MaxNameLength As Integer = 7

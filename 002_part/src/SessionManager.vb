@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Table entries, schema and gate are Shared, so all instances use the same ones.
 ''' </summary>
-Friend Class SessionManager
-    Inherits SessionBase
+Partial Friend Class SessionManager
+    Inherits StateBase
     Implements ISessionTable
 
     Private Shared sessionEntry As TableRegistry.TableEntry
@@ -13,7 +13,7 @@ Friend Class SessionManager
     Private Shared schema As TableSchema
     Public Shared ReadOnly MaxRetries As Integer = 8
     Public Shared DefaultIndexes As Integer() = {0}
-    Private Shared gate As New SyncGate()
+    Private Shared gate As New SyncHolder()
 
     ''' <summary>
     ''' Members have explicit values, so inserting a member does not renumber the existing ones.

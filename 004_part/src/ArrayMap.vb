@@ -118,7 +118,7 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
         _count -= 1
     End Sub
 
-    Public Sub Reset2() Implements IResettable.Reset2
+    Public Sub Reset() Implements IResettable.Reset
         If _ownerValueObjects Then
             Dim i As Integer
 

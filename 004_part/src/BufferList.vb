@@ -167,7 +167,7 @@ Friend Class BufferList(Of T)
         Loop
     End Sub
 
-    Public Sub Reset2() Implements IResettable.Reset2
+    Public Sub Reset() Implements IResettable.Reset
         If _ownerValueObjects Then
             Dim i As Integer
             i = 0

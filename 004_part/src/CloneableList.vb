@@ -22,7 +22,7 @@ Friend Class CloneableList(Of T)
         _ownerValueObjects = ownerValueObjects
     End Sub
 
-    Public Sub Reset2() Implements IResettable.Reset2
+    Public Sub Reset() Implements IResettable.Reset
         If _ownerValueObjects Then
             Dim i As Integer
             Dim value As T

@@ -58,4 +58,31 @@ Partial Friend Class GameData
     Public Shared ReadOnly ByteValue7 As Byte
     Public Shared ReadOnly ByteValue8 As Byte
     Public Shared ReadOnly TextList2() As String
+
+    ''' <summary>
+    ''' Growth step of BufferList and ArrayMap; must stay above zero (used with Mod).
+    ''' </summary>
+    Public Const Multiplier As Integer = 8
+
+    Public Shared Sub xk(ByVal v As FlagRecord)
+        storedFlags = v
+    End Sub
+
+    Public Shared Sub xk(ByVal v As Difficulty)
+        storedDifficulty = v
+    End Sub
+
+    Public Shared Sub xk(ByVal v As Visibility)
+        storedVisibility = v
+    End Sub
+
+    ''' <summary>
+    ''' The session manager, created on first use, so a stop without a start still finds one.
+    ''' </summary>
+    Public Shared Function xk() As SessionManager
+        If storedSession Is Nothing Then
+            storedSession = New SessionManager()
+        End If
+        Return storedSession
+    End Function
 End Class

@@ -4,11 +4,11 @@
 ''' </summary>
 Friend Class DisposableDictionary(Of TKey, TValue)
     Inherits Dictionary(Of TKey, TValue)
-    Implements IKeyValueCollection(Of TKey, TValue)
+    Implements IKeyedCollection(Of TKey, TValue)
 
 
     ''' <summary>
-    ''' When True, every value must implement IDisposable, or the DirectCast in Reset2 throws
+    ''' When True, every value must implement IDisposable, or the DirectCast in Reset throws
     ''' InvalidCastException.
     ''' </summary>
     Protected _disposeValues As Boolean
@@ -18,7 +18,7 @@ Friend Class DisposableDictionary(Of TKey, TValue)
         _disposeValues = disposeValues
     End Sub
 
-    Public Sub Reset2() Implements IResettable.Reset2
+    Public Sub Reset() Implements IResettable.Reset
         If _disposeValues Then
             Dim value As TValue
             For Each value In Me.Values
@@ -32,14 +32,8 @@ Friend Class DisposableDictionary(Of TKey, TValue)
         MyBase.Clear()
     End Sub
 
-    Public Shadows Function ContainsKey(ByVal key As TKey) As Boolean Implements IKeyValueCollection(Of TKey, TValue).ContainsKey
-        If _disposeValues Then
-            Dim value As TValue = Nothing
-            If Me.TryGetValue(key, value) Then
-                DirectCast(value, IDisposable).Dispose()
-            End If
-        End If
-        Return MyBase.Remove(key)
+    Public Shadows Function ContainsKey(ByVal key As TKey) As Boolean Implements IKeyedCollection(Of TKey, TValue).ContainsKey
+        Return MyBase.ContainsKey(key)
     End Function
 
     Public Function Clone() As Object Implements ICloneable.Clone
@@ -81,35 +75,68 @@ Friend Class DisposableDictionary(Of TKey, TValue)
         Return returnList
     End Function
 
-    Public Shadows Sub Add(ByVal key As TKey, ByVal value As TValue) Implements IKeyValueCollection(Of TKey, TValue).Add
+    Public Shadows Sub Add(ByVal key As TKey, ByVal value As TValue) Implements IKeyedCollection(Of TKey, TValue).Add
         MyBase.Add(key, value)
     End Sub
 
-    Public Shadows Function Remove(ByVal key As TKey) As Boolean Implements IKeyValueCollection(Of TKey, TValue).Remove
-        Return MyBase.ContainsKey(key)
+    Public Shadows Function Remove(ByVal key As TKey) As Boolean Implements IKeyedCollection(Of TKey, TValue).Remove
+        If _disposeValues Then
+            Dim value As TValue = Nothing
+            If Me.TryGetValue(key, value) Then
+                DirectCast(value, IDisposable).Dispose()
+            End If
+        End If
+        Return MyBase.Remove(key)
     End Function
 
-    Public Function Size() As Integer Implements IKeyValueCollection(Of TKey, TValue).Size
+    Public Function Size() As Integer
         Return Count
     End Function
 
-    Public Function GetValue(ByVal key As TKey) As TValue Implements IKeyValueCollection(Of TKey, TValue).GetValue
+    Public Function GetValue(ByVal key As TKey) As TValue
         Return MyBase.Item(key)
     End Function
 
-    Public Sub SetValue(ByVal key As TKey, ByVal value As TValue) Implements IKeyValueCollection(Of TKey, TValue).SetValue
+    Public Sub SetValue(ByVal key As TKey, ByVal value As TValue)
         MyBase.Item(key) = value
     End Sub
 
-    Public Function GetKeys() As IEnumerable(Of TKey) Implements IKeyValueCollection(Of TKey, TValue).GetKeys
+    Public Function GetKeys() As IEnumerable(Of TKey)
         Return Keys
     End Function
 
-    Public Sub CopyKeysTo(ByVal array() As TKey, ByVal arrayIndex As Integer) Implements IKeyValueCollection(Of TKey, TValue).CopyKeysTo
+    Public Sub CopyKeysTo(ByVal array() As TKey, ByVal arrayIndex As Integer) Implements IKeyedCollection(Of TKey, TValue).CopyTo
         Keys.CopyTo(array, arrayIndex)
     End Sub
 
-    Public Function GetValues() As IEnumerable(Of TValue) Implements IKeyValueCollection(Of TKey, TValue).GetValues
+    Public Function GetValues() As IEnumerable(Of TValue)
         Return Values
     End Function
+
+    Private ReadOnly Property KeyedCount() As Integer Implements IKeyedCollection(Of TKey, TValue).Count
+        Get
+            Return Size()
+        End Get
+    End Property
+
+    Private Property KeyedItem(ByVal key As TKey) As TValue Implements IKeyedCollection(Of TKey, TValue).Item
+        Get
+            Return GetValue(key)
+        End Get
+        Set(ByVal value As TValue)
+            SetValue(key, value)
+        End Set
+    End Property
+
+    Private ReadOnly Property KeyedKeys() As IEnumerable(Of TKey) Implements IKeyedCollection(Of TKey, TValue).Keys
+        Get
+            Return GetKeys()
+        End Get
+    End Property
+
+    Private ReadOnly Property KeyedValues() As IEnumerable(Of TValue) Implements IKeyedCollection(Of TKey, TValue).Values
+        Get
+            Return GetValues()
+        End Get
+    End Property
 End Class

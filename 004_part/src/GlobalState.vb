@@ -36,4 +36,62 @@ Friend Class GlobalState
     Private Shared _Settings As ReaderWriterHolder = New ReaderWriterHolder()
 
 #End Region
+
+    ''' <summary>
+    ''' 最後のエラーコード (起動失敗時の終了コード)
+    ''' </summary>
+    Private Shared _LastError As Integer
+
+    ''' <summary>
+    ''' 起動失敗時の終了コード
+    ''' </summary>
+    Friend Shared Function itf() As Integer
+        Return _LastError
+    End Function
+
+    Friend Shared Sub SetLastError(ByVal code As Integer)
+        _LastError = code
+    End Sub
+
+    ''' <summary>
+    ''' サービス起動済または起動中か
+    ''' </summary>
+    Friend Shared Function IsStarting() As Boolean
+        Return _StartedService OrElse _WaitForStartService
+    End Function
+
+    Friend Shared Function IsStarted() As Boolean
+        Return _StartedService
+    End Function
+
+    ''' <summary>
+    ''' サービス起動の開始 (起動完了待機)
+    ''' </summary>
+    Friend Shared Sub BeginStart()
+        _LastError = 0
+        _WaitForStartService = True
+    End Sub
+
+    ''' <summary>
+    ''' サービス起動の終了
+    ''' </summary>
+    ''' <param name="started">起動完了なら True</param>
+    Friend Shared Sub EndStart(ByVal started As Boolean)
+        _StartedService = started
+        _WaitForStartService = False
+        _SecondTick = DateTime.Now.Ticks \ TimeSpan.TicksPerSecond
+    End Sub
+
+    ''' <summary>
+    ''' サービス の停止: フラグとセッションを破棄する
+    ''' </summary>
+    Friend Shared Sub EndService()
+        _StartedService = False
+        _WaitForStartService = False
+        _ActiveSessions.Reset()
+        _PendingSessions.Reset()
+        _SessionFlags.Reset()
+        _ItemSlots.Reset()
+        _PendingItemSlots.Reset()
+    End Sub
 End Class

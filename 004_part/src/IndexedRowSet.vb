@@ -326,17 +326,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             OnRowChanged(0, _rows.Count, True, True)
             _recordCountMark = 0
             If _lookupMap IsNot Nothing Then
-                _lookupMap.Reset2()
+                _lookupMap.Reset()
                 _lookupMap = Nothing
             End If
             If _index1 IsNot Nothing Then
-                _index1.Reset2()
+                _index1.Reset()
             End If
             If _index2 IsNot Nothing Then
-                _index2.Reset2()
+                _index2.Reset()
             End If
             If _index3 IsNot Nothing Then
-                _index3.Reset2()
+                _index3.Reset()
             End If
         Catch ex As Exception
             If _trackingEnabled Then
@@ -374,30 +374,30 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             _sortColumns = Nothing
             _rowComparer = Nothing
             If _lookupMap IsNot Nothing Then
-                _lookupMap.Reset2()
+                _lookupMap.Reset()
                 _lookupMap = Nothing
             End If
             If _filterMap IsNot Nothing Then
-                _filterMap.Reset2()
+                _filterMap.Reset()
                 If full Then
                     _filterMap = Nothing
                 End If
             End If
             _hasFilter = False
             If _index1 IsNot Nothing Then
-                _index1.Reset2()
+                _index1.Reset()
                 If full Then
                     _index1 = Nothing
                 End If
             End If
             If _index2 IsNot Nothing Then
-                _index2.Reset2()
+                _index2.Reset()
                 If full Then
                     _index2 = Nothing
                 End If
             End If
             If _index3 IsNot Nothing Then
-                _index3.Reset2()
+                _index3.Reset()
                 If full Then
                     _index3 = Nothing
                 End If
@@ -406,10 +406,10 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             ' its own storage.
             If _ownsStorage Then
                 _rowCountMark = 0
-                _records.Reset2()
-                _recordIndexMap.Reset2()
+                _records.Reset()
+                _recordIndexMap.Reset()
                 If _changeLog IsNot Nothing Then
-                    _changeLog.Reset2()
+                    _changeLog.Reset()
                     _changeLog = Nothing
                 End If
             End If
@@ -499,7 +499,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
 
     Public Sub Close() Implements IBitVector.Close
         If _filterMap IsNot Nothing Then
-            _filterMap.Reset2()
+            _filterMap.Reset()
             _filterMap = Nothing
         End If
         _hasFilter = False
@@ -541,7 +541,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             _rows = Nothing
             _indexState = Nothing
             If _changeTracker IsNot Nothing Then
-                _changeTracker.Reset2()
+                _changeTracker.Reset()
                 _changeTracker = Nothing
             End If
         End If
@@ -588,7 +588,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             _lookupMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
         Dim changed As Boolean = False
-        If Not _lookupMap.Remove(key) Then
+        If Not _lookupMap.ContainsKey(key) Then
             _lookupMap.Add(key, values)
         Else
             Dim existing As Integer() = _lookupMap.GetValue(key)
@@ -626,7 +626,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         If _lookupMap Is Nothing Then
             _lookupMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
-        If Not _lookupMap.Remove(key) Then
+        If Not _lookupMap.ContainsKey(key) Then
             _lookupMap.Add(key, New Integer() {value})
         Else
             existing = _lookupMap.GetValue(key)
@@ -641,11 +641,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Public Sub Reverse() Implements IBitVector.Reverse
         ' This also discards the change-log entries written for key columns by Assign.
         If _lookupMap IsNot Nothing Then
-            _lookupMap.Reset2()
+            _lookupMap.Reset()
             _lookupMap = Nothing
         End If
         If _changeLog IsNot Nothing Then
-            _changeLog.Reset2()
+            _changeLog.Reset()
             _changeLog = Nothing
         End If
     End Sub

@@ -8,6 +8,10 @@ Friend Class ServiceHost
     ''' </summary>
     Private _failedInit As Boolean
 
+    Public Sub New()
+        Me.ServiceName = ServiceConstants.ServiceName
+    End Sub
+
     ''' <summary>
     ''' 処理 の開始
     ''' </summary>

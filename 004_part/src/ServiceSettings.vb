@@ -1,5 +1,4 @@
-Friend Class ServiceSettings
-    Inherits StateBase
+Partial Friend Class ServiceSettings
 
     Private _IsUpdated As Boolean
 

@@ -335,7 +335,7 @@ Friend Class SortedEntryList(Of TKey, TValue)
     ''' <summary>
     ''' リストからすべての要素を消去します。
     ''' </summary>
-    Public Sub Reset2() Implements IResettable.Reset2
+    Public Sub Reset() Implements IResettable.Reset
 
         ' 自動破棄する場合
         If _AutoDispose Then

@@ -1,0 +1,2 @@
+Friend Class DbHandlerBase
+End Class

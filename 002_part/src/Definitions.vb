@@ -1,0 +1,7 @@
+Friend Class Definitions
+
+    Public Enum DbMode
+        None = 0
+    End Enum
+
+End Class

@@ -1,0 +1,2 @@
+Friend Interface ISessionTable
+End Interface

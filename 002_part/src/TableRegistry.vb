@@ -1,0 +1,6 @@
+Friend Class TableRegistry
+
+    Public Class TableEntry
+    End Class
+
+End Class

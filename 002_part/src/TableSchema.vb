@@ -1,0 +1,2 @@
+Friend Class TableSchema
+End Class

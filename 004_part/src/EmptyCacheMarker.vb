@@ -1,0 +1,9 @@
+Friend Class EmptyCacheMarker
+
+    ''' <summary>
+    ''' 起動前の準備 (保持するものはない)
+    ''' </summary>
+    Friend Shared Sub ioz()
+    End Sub
+
+End Class

@@ -1,0 +1,78 @@
+Imports System.IO
+Imports Xunit
+
+''' <summary>App's service start and stop, through ServiceHost's own OnStart and OnStop.</summary>
+<Collection("Service")>
+Public Class ServiceHostTests
+
+    Private Class TestHost
+        Inherits ServiceHost
+
+        Public Sub StartWith(ByVal ParamArray args As String())
+            OnStart(args)
+        End Sub
+
+        Public Sub StopNow()
+            OnStop()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub StartThenStop()
+        Dim host As New TestHost()
+        host.StartWith(Path.GetTempPath())
+        Try
+            Assert.Equal(0, host.ExitCode)
+            Assert.True(GlobalState.IsStarted())
+            Assert.True(GameData.xk().IsEnabled)
+        Finally
+            host.StopNow()
+        End Try
+        Assert.False(GlobalState.IsStarted())
+        Assert.False(GameData.xk().IsEnabled)
+        ' A second stop does no harm.
+        host.StopNow()
+    End Sub
+
+    <Fact>
+    Public Sub StopWithoutStartDoesNoHarm()
+        Dim host As New TestHost()
+        host.StopNow()
+        Assert.False(GlobalState.IsStarted())
+        Assert.False(GameData.xk().IsEnabled)
+    End Sub
+
+    <Fact>
+    Public Sub SecondStartInProcessFailsTheCheck()
+        Dim first As New TestHost()
+        first.StartWith(Path.GetTempPath())
+        Try
+            Dim second As New TestHost()
+            second.StartWith(Path.GetTempPath())
+            Assert.Equal(GlobalState.itf(), second.ExitCode)
+            Assert.NotEqual(0, second.ExitCode)
+            ' The failed start stopped the session manager but left the running service alone.
+            Assert.False(GameData.xk().IsEnabled)
+            Assert.True(GlobalState.IsStarted())
+            second.StopNow()
+            Assert.True(GlobalState.IsStarted())
+        Finally
+            first.StopNow()
+        End Try
+        Assert.False(GlobalState.IsStarted())
+    End Sub
+
+    <Fact>
+    Public Sub MissingDataFolderFailsTheStart()
+        Dim host As New TestHost()
+        host.StartWith(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N")))
+        Assert.Equal(GlobalState.itf(), host.ExitCode)
+        Assert.NotEqual(0, host.ExitCode)
+        Assert.False(GlobalState.IsStarted())
+        Assert.False(GameData.xk().IsEnabled)
+        ' The stop that follows the failed start.
+        host.StopNow()
+        Assert.False(GlobalState.IsStarted())
+    End Sub
+
+End Class
