@@ -177,6 +177,7 @@ Public Class RENVEDORDefine
         CNAME010 = -61
         CSIZE002 = -62
         CNAME011 = -63
+        WorkerThread = -65
 
         ''' <summary>
         ''' Positive values run from 1 to 321 but have gaps: 58, 67, 79, 81, 139, 142–143, 166, 177,
@@ -1270,6 +1271,17 @@ Public Class RENVEDORDefine
         CheckDataBaseMove
         NotDataBaseMoving
         NotMove4
+        ConfirmCancelWizard = 482
+        ConfirmExitSetup
+        CREATE_DEFAULT_GROUP
+        D1_DbDisconnectConflict
+        D1_DbDisconnectConflictForClient
+        D2_RecoveryConflict
+        D2_RecoveryConflictForClient
+        D4_BeforeCrashConflict
+        D5_CorruptionConflictForClient
+        D5_CrashConflict
+        R1_WarnModifiedData
     End Enum
 
 #End Region
@@ -1885,6 +1897,71 @@ Public Class RENVEDORDefine
         DataBaseRestore
         NotPublishInternet
         PublishInternet
+        AddDirectoryToShare = 648
+        ADVANCE_MODE
+        AUTHCODE
+        BackupFiles
+        BackupTarget
+        Browse
+        cancel_insert
+        COMPRESSION_SCRAMBLE
+        ConfirmInstallOnImage
+        CONNECT_TYPE
+        current_encrypt_mode
+        delay_encrypt_mode
+        DEVICE_NAME
+        DialogTitleNotSetExportSetting
+        DNS_PASSWORD
+        DNS_USER
+        EncryptExclusionFile
+        ENCRYPTFILE_AND_KEY
+        ENCRYPTION_MODE
+        EncryptionSettings
+        EXCLUDE_ENCRYPTION
+        ExportNewDatabase
+        ExportSavedDatabase
+        FileDate
+        FilePath
+        FolderPath
+        HeaderFolder
+        Insert_DB
+        INSTALL_DIRECTORY
+        install_Immediately
+        MAKE_KEY
+        ManualButtonInNotice
+        next_encrypt_mode
+        NoEncryption
+        NormalEncryption
+        NormalExport
+        NotConfirmInstallOnImage
+        OneImageFileOnly
+        [OPTION]
+        Precautions
+        reinstall
+        RestoreSource
+        RestoreTarget
+        ScrambleFile
+        SELECT_FILE
+        SelectFile
+        SelectFileFromServer
+        SelectOneOfTheFiles
+        SelectSyncDownFolder
+        SelectSyncUpFolder
+        SetExportSetting
+        SetupOption1
+        SetupOption2
+        SetupOption3
+        SetupOption4
+        SetupOption5
+        SIMPLE_MODE1
+        SplitFiles
+        stop_db_disk
+        stop_insert
+        TransportImageFinish
+        UserName
+        WizardDescription
+        WizardTitle
+        YourProvisionFunction
     End Enum
 
 #End Region

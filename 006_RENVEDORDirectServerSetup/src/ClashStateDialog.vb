@@ -18,9 +18,9 @@ Friend Class ClashStateDialog
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
-        GroupBox1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.SYNC_PROBLEM)
-        GroupBox2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.SYNC_DETAIL)
-        btnClearClashState.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.CLEAR_CLASH)
+        GroupBox1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.ErrorContent)
+        GroupBox2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.AnswerMethod)
+        btnClearClashState.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.ClearClashState)
         ShowClashState()
     End Sub
 

@@ -49,7 +49,7 @@ Partial Class ConnectionInfoForm
         ElseIf (mWhatKindOfDialogNumber = ConnectionInfoMode.Quad) Then
             Me.Text = Localizer.GetResource(LangResourceIds.SelectSyncUpFolder)
         Else
-            Me.Text = Localizer.GetResource(LangResourceIds.ChangeDirectory)
+            Me.Text = Localizer.GetResource(LangResourceIds.DirectoryChange)
         End If
 
         Me.MinimizeBox = False

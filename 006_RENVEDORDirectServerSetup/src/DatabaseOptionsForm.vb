@@ -17,14 +17,14 @@ Friend Class DatabaseOptionsForm
         ' Only captions are set here. The folder boxes, the scramble and recovery checks, and the
         ' encryption choice keep their designer values. rdbNone, rdbTowDoing and rdbDoing carry
         ' the none, selective and full encryption labels.
-        Label1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.INSTALL_DIRECTORY)
-        Label2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.TEMP_FILE_DIRECTORY)
-        Label3.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.ENCRYPTION_MODE)
-        chkScrambleFile.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.COMPRESSION_SCRAMBLE)
-        chkAutoRecovery.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.AUTO_RECOVER_TABLE)
-        rdbNone.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.NONE_ENCRYPTION)
-        rdbTowDoing.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.SELECTIVE_ENCRYPTION)
-        rdbDoing.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.FULL_ENCRYPTION)
+        Label1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.INSTALL_DIRECTORY)
+        Label2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.TempFolder)
+        Label3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.ENCRYPTION_MODE)
+        chkScrambleFile.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.COMPRESSION_SCRAMBLE)
+        chkAutoRecovery.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.AutoRecovery)
+        rdbNone.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.None2)
+        rdbTowDoing.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.TwoDoing)
+        rdbDoing.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Doing)
     End Sub
 
 End Class

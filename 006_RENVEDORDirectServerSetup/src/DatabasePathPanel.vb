@@ -14,7 +14,7 @@ Partial Class DatabasePathPanel
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
 
-        Me.Label1.Text = Localizer.GetResource(LangResourceIds.DatabaseFolderSync)
+        Me.Label1.Text = Localizer.GetResource(LangResourceIds.DataBaseDirectory)
 
         ' Shows the folder saved under AppConfig.DatabaseFolderKey in the setup settings.
         Me.txtDataBaseDirectory.Text = Me.GetSetupSettings().Values()(AppConfig.DatabaseFolderKey)

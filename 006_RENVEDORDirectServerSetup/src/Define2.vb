@@ -38,6 +38,9 @@ Friend Class Define2
         'その他のWin32アイコン
         NoneFile32 = 15001
         Setup32 = 15002
+        WizardTitle = 15003
+        ListIcon = 15004
+        EXEIcon = 15005
 
     End Enum
 

@@ -25,9 +25,9 @@ Partial Class FileListForm
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
         ColumnHeader1.Text = Localizer.GetResource(LangResourceIds.Name)
-        ColumnHeader2.Text = Localizer.GetResource(LangResourceIds.Type)
+        ColumnHeader2.Text = Localizer.GetResource(LangResourceIds.FileType)
         ColumnHeader3.Text = Localizer.GetResource(LangResourceIds.Size)
-        ColumnHeader4.Text = Localizer.GetResource(LangResourceIds.Modified)
+        ColumnHeader4.Text = Localizer.GetResource(LangResourceIds.UpdateDateTime)
 
         Me.Text = Localizer.GetResource(LangResourceIds.SelectFileFromServer)
         Me.Icon = SetupPlaceholder.ToIcon(DirectCast(Localizer.GetResource(ImageIds.EXEIcon, ArrayHelpers.DataKind.Normal, 0), Bitmap))

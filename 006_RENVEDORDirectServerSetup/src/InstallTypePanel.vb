@@ -54,4 +54,8 @@ Partial Class InstallTypePanel
         Me.RadioButton1.Text = Localizer.GetResource(LangResourceIds.NormalExport)
 
     End Sub
+
+    Private Sub InstallTypePanel_Enter(ByVal sender As Object, ByVal e As EventArgs)
+        FocusChoice()
+    End Sub
 End Class

@@ -28,9 +28,9 @@ Partial Class ItemListForm
         MyBase.OnLoad(e)
 
         Me.ColumnHeader1.Text = Localizer.GetResource(LangResourceIds.HeaderFolder)
-        Me.ColumnHeader2.Text = Localizer.GetResource(LangResourceIds.TypeOfFile)
-        Me.ColumnHeader3.Text = Localizer.GetResource(LangResourceIds.FileSize)
-        Me.ColumnHeader4.Text = Localizer.GetResource(LangResourceIds.ModifiedDate)
+        Me.ColumnHeader2.Text = Localizer.GetResource(LangResourceIds.FileType)
+        Me.ColumnHeader3.Text = Localizer.GetResource(LangResourceIds.Size)
+        Me.ColumnHeader4.Text = Localizer.GetResource(LangResourceIds.UpdateDateTime)
         Me.Text = Localizer.GetResource(LangResourceIds.SelectOneOfTheFiles)
         Me.Icon = SetupPlaceholder.ToIcon(DirectCast(Localizer.GetResource(ImageIds.ListIcon, ArrayHelpers.DataKind.Normal, 0), Bitmap))
         Me.btnOK.Text = String.Concat(Localizer.GetResource(LangResourceIds.OK), BlobStrings.BlobText018())

@@ -19,112 +19,112 @@ Friend Class ModeSelectForm
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim resId As RENVEDORDefine.LangMessageIds
         Dim msgInfo As ArrayHelpers.RequestInfo
-        ' Severity stays 1 when msgInfo.arz is 1 or less, or matches none of the cases below.
+        ' Severity stays 1 when msgInfo.ResultType is 1 or less, or matches none of the cases below.
         Dim severity As ApplicationInfo.MessageSeverity = CType(1, ApplicationInfo.MessageSeverity)
         MyBase.OnLoad(e)
 
-        Me.Icon = ApplicationInfo.lrs()
+        Me.Icon = ApplicationInfo.GetAppIcon()
 
-        Me.Text = Localizer.pz(CType(1, ArrayHelpers.ResourceKey), 619S)
+        Me.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 619S)
 
         ' When AppConfig.lbg() is true, rdbMode1 always offers Insert_DB and the conflict choices
         ' go on rdbMode2 and rdbMode3. Otherwise the choices start at rdbMode1.
         If AppConfig.lbg() Then
-            rdbMode1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.Insert_DB)
+            rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Insert_DB)
 
             ' rdbMode3 is only ever made visible here, never hidden. States that do not set it
             ' keep its designer visibility.
             If conflictState = ArrayHelpers.gb.DB_RECOVERY OrElse conflictState = ArrayHelpers.gb.DB_RECOVERY_FULL Then
                 resId = RENVEDORDefine.LangMessageIds.D2_RecoveryConflict
                 rdbMode3.Visible = True
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_insert)
-                rdbMode3.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
+                rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             ElseIf conflictState = ArrayHelpers.gb.DB_NOT_STARTED Then
                 resId = RENVEDORDefine.LangMessageIds.D4_BeforeCrashConflict
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             ElseIf conflictState = ArrayHelpers.gb.DB_CRASH Then
                 resId = RENVEDORDefine.LangMessageIds.D5_CrashConflict
                 rdbMode3.Visible = True
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.reinstall)
-                rdbMode3.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
+                rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             ElseIf conflictState = ArrayHelpers.gb.DB_DISCONNECT Then
                 resId = RENVEDORDefine.LangMessageIds.D1_DbDisconnectConflict
                 rdbMode3.Visible = True
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_insert)
-                rdbMode3.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
+                rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             ElseIf conflictState = ArrayHelpers.gb.RECEIVE_NORMAL Then
                 resId = RENVEDORDefine.LangMessageIds.R1_WarnModifiedData
                 rdbMode3.Visible = True
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
-                rdbMode3.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.reinstall)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
             ElseIf conflictState = ArrayHelpers.gb.CREATE_DEFAULT_GROUP Then
                 resId = RENVEDORDefine.LangMessageIds.CREATE_DEFAULT_GROUP
                 rdbMode3.Visible = True
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.cancel_insert)
-                rdbMode3.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.cancel_insert)
+                rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             End If
         Else
             ' This branch has no case for DB_NOT_STARTED. For that state, or any state not listed,
             ' resId keeps its default of zero and the radio captions keep their designer text.
             If conflictState = ArrayHelpers.gb.DB_RECOVERY OrElse conflictState = ArrayHelpers.gb.DB_RECOVERY_FULL Then
                 resId = RENVEDORDefine.LangMessageIds.D2_RecoveryConflictForClient
-                rdbMode1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_insert)
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             ElseIf conflictState = ArrayHelpers.gb.DB_CRASH Then
                 resId = RENVEDORDefine.LangMessageIds.D5_CorruptionConflictForClient
-                rdbMode1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.reinstall)
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             ElseIf conflictState = ArrayHelpers.gb.DB_DISCONNECT Then
                 resId = RENVEDORDefine.LangMessageIds.D1_DbDisconnectConflictForClient
                 rdbMode3.Visible = True
-                rdbMode1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_insert)
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
-                rdbMode3.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.reinstall)
+                rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
             ElseIf conflictState = ArrayHelpers.gb.RECEIVE_NORMAL Then
                 resId = RENVEDORDefine.LangMessageIds.R1_WarnModifiedData
-                rdbMode1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.reinstall)
+                rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
             ElseIf conflictState = ArrayHelpers.gb.CREATE_DEFAULT_GROUP Then
                 resId = RENVEDORDefine.LangMessageIds.CREATE_DEFAULT_GROUP
-                rdbMode1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.cancel_insert)
-                rdbMode2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.stop_db_disk)
+                rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.cancel_insert)
+                rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             End If
         End If
 
         ' CShort throws OverflowException if resId lies outside the Short range.
-        msgInfo = CType(Localizer.pz(CType(5, ArrayHelpers.ResourceKey), CShort(resId), CType(0, ArrayHelpers.DataKind), -1, 0S), ArrayHelpers.RequestInfo)
+        msgInfo = CType(Localizer.GetResource(CType(5, ArrayHelpers.ResourceKey), CShort(resId), CType(0, ArrayHelpers.DataKind), -1, 0S), ArrayHelpers.RequestInfo)
 
-        txtMessage.Text = Localizer.pz(resId)
+        txtMessage.Text = Localizer.GetResource(resId)
         ' A vertical scroll bar lets long localized messages be read in full.
         txtMessage.ScrollBars = ScrollBars.Vertical
 
-        ' arz picks both the severity and the icon on rdbMode1. For example, 2 gives severity 4
+        ' ResultType picks both the severity and the icon on rdbMode1. For example, 2 gives severity 4
         ' and image 2, and 5 gives severity 3 and image 4. Both 3 and 4 give severity 2, but they
         ' use images 3 and 6. Values above 5 set no image.
-        If msgInfo.arz <= 1 Then
-            rdbMode1.Image = CType(Localizer.pz(CType(101, ArrayHelpers.ResourceKey), 1S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.arz = CType(2, ArrayHelpers.ResultCode) Then
+        If msgInfo.ResultType <= 1 Then
+            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 1S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
+        ElseIf msgInfo.ResultType = CType(2, ArrayHelpers.ResultCode) Then
             severity = CType(4, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.pz(CType(101, ArrayHelpers.ResourceKey), 2S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.arz = CType(3, ArrayHelpers.ResultCode) Then
+            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 2S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
+        ElseIf msgInfo.ResultType = CType(3, ArrayHelpers.ResultCode) Then
             severity = CType(2, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.pz(CType(101, ArrayHelpers.ResourceKey), 3S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.arz = CType(4, ArrayHelpers.ResultCode) Then
+            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 3S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
+        ElseIf msgInfo.ResultType = CType(4, ArrayHelpers.ResultCode) Then
             severity = CType(2, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.pz(CType(101, ArrayHelpers.ResourceKey), 6S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.arz = CType(5, ArrayHelpers.ResultCode) Then
+            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 6S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
+        ElseIf msgInfo.ResultType = CType(5, ArrayHelpers.ResultCode) Then
             severity = CType(3, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.pz(CType(101, ArrayHelpers.ResourceKey), 4S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
+            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 4S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
         End If
         ' Checking rdbMode1 means one option is always selected when the form opens.
         rdbMode1.Checked = True
 
-        btnSelect2.Text = Localizer.pz(CType(1, ArrayHelpers.ResourceKey), 16S) & BlobStrings.BlobText002()
-        btnSelect1.Text = Localizer.pz(CType(1, ArrayHelpers.ResourceKey), 47S)
-        GroupBox1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.install_Immediately)
+        btnSelect2.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 16S) & BlobStrings.BlobText002()
+        btnSelect1.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 47S)
+        GroupBox1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.install_Immediately)
 
-        ' This runs last, so the severity reflects the arz result above.
-        UiHelper.lrj(severity)
+        ' This runs last, so the severity reflects the ResultType result above.
+        UiHelper.PlaySound(severity)
     End Sub
 
 

@@ -24,4 +24,8 @@ Partial Class OptionPanel
         RadioButton3.Enabled = SetupReserve.FileExists(SetupReserve.GetBaseFolder(True) + ConfigReader.ExportSettingFileName)
     End Sub
     
+
+    Private Sub OptionPanel_Enter(ByVal sender As Object, ByVal e As EventArgs)
+        FocusChoice()
+    End Sub
 End Class

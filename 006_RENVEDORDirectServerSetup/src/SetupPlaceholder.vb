@@ -7,4 +7,8 @@ Friend Class SetupPlaceholder
 
     End Sub
 
+    Public Shared Function ToIcon(ByVal image As Bitmap) As Icon
+        Return Icon.FromHandle(image.GetHicon())
+    End Function
+
 End Class
