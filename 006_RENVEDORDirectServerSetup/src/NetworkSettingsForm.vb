@@ -54,7 +54,7 @@ Friend Class NetworkSettingsForm
         portNames = New ManagedArrayList(Of String)(DirectCast(portList, jt).Count, False, False)
 
         For i = 0 To DirectCast(portList, jt).Count - 1
-            portNames.SetItemAt(i, portList.GetItem(i).rl(1))
+            portNames.SetItemAtIndex(portList.GetItem(i).rl(1), i)
         Next
 
         ' The sort must come before AddRange, because the combo shows items in the order it
