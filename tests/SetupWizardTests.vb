@@ -63,6 +63,7 @@ Public Class SetupWizardTests
             Assert.Equal(1, wizard.Panel2.Controls.Count)
             Assert.IsType(Of InstallTypePanel)(Page(wizard))
             Assert.False(wizard.btnBack.Enabled)
+            Assert.True(DirectCast(Page(wizard), InstallTypePanel).RadioButton2.Focused)
         End Using
     End Sub
 
