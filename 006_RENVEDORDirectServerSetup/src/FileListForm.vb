@@ -25,9 +25,9 @@ Partial Class FileListForm
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
         ColumnHeader1.Text = Localizer.GetResource(LangResourceIds.Name)
-        ColumnHeader2.Text = Localizer.GetResource(LangResourceIds.Type)
+        ColumnHeader2.Text = Localizer.GetResource(LangResourceIds.FileType)
         ColumnHeader3.Text = Localizer.GetResource(LangResourceIds.Size)
-        ColumnHeader4.Text = Localizer.GetResource(LangResourceIds.Modified)
+        ColumnHeader4.Text = Localizer.GetResource(LangResourceIds.UpdateDateTime)
 
         Me.Text = Localizer.GetResource(LangResourceIds.SelectFileFromServer)
         Me.Icon = SetupPlaceholder.ToIcon(DirectCast(Localizer.GetResource(ImageIds.EXEIcon, ArrayHelpers.DataKind.Normal, 0), Bitmap))
@@ -37,8 +37,8 @@ Partial Class FileListForm
         Dim oFileSharingExportConfig As ManagedArrayList(Of ArrayHelpers.ShareEntry)
         Dim oIoFindFileSize As ArrayHelpers.TextIndex
         oFileSharingExportConfig = SetupReserve.GetShareEntries()
-        For iCounter As Integer = 0 To oFileSharingExportConfig.GetCount() - 1
-            Dim eachConfig As ArrayHelpers.ShareEntry = oFileSharingExportConfig.ItemAt(iCounter)
+        For iCounter As Integer = 0 To oFileSharingExportConfig.Count - 1
+            Dim eachConfig As ArrayHelpers.ShareEntry = oFileSharingExportConfig.Item(iCounter)
             If (eachConfig.Kind = ArrayHelpers.EntryKind.File) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
                 If (ObjectHelper.IsMatch(eachConfig.Info, ArrayHelpers.FilePattern1)) OrElse (ObjectHelper.IsMatch(eachConfig.Info, ArrayHelpers.FilePattern2)) Then
                     Dim oListitem As New ListViewItem

@@ -25,20 +25,20 @@ Friend Class NetworkSettingsForm
     End Sub
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
-        rdbPublish.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.ADVANCE_MODE)
-        rdbNotPublish.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.SIMPLE_MODE1)
-        Label1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.AUTHCODE)
-        Label3.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.NETWORK_DEVICE)
-        Label4.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.CONNECT_TYPE)
-        Label5.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.DNS_USER)
-        Label6.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.DNS_PASSWORD)
-        Label7.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.PORT)
-        Label2.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.DEVICE_NAME)
-        chkLocalNetwork.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.LOCAL_NETWORK)
-        chkInternet.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.INTERNET)
-        Button1.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.OPTION)
-        chkDnsAdd.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.ADD_DNS)
-        chkPublicUPnPPort.Text = Localizer.pz(RENVEDORDefine.LangResourceIds.PUBLIC_UPNP_PORT)
+        rdbPublish.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.ADVANCE_MODE)
+        rdbNotPublish.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.SIMPLE_MODE1)
+        Label1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.AUTHCODE)
+        Label3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.NetworkDevice)
+        Label4.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.CONNECT_TYPE)
+        Label5.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.DNS_USER)
+        Label6.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.DNS_PASSWORD)
+        Label7.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.PORT)
+        Label2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.DEVICE_NAME)
+        chkLocalNetwork.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.LocalNetwork)
+        chkInternet.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.INTERNET)
+        Button1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.OPTION)
+        chkDnsAdd.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.DnsAdd)
+        chkPublicUPnPPort.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.PublicUPnPPort)
 
         ' The input filters are attached before the user can type into either box.
         txtDomain.lqc(CType(3, ArrayHelpers.InputValidator))
@@ -54,7 +54,7 @@ Friend Class NetworkSettingsForm
         portNames = New ManagedArrayList(Of String)(DirectCast(portList, jt).Count, False, False)
 
         For i = 0 To DirectCast(portList, jt).Count - 1
-            portNames.SetItemAt(i, portList.GetItem(i).rl(1))
+            portNames.SetItemAtIndex(portList.GetItem(i).rl(1), i)
         Next
 
         ' The sort must come before AddRange, because the combo shows items in the order it
