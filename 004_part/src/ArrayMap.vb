@@ -1,5 +1,5 @@
 Partial Friend Class ArrayMap(Of TKey, TValue)
-    Implements IKeyValueCollection(Of TKey, TValue)
+    Implements IKeyedCollection(Of TKey, TValue)
 
 
 #Region " Keyed element collection "
@@ -24,7 +24,7 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     Private _count As Integer
 
 
-    Public Function Size() As Integer Implements IKeyValueCollection(Of TKey, TValue).Size
+    Public Function Size() As Integer
         Return _count
     End Function
 
@@ -32,18 +32,64 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     ''' Linear search in insertion order; the first match wins if a key was added twice. A missing
     ''' key throws ArgumentException.
     ''' </summary>
-    Public Function GetValue(ByVal key As TKey) As TValue Implements IKeyValueCollection(Of TKey, TValue).GetValue
+    Public Function GetValue(ByVal key As TKey) As TValue
+        Dim i As Integer = IndexOfKey(key)
+        If i < 0 Then
+            Throw New ArgumentException()
+        End If
+        Return _keyArray(i).value
+    End Function
+
+    ''' <summary>
+    ''' Position of the first entry with this key, or -1.
+    ''' </summary>
+    Private Function IndexOfKey(ByVal key As TKey) As Integer
         Dim i As Integer
-        Dim keyValue As GameData.KeyValueEntry(Of TKey, TValue)
         i = 0
         Do While i <= _count - 1
-            keyValue = _keyArray(i)
-            If key.Equals(keyValue.key) Then
-                Return keyValue.value
+            If key.Equals(_keyArray(i).key) Then
+                Return i
             End If
             i += 1
         Loop
-        Throw New ArgumentException()
+        Return -1
+    End Function
+
+    Public Function TryGetValue(ByVal key As TKey, ByRef value As TValue) As Boolean
+        Dim i As Integer = IndexOfKey(key)
+        If i < 0 Then
+            Return False
+        End If
+        value = _keyArray(i).value
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Replaces the value of the first entry with this key, or adds the key.
+    ''' </summary>
+    Public Sub SetValue(ByVal key As TKey, ByVal value As TValue)
+        Dim i As Integer = IndexOfKey(key)
+        If i < 0 Then
+            Add(key, value)
+        Else
+            _keyArray(i).value = value
+        End If
+    End Sub
+
+    Public Function ContainsKey(ByVal key As TKey) As Boolean Implements IKeyedCollection(Of TKey, TValue).ContainsKey
+        Return IndexOfKey(key) >= 0
+    End Function
+
+    ''' <summary>
+    ''' Removes the first entry with this key through RemoveAtIndex, which disposes an owned value.
+    ''' </summary>
+    Public Function Remove(ByVal key As TKey) As Boolean Implements IKeyedCollection(Of TKey, TValue).Remove
+        Dim i As Integer = IndexOfKey(key)
+        If i < 0 Then
+            Return False
+        End If
+        RemoveAtIndex(i)
+        Return True
     End Function
 
     ''' <summary>
@@ -62,7 +108,7 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     ''' <summary>
     ''' Existing keys are not checked, so a repeated key is stored as a second entry.
     ''' </summary>
-    Public Sub Add(ByVal key As TKey, ByVal value As TValue) Implements IKeyValueCollection(Of TKey, TValue).Add
+    Public Sub Add(ByVal key As TKey, ByVal value As TValue) Implements IKeyedCollection(Of TKey, TValue).Add
         Dim keyCount As Integer
         If (Not _keyArray Is Nothing) Then
             keyCount = _keyArray.Length
@@ -228,11 +274,11 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
         End Get
     End Property
 
-    Public Function GetKeys() As IEnumerable(Of TKey) Implements IKeyValueCollection(Of TKey, TValue).GetKeys
+    Public Function GetKeys() As IEnumerable(Of TKey)
         Return New KeyEnumerable(_keyArray, _count)
     End Function
 
-    Public Function GetValues() As IEnumerable(Of TValue) Implements IKeyValueCollection(Of TKey, TValue).GetValues
+    Public Function GetValues() As IEnumerable(Of TValue)
         Return New ValueEnumerable(_keyArray, _count)
     End Function
 
@@ -250,7 +296,7 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     ''' of range.
     ''' </summary>
     Public Sub CopyKeysTo(ByVal array() As TKey, ByVal arrayIndex As Integer) _
-           Implements IKeyValueCollection(Of TKey, TValue).CopyKeysTo
+           Implements IKeyedCollection(Of TKey, TValue).CopyTo
         Dim j As Integer = arrayIndex
         Dim i As Integer
         i = 0
@@ -260,6 +306,33 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
             i += 1
         Loop
     End Sub
+
+    Private ReadOnly Property KeyedCount() As Integer Implements IKeyedCollection(Of TKey, TValue).Count
+        Get
+            Return Size()
+        End Get
+    End Property
+
+    Private Property KeyedItem(ByVal key As TKey) As TValue Implements IKeyedCollection(Of TKey, TValue).Item
+        Get
+            Return GetValue(key)
+        End Get
+        Set(ByVal value As TValue)
+            SetValue(key, value)
+        End Set
+    End Property
+
+    Private ReadOnly Property KeyedKeys() As IEnumerable(Of TKey) Implements IKeyedCollection(Of TKey, TValue).Keys
+        Get
+            Return GetKeys()
+        End Get
+    End Property
+
+    Private ReadOnly Property KeyedValues() As IEnumerable(Of TValue) Implements IKeyedCollection(Of TKey, TValue).Values
+        Get
+            Return GetValues()
+        End Get
+    End Property
 
 #End Region
 

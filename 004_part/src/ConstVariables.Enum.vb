@@ -9,10 +9,10 @@ Partial Friend Class GameData
     ''' check [Enum].IsDefined before trusting a value read from outside.
     ''' </summary>
     Public Enum AccountStatus As Short
-        Value0
-        Value1
-        Value2
-        Value3
+        None
+        [Shared]
+        Update
+        Exclusive
         Value4
     End Enum
 
