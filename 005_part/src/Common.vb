@@ -1,24 +1,238 @@
 Imports RENVEDOR.Common.RENVEDORDefine
 Imports System.IO
-Imports RENVEDOR.Common.Diagnostics.ErrorHandling
 
 #Region "구조체"
+
+''' <summary>
+''' Message definition: the icon and the default button (0 = the first button) of one message.
+''' </summary>
+Friend Structure MessageInfo
+  Public Icon As MessageIconKind
+  Public DefaultButton As Short
+End Structure
+
+''' <summary>
+''' One file or folder entry: its name, its state and its last write time (local).
+''' </summary>
+Friend Structure ItemEntry
+  Public Name As String
+  Public Status As FlagBits
+  Public LastWriteTime As DateTime
+End Structure
+
+Friend Structure SortEntry
+  Public Order As Short
+  Public Name As String
+End Structure
+
+Friend Structure RowIndex
+  Public Index As Integer
+End Structure
+
+Friend Structure ColumnKey
+  Public Table As TableKey
+  Public Id As Short
+End Structure
+
+Friend Structure ColumnValue
+  Public Value As Object
+End Structure
 
 #End Region
 
 #Region "클래스"
 
+''' <summary>
+''' The values of one row kind, by id (see SessionCacheRegistry.GetItem).
+''' </summary>
+Friend Class RowValue
+  Inherits DisposableDictionary(Of Short, Object)
+
+  Public Sub New()
+    MyBase.New(False)
+  End Sub
+
+End Class
+
+Friend Class FlagHelpers
+
+  Public Shared Function HasFlag(ByVal value As FlagBits, ByVal flag As FlagBits) As Boolean
+    Return flag <> 0 AndAlso (value And flag) = flag
+  End Function
+
+  ''' <summary>
+  ''' The part of path before (Folder) or after (FileName) its last separator; a path without the
+  ''' separator is all file name. flag keeps the separator on a Folder and the extension on a
+  ''' FileName.
+  ''' </summary>
+  Public Shared Function GetPathPart(ByVal path As String, ByVal part As PathPart, ByVal flag As Boolean, ByVal separator As Char) As String
+    If path Is Nothing Then Return String.Empty
+    Dim pos As Integer = path.LastIndexOf(separator)
+    If part = PathPart.Folder Then
+      If pos < 0 Then Return String.Empty
+      Return path.Substring(0, If(flag, pos + 1, pos))
+    End If
+    Dim name As String = path.Substring(pos + 1)
+    If Not flag AndAlso name.LastIndexOf("."c) > 0 Then name = name.Substring(0, name.LastIndexOf("."c))
+    Return name
+  End Function
+
+  Public Shared Function ToFullPath(ByVal path As String) As String
+    Try
+      Return System.IO.Path.GetFullPath(path)
+    Catch ex As Exception
+      Return path
+    End Try
+  End Function
+
+  ''' <summary>
+  ''' Fills entry from the file or folder at path. A missing entry returns False and leaves entry
+  ''' as it is; throwOnError lets an I/O error through instead.
+  ''' </summary>
+  Public Shared Function GetEntryInfo(ByVal path As String, ByRef entry As ItemEntry, ByVal kind As EntryInfoKind, ByVal throwOnError As Boolean) As Boolean
+    Try
+      Dim info As FileSystemInfo = New FileInfo(path)
+      If Not info.Exists Then info = New DirectoryInfo(path)
+      If Not info.Exists Then Return False
+      entry.Name = info.Name
+      entry.LastWriteTime = info.LastWriteTime
+      entry.Status = 0
+      Return True
+    Catch ex As Exception
+      If throwOnError Then Throw
+      Return False
+    End Try
+  End Function
+
+End Class
+
+Friend Class FileIconHelper
+
+  ''' <summary>
+  ''' The icon of an existing file; a new file, or one whose icon cannot be read, gets a blank
+  ''' placeholder.
+  ''' </summary>
+  Public Shared Function GetFileIcon(ByVal path As String, ByVal isNewFile As Boolean) As System.Drawing.Image
+    If Not isNewFile AndAlso File.Exists(path) Then
+      Try
+        Return System.Drawing.Icon.ExtractAssociatedIcon(path).ToBitmap()
+      Catch ex As Exception
+      End Try
+    End If
+    Return New System.Drawing.Bitmap(32, 32)
+  End Function
+
+End Class
+
+''' <summary>
+''' The dialogs' form icon: a blank placeholder made in code.
+''' </summary>
+Friend Class WindowResource
+
+  Private Shared s_formIcon As System.Drawing.Icon
+
+  Public Shared Function GetFormIcon() As System.Drawing.Icon
+    If s_formIcon Is Nothing Then
+      s_formIcon = System.Drawing.Icon.FromHandle(New System.Drawing.Bitmap(16, 16).GetHicon())
+    End If
+    Return s_formIcon
+  End Function
+
+End Class
+
+Friend Module LabelChars
+  Public Const LabelSeparator As Char = ":"c
+  Public Const LabelSpacer As Char = " "c
+End Module
+
 #End Region
 
 #Region "인터페이스"
+
+''' <summary>
+''' A keyed table whose callers take the lock helper's holds through it once tracking is on.
+''' </summary>
+Friend Interface ITrackedDictionary(Of TKey, TValue)
+  Inherits IKeyedCollection(Of TKey, TValue)
+
+  Property IsTracking As Boolean
+  Sub SuspendLevelTwo()
+  Sub ResumeLevelTwo()
+  Sub SuspendLevelOne()
+  Sub ResumeLevelOne()
+  Property TrackingVersion As Integer
+End Interface
 
 #End Region
 
 #Region "비지니스용 열거형"
 
+Friend Enum MessageIconKind
+  None
+  Information
+  Question
+  Exclamation
+  Caution
+  Critical
+End Enum
+
+Friend Enum MessageKind
+  Information
+  Question
+  Warning
+  Critical
+End Enum
+
+Friend Enum ComparingUserSelect
+  NO_SELECT
+  YES
+  ALL_OVERWRITE
+  NO
+  ALL_NO
+  CANCEL
+End Enum
+
+<Flags()> _
+Friend Enum FlagBits
+  COMMUNICATION_CLOSED = 1
+End Enum
+
+Friend Enum PathPart
+  Folder
+  FileName
+End Enum
+
+Friend Enum EntryInfoKind
+  Full
+End Enum
+
+Friend Enum ProcessKind
+  None
+End Enum
+
 #End Region
 
 #Region "시스템용 열거형"
+
+Friend Enum RowKey As Short
+  Text = 1
+  Message = 2
+  Format = 3
+  MessageDefinition = 5
+  Image = 101
+End Enum
+
+Friend Enum TableKey
+  [Default]
+  Compare
+End Enum
+
+Friend Enum CacheState
+  NotLoaded
+  Loading
+  Loaded
+  Failed
+End Enum
 
 #End Region
 
@@ -67,9 +281,8 @@ Friend Class NameComparer
   End Function
 
   Public Function Compare(ByVal io1 As SortEntry, ByVal io2 As SortEntry) As Integer Implements IComparer(Of SortEntry).Compare
-    ' A lower Order comes first. For example, Order 2 against Order 5 gives -3, so the first entry
-    ' sorts ahead.
-    Dim order As Integer = CShort(io1.Order) - CShort(io2.Order)
+    ' A lower Order comes first.
+    Dim order As Integer = io1.Order.CompareTo(io2.Order)
     If order <> 0 Then Return order
 
     Return String.Compare(io1.Name, io2.Name, StringComparison.OrdinalIgnoreCase)
@@ -82,8 +295,8 @@ Friend Class IntOrStringComparer
   Implements IComparer(Of String)
 
   Public Function Compare(ByVal x As Integer, ByVal y As Integer) As Integer Implements System.Collections.Generic.IComparer(Of Integer).Compare
-    ' The result is negative when x is smaller. For example, 3 - 7 gives -4.
-    Return x - y
+    ' The result is negative when x is smaller.
+    Return x.CompareTo(y)
   End Function
 
   Public Function Compare(ByVal x As String, ByVal y As String) As Integer Implements System.Collections.Generic.IComparer(Of String).Compare
@@ -93,12 +306,42 @@ Friend Class IntOrStringComparer
 End Class
 
 Partial Friend Class SortKeyComparer(Of TValue)
-  Implements IComparer(Of KeyedEntry(Of Short, TValue))
-  Implements IComparer(Of KeyedEntry(Of Integer, TValue))
-  Implements IComparer(Of KeyedEntry(Of Long, TValue))
-  Implements IComparer(Of KeyedEntry(Of String, TValue))
-  Implements IComparer(Of KeyedEntry(Of Integer(), TValue))
-  Implements IComparer(Of KeyedEntry(Of DateTime, TValue))
+  Implements IComparer(Of GameData.KeyValueEntry(Of Short, TValue))
+  Implements IComparer(Of GameData.KeyValueEntry(Of Integer, TValue))
+  Implements IComparer(Of GameData.KeyValueEntry(Of Long, TValue))
+  Implements IComparer(Of GameData.KeyValueEntry(Of String, TValue))
+  Implements IComparer(Of GameData.KeyValueEntry(Of Integer(), TValue))
+  Implements IComparer(Of GameData.KeyValueEntry(Of DateTime, TValue))
+
+  ' Entries are ordered by Key alone; a Nothing key sorts first.
+  Public Function Compare(ByVal x As GameData.KeyValueEntry(Of Short, TValue), ByVal y As GameData.KeyValueEntry(Of Short, TValue)) As Integer Implements IComparer(Of GameData.KeyValueEntry(Of Short, TValue)).Compare
+    Return x.Key.CompareTo(y.Key)
+  End Function
+
+  Public Function Compare(ByVal x As GameData.KeyValueEntry(Of Integer, TValue), ByVal y As GameData.KeyValueEntry(Of Integer, TValue)) As Integer Implements IComparer(Of GameData.KeyValueEntry(Of Integer, TValue)).Compare
+    Return x.Key.CompareTo(y.Key)
+  End Function
+
+  Public Function Compare(ByVal x As GameData.KeyValueEntry(Of Long, TValue), ByVal y As GameData.KeyValueEntry(Of Long, TValue)) As Integer Implements IComparer(Of GameData.KeyValueEntry(Of Long, TValue)).Compare
+    Return x.Key.CompareTo(y.Key)
+  End Function
+
+  Public Function Compare(ByVal x As GameData.KeyValueEntry(Of String, TValue), ByVal y As GameData.KeyValueEntry(Of String, TValue)) As Integer Implements IComparer(Of GameData.KeyValueEntry(Of String, TValue)).Compare
+    Return String.Compare(x.Key, y.Key, StringComparison.OrdinalIgnoreCase)
+  End Function
+
+  Public Function Compare(ByVal x As GameData.KeyValueEntry(Of Integer(), TValue), ByVal y As GameData.KeyValueEntry(Of Integer(), TValue)) As Integer Implements IComparer(Of GameData.KeyValueEntry(Of Integer(), TValue)).Compare
+    If x.Key Is Nothing Then Return If(y.Key Is Nothing, 0, -1)
+    If y.Key Is Nothing Then Return 1
+    For i As Integer = 0 To Math.Min(x.Key.Length, y.Key.Length) - 1
+      If x.Key(i) <> y.Key(i) Then Return x.Key(i).CompareTo(y.Key(i))
+    Next
+    Return x.Key.Length.CompareTo(y.Key.Length)
+  End Function
+
+  Public Function Compare(ByVal x As GameData.KeyValueEntry(Of DateTime, TValue), ByVal y As GameData.KeyValueEntry(Of DateTime, TValue)) As Integer Implements IComparer(Of GameData.KeyValueEntry(Of DateTime, TValue)).Compare
+    Return x.Key.CompareTo(y.Key)
+  End Function
 
 End Class
 

@@ -21,6 +21,36 @@ Partial Class FormSlotThree
 
     End Sub
 
+    ''' <summary>
+    ''' 既存ファイルと新しいファイルの日時を指定するコンストラクタ
+    ''' </summary>
+    ''' <param name="filePath">既存ファイルのパス</param>
+    ''' <param name="newFileDate">新しいファイルの日時</param>
+    Friend Sub New(ByVal filePath As String, ByVal newFileDate As DateTime)
+        Me.New()
+        Me.filePath = filePath
+        Me.newFileDate = newFileDate
+    End Sub
+
+    ''' <summary>
+    ''' ユーザーの選択区分 (ボタンで閉じるまでは NO_SELECT)
+    ''' </summary>
+    Friend ReadOnly Property UserSelect() As ComparingUserSelect
+        Get
+            Return uiSelect
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' 上書き確認ダイアログを表示し、ユーザーの選択区分を返す
+    ''' </summary>
+    Friend Shared Function ShowCompare(ByVal filePath As String, ByVal newFileDate As DateTime) As ComparingUserSelect
+        Using dialog As New FormSlotThree(filePath, newFileDate)
+            dialog.ShowDialog()
+            Return dialog.UserSelect
+        End Using
+    End Function
+
 #End Region
 
 #Region "フォームのOnLoadイベントをオーバーライド"
@@ -97,6 +127,27 @@ Partial Class FormSlotThree
 
         AppMain.NotifyMessage(MessageKind.Question)
 
+    End Sub
+#End Region
+
+#Region "ボタン押下"
+    ''' <summary>
+    ''' 押されたボタンの選択区分を記録してダイアログを閉じる (取消のみ Cancel)
+    ''' </summary>
+    Private Sub btnSelect_Click(ByVal sender As Object, ByVal e As EventArgs) _
+            Handles btnSelect1.Click, btnSelect2.Click, btnSelect3.Click, btnSelect4.Click, btnSelect5.Click
+        If sender Is btnSelect1 Then
+            uiSelect = ComparingUserSelect.YES
+        ElseIf sender Is btnSelect2 Then
+            uiSelect = ComparingUserSelect.ALL_OVERWRITE
+        ElseIf sender Is btnSelect3 Then
+            uiSelect = ComparingUserSelect.NO
+        ElseIf sender Is btnSelect4 Then
+            uiSelect = ComparingUserSelect.ALL_NO
+        Else
+            uiSelect = ComparingUserSelect.CANCEL
+        End If
+        Me.DialogResult = If(uiSelect = ComparingUserSelect.CANCEL, DialogResult.Cancel, DialogResult.OK)
     End Sub
 #End Region
 

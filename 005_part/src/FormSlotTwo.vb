@@ -21,6 +21,30 @@ Partial Class FormSlotTwo
         InitializeComponent()
 
     End Sub
+
+    '''=========================================================================
+    ''' <summary>メッセージを指定するコンストラクタ</summary>
+    ''' <param name="id">表示するメッセージID</param>
+    ''' <param name="buttons">ボタン (OkOnly か YesNo)</param>
+    ''' <param name="icon">メッセージ定義にアイコンが無いときのアイコン</param>
+    '''=========================================================================
+    Friend Sub New(ByVal id As LangMessageIds, ByVal buttons As MsgBoxStyle, ByVal icon As MessageIconKind)
+        Me.New()
+        messageId = id
+        uiButton = buttons
+        uiIcon = icon
+        txtMessage.Text = SessionCacheRegistry.GetText(RowKey.Message, CShort(id))
+    End Sub
+
+    '''=========================================================================
+    ''' <summary>メッセージダイアログを表示する</summary>
+    ''' <returns>OK, Yes, No (Escape なら Cancel)</returns>
+    '''=========================================================================
+    Friend Shared Function ShowMessage(ByVal id As LangMessageIds, ByVal buttons As MsgBoxStyle, ByVal icon As MessageIconKind) As DialogResult
+        Using dialog As New FormSlotTwo(id, buttons, icon)
+            Return dialog.ShowDialog()
+        End Using
+    End Function
 #End Region
 
 #Region "フォームのOnLoadイベントをオーバーライド"
@@ -118,7 +142,7 @@ Partial Class FormSlotTwo
             ' either text shows in both dialogs.
             btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 16) & _
                               StringTable.TextAt1902Len10()
-            btnSelect2.Focus()
+            Me.ActiveControl = btnSelect2
         ElseIf uiButton = MsgBoxStyle.YesNo Then
             '' yes/no
 
@@ -136,9 +160,9 @@ Partial Class FormSlotTwo
             ' デフォルトボタンを選択
             If message.DefaultButton = 0 Then
                 ' DefaultButton 0 focuses Yes, and any other value focuses No.
-                btnSelect1.Focus()
+                Me.ActiveControl = btnSelect1
             Else
-                btnSelect2.Focus()
+                Me.ActiveControl = btnSelect2
             End If
 
         End If

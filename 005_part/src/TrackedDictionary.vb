@@ -1,9 +1,9 @@
 Friend Class TrackedDictionary(Of TKey, TValue)
-  Inherits LookupTable(Of TKey, TValue)
+  Inherits DisposableDictionary(Of TKey, TValue)
   Implements ITrackedDictionary(Of TKey, TValue)
 
   Private m_isTracking As Boolean
-  Private m_changeLog As ChangeLog
+  Private m_changeLog As SessionCache
   Private m_trackingVersion As Integer
 
   Public Sub New()
@@ -19,36 +19,37 @@ Friend Class TrackedDictionary(Of TKey, TValue)
       ' current log instead of starting a new one.
       If value AndAlso Not m_isTracking Then
         m_isTracking = True
-        m_changeLog = New ChangeLog()
+        m_changeLog = New SessionCache()
       End If
     End Set
   End Property
 
   ''' <summary>
-  ''' Level two uses Hold and Release, while level one uses Suspend and Resume, on the same log.
+  ''' Level two takes the update hold (Enter and Leave), while level one takes the shared hold
+  ''' (BeginAccess and EndAccess), on the same lock helper.
   ''' </summary>
   Public Sub SuspendLevelTwo() Implements ITrackedDictionary(Of TKey, TValue).SuspendLevelTwo
     ' This does nothing until tracking is on, so m_changeLog is never used while it is Nothing.
     If m_isTracking Then
-      m_changeLog.Hold(ChangeScope.LevelTwo)
+      m_changeLog.Enter(GameData.AccountStatus.Update)
     End If
   End Sub
 
   Public Sub ResumeLevelTwo() Implements ITrackedDictionary(Of TKey, TValue).ResumeLevelTwo
     If m_isTracking Then
-      m_changeLog.Release(ChangeScope.LevelTwo)
+      m_changeLog.Leave(GameData.AccountStatus.Update)
     End If
   End Sub
 
   Public Sub SuspendLevelOne() Implements ITrackedDictionary(Of TKey, TValue).SuspendLevelOne
     If m_isTracking Then
-      m_changeLog.Suspend(ChangeScope.LevelOne)
+      m_changeLog.BeginAccess(GameData.AccountStatus.Shared)
     End If
   End Sub
 
   Public Sub ResumeLevelOne() Implements ITrackedDictionary(Of TKey, TValue).ResumeLevelOne
     If m_isTracking Then
-      m_changeLog.Resume(ChangeScope.LevelOne)
+      m_changeLog.EndAccess(GameData.AccountStatus.Shared)
     End If
   End Sub
 

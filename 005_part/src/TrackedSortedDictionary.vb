@@ -1,9 +1,9 @@
 Friend Class TrackedSortedDictionary(Of TKey, TValue)
-  Inherits SortedLookupTable(Of TKey, TValue)
+  Inherits ArrayMap(Of TKey, TValue)
   Implements ITrackedDictionary(Of TKey, TValue)
 
   Private m_isTracking As Boolean
-  Private m_changeLog As ChangeLog
+  Private m_changeLog As SessionCache
   Private m_trackingVersion As Integer
 
   Public Sub New()
@@ -22,7 +22,7 @@ Friend Class TrackedSortedDictionary(Of TKey, TValue)
       ' This can only be turned on. False is ignored, and a repeated True keeps the existing log.
       If value AndAlso Not m_isTracking Then
         m_isTracking = True
-        m_changeLog = New ChangeLog()
+        m_changeLog = New SessionCache()
       End If
     End Set
   End Property
@@ -30,25 +30,25 @@ Friend Class TrackedSortedDictionary(Of TKey, TValue)
   Public Sub SuspendSortedLevelTwo() Implements ITrackedDictionary(Of TKey, TValue).SuspendLevelTwo
     ' These calls do nothing until tracking is on, because m_changeLog is Nothing before then.
     If m_isTracking Then
-      m_changeLog.Hold(ChangeScope.LevelTwo)
+      m_changeLog.Enter(GameData.AccountStatus.Update)
     End If
   End Sub
 
   Public Sub ResumeSortedLevelTwo() Implements ITrackedDictionary(Of TKey, TValue).ResumeLevelTwo
     If m_isTracking Then
-      m_changeLog.Release(ChangeScope.LevelTwo)
+      m_changeLog.Leave(GameData.AccountStatus.Update)
     End If
   End Sub
 
   Public Sub SuspendSortedLevelOne() Implements ITrackedDictionary(Of TKey, TValue).SuspendLevelOne
     If m_isTracking Then
-      m_changeLog.Suspend(ChangeScope.LevelOne)
+      m_changeLog.BeginAccess(GameData.AccountStatus.Shared)
     End If
   End Sub
 
   Public Sub ResumeSortedLevelOne() Implements ITrackedDictionary(Of TKey, TValue).ResumeLevelOne
     If m_isTracking Then
-      m_changeLog.Resume(ChangeScope.LevelOne)
+      m_changeLog.EndAccess(GameData.AccountStatus.Shared)
     End If
   End Sub
 
