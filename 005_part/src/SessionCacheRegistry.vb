@@ -26,18 +26,18 @@ Friend Class SessionCacheRegistry
     Dim fields As String()
     Dim table As ITrackedDictionary(Of Short, String) = Nothing
     Dim message As MessageInfo
+    Dim kind As RowKey
 
     s_sessionCache.Enter(GameData.AccountStatus.Update)
     Try
       Using reader As New StreamReader(GetType(RENVEDORDefine).Assembly.GetManifestResourceStream("RENVEDOR.Common.LangText.txt"), System.Text.Encoding.UTF8)
         Do While reader.Peek() >= 0
           fields = reader.ReadLine().Split(ControlChars.Tab)
-          If fields.Length < 3 OrElse fields(0).StartsWith("#") Then Continue Do
-          Dim kind As Short = CShort([Enum].Parse(GetType(RowKey), fields(0)))
-          If Not texts.TryGetValue(kind, table) Then
+          If fields.Length < 3 OrElse Not [Enum].TryParse(fields(0), kind) Then Continue Do
+          If Not texts.TryGetValue(CShort(kind), table) Then
             table = New TrackedDictionary(Of Short, String)()
             table.IsTracking = True
-            texts.Add(kind, table)
+            texts.Add(CShort(kind), table)
           End If
           table.Add(CShort(fields(1)), fields(2))
           If fields.Length >= 5 Then
