@@ -109,15 +109,11 @@ End Class
 Friend Class FileIconHelper
 
   ''' <summary>
-  ''' The icon of an existing file; a new file, or one whose icon cannot be read, gets a blank
-  ''' placeholder.
+  ''' The icon of an existing file; a new or missing file gets a blank placeholder.
   ''' </summary>
   Public Shared Function GetFileIcon(ByVal path As String, ByVal isNewFile As Boolean) As System.Drawing.Image
     If Not isNewFile AndAlso File.Exists(path) Then
-      Try
-        Return System.Drawing.Icon.ExtractAssociatedIcon(path).ToBitmap()
-      Catch ex As Exception
-      End Try
+      Return System.Drawing.Icon.ExtractAssociatedIcon(path).ToBitmap()
     End If
     Return New System.Drawing.Bitmap(32, 32)
   End Function
