@@ -25,7 +25,7 @@ Friend Interface IRequestHandler
     ''' </summary>
     Function QueryJoined(ByVal firstTable As String, ByVal firstParameters As ParameterList, ByVal secondTable As String, ByVal secondParameters As ParameterList, ByVal thirdTable As String, ByVal thirdParameters As ParameterList, ByVal reader As IRecordReader, ByRef pageIndex As Integer, ByVal ascending As Boolean, ByVal distinct As Boolean, ByVal keepOpen As Boolean, ByVal options As QueryOptions) As OperationResult
     Function QueryJoinedOrdered(ByVal firstTable As String, ByVal firstParameters As ParameterList, ByVal secondTable As String, ByVal secondParameters As ParameterList, ByVal reader As IRecordReader, ByRef pageIndex As Integer, ByVal ascending As Boolean, ByVal distinct As Boolean, ByVal keepOpen As Boolean, ByVal options As QueryOptions) As OperationResult
-    Function QueryCached(ByVal tableName As String, ByVal parameters As ParameterList, ByVal cache As ItemCache(Of IRecordReader), ByVal ascending As Boolean, ByVal distinct As Boolean, ByVal options As QueryOptions, ByVal keepOpen As Boolean) As OperationResult
+    Function QueryCached(ByVal tableName As String, ByVal parameters As ParameterList, ByVal cache As BufferList(Of IRecordReader), ByVal ascending As Boolean, ByVal distinct As Boolean, ByVal options As QueryOptions, ByVal keepOpen As Boolean) As OperationResult
     ''' <summary>
     ''' callback is an untyped System.Delegate, so the compiler does not check its parameter list
     ''' against state or any other argument.

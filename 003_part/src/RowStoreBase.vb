@@ -5,11 +5,11 @@ Partial Friend Class RowStoreBase
     ''' The value list, key index and row collection are created with each instance, so the empty
     ''' constructor leaves a usable store.
     ''' </summary>
-    Protected _valueList As ItemCache(Of FieldValue) = New ItemCache(Of FieldValue)(False)
-    Protected _keyIndexMap As KeyIndex(Of RowKey, Integer) = New KeyIndex(Of RowKey, Integer)(False)
-    Protected _rowStore As RowCollection(Of Cell) = New RowCollection(Of Cell)(False)
+    Protected _valueList As BufferList(Of ColumnDefinition) = New BufferList(Of ColumnDefinition)(False)
+    Protected _keyIndexMap As ArrayMap(Of GameData.SizePair, Integer) = New ArrayMap(Of GameData.SizePair, Integer)(False)
+    Protected _rowStore As CloneableList(Of ValueSequence) = New CloneableList(Of ValueSequence)(False)
     Protected _sortOrderColumns As Integer()
-    Protected _rowComparer As IComparer(Of Cell)
+    Protected _rowComparer As IComparer(Of ValueSequence)
     Private _isDisposed As Boolean = False
     Private _label As String
 

@@ -3,39 +3,39 @@ Imports RENVEDOR.Common.RENVEDORDefine
 Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Implements IRecordSet
 
-    Protected _orderState As OrderState
+    Protected _orderState As GameData.RowStatus
     Protected _isLoaded As Boolean
     Protected _clearStores As Boolean
     Protected _isTracked As Boolean
     Protected _stateFlags As Short
     Protected _rowCounter As Integer
-    Protected _rowValues As ItemCache(Of FieldValue)
-    Protected _keyIndex As KeyIndex(Of RowKey, Integer)
-    Protected _rowHistory As ItemCache(Of RowHistoryEntry)
-    Protected _rows As RowCollection(Of Cell)
-    Protected _sortMode As RecordFormat
+    Protected _rowValues As BufferList(Of ColumnDefinition)
+    Protected _keyIndex As ArrayMap(Of GameData.SizePair, Integer)
+    Protected _rowHistory As BufferList(Of GameData.SkillEntry)
+    Protected _rows As CloneableList(Of ValueSequence)
+    Protected _sortMode As GameData.SortOrder
     Protected _filterColumns As Integer()
-    Protected _singleIndex As IdTable(Of TKey1, Integer)
-    Protected _pairIndex As IdTable(Of CompositeKey2(Of TKey1, TKey2), Integer)
-    Protected _tripleIndex As IdTable(Of CompositeKey3(Of TKey1, TKey2, TKey3), Integer)
+    Protected _singleIndex As DisposableDictionary(Of TKey1, Integer)
+    Protected _pairIndex As DisposableDictionary(Of GameData.DualKeyEntry(Of TKey1, TKey2), Integer)
+    Protected _tripleIndex As DisposableDictionary(Of GameData.TripleKeyEntry(Of TKey1, TKey2, TKey3), Integer)
     Protected _sortColumns As Integer()
-    Protected _comparer As IComparer(Of Cell)
+    Protected _comparer As IComparer(Of ValueSequence)
     Protected _indexState As IndexState
     Protected _isEditing As Boolean
     Protected _editIndex As Integer = -1
     Protected _editSnapshotIndex As Integer = -1
-    Protected _editRow As Cell
-    Protected _originalRow As Cell
-    Protected _editMode As SortState
-    Protected _editRowsByKey As IdTable(Of Integer, Cell)
+    Protected _editRow As ValueSequence
+    Protected _originalRow As ValueSequence
+    Protected _editMode As GameData.RowMode
+    Protected _editRowsByKey As DisposableDictionary(Of Integer, ValueSequence)
     Protected _hasPendingIndex As Boolean
-    Protected _pendingIndex As IdTable(Of Integer, Boolean)
+    Protected _pendingIndex As DisposableDictionary(Of Integer, Boolean)
     Protected _suspendCount As Integer
     Protected _cascadeDelete As Boolean
     Protected _cascadeUpdate As Boolean
-    Protected _rowIndexMap As IdTable(Of Integer, Integer())
+    Protected _rowIndexMap As DisposableDictionary(Of Integer, Integer())
     Protected _snapshotCount As Integer
-    Protected _lockManager As LockManager
+    Protected _lockManager As SessionCache
     Private _isLockEnabled As Boolean
     Protected _pendingRowKeys As Integer()
     Private _isDisposed As Boolean = False
@@ -50,27 +50,27 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As FieldValue Implements IRecordReader.GetFieldValue
+    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
         Get
             Return _rowValues.Item(index)
         End Get
     End Property
 
-    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As FieldValue Implements IRecordReader.GetFieldValueByKey
+    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
         Get
-            Dim key As RowKey
-            key.FieldId = fieldId
-            key.KeyId = keyId
-            Return _rowValues.Item(_keyIndex.Item(key))
+            Dim key As GameData.SizePair
+            key.Key = fieldId
+            key.SubKey = keyId
+            Return _rowValues.Item(_keyIndex.GetValue(key))
         End Get
     End Property
 
     Public ReadOnly Property FindKeyIndex(ByVal fieldId As Short, ByVal keyId As Short) As Integer Implements IRecordReader.FindKeyIndex
         Get
             Dim index As Integer
-            Dim key As RowKey
-            key.FieldId = fieldId
-            key.KeyId = keyId
+            Dim key As GameData.SizePair
+            key.Key = fieldId
+            key.SubKey = keyId
             If Not _keyIndex.TryGetValue(key, index) Then
                 Return -1
             End If
@@ -78,7 +78,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public ReadOnly Property FieldCount As Integer Implements IRecordReader.__ne06e2020a86b0addebef1fd3
+    Public ReadOnly Property FieldCount As Integer Implements IRecordReader.FieldCount
         Get
             Return _rowValues.Count
         End Get
@@ -90,7 +90,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public Overridable ReadOnly Property GetRow(ByVal index As Integer) As Cell Implements IRecordReader.GetRow
+    Public Overridable ReadOnly Property GetRow(ByVal index As Integer) As ValueSequence Implements IRecordReader.GetRow
         Get
             Return _rows(index)
         End Get
@@ -102,11 +102,11 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public Property Layout As RecordFormat Implements IRecordSet.Layout
+    Public Property Layout As GameData.SortOrder Implements IRecordSet.Layout
         Get
             Return _sortMode
         End Get
-        Set(ByVal value As RecordFormat)
+        Set(ByVal value As GameData.SortOrder)
             _sortMode = value
         End Set
     End Property
@@ -119,9 +119,9 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Public Sub New()
         _clearStores = True
-        _rowValues = New ItemCache(Of FieldValue)(False)
-        _keyIndex = New KeyIndex(Of RowKey, Integer)(False)
-        _rows = New RowCollection(Of Cell)(False)
+        _rowValues = New BufferList(Of ColumnDefinition)(False)
+        _keyIndex = New ArrayMap(Of GameData.SizePair, Integer)(False)
+        _rows = New CloneableList(Of ValueSequence)(False)
         _indexState = New IndexState()
     End Sub
 
@@ -135,17 +135,17 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Public Sub Assign(ByVal indexes As Integer()) Implements IRecordSet.Assign
         ' The index tables are rebuilt only when the column set differs from the current one, so
         ' assigning the same columns again keeps the existing entries.
-        If _filterColumns Is Nothing OrElse Not CompareUtil.Matches(_filterColumns, indexes) Then
+        If _filterColumns Is Nothing OrElse Not ValueComparer.ArraysEqual(_filterColumns, indexes) Then
             _filterColumns = indexes
             ' A table is created only for one, two or three columns. Other lengths still replace
             ' the filter columns but build no table. The tables for the other lengths keep
             ' whatever they held before.
             If indexes.Length = 1 Then
-                _singleIndex = New IdTable(Of TKey1, Integer)(False)
+                _singleIndex = New DisposableDictionary(Of TKey1, Integer)(False)
             ElseIf indexes.Length = 2 Then
-                _pairIndex = New IdTable(Of CompositeKey2(Of TKey1, TKey2), Integer)(False)
+                _pairIndex = New DisposableDictionary(Of GameData.DualKeyEntry(Of TKey1, TKey2), Integer)(False)
             ElseIf indexes.Length = 3 Then
-                _tripleIndex = New IdTable(Of CompositeKey3(Of TKey1, TKey2, TKey3), Integer)(False)
+                _tripleIndex = New DisposableDictionary(Of GameData.TripleKeyEntry(Of TKey1, TKey2, TKey3), Integer)(False)
             End If
             If _indexState Is Nothing Then
                 _indexState = New IndexState()
@@ -157,18 +157,18 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         SetOrignalSort(New Integer() {index})
     End Sub
 
-    Public Sub Write(ByVal value As FieldValue, ByVal resetTracking As Boolean) Implements IRecordReader.Write
+    Public Sub Write(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.Write
         ' Clearing IsTracked first means the value is stored and keyed but gets no history entry.
-        If resetTracking AndAlso value.IsTracked Then
-            value.IsTracked = False
+        If resetTracking AndAlso value.IsKey Then
+            value.IsKey = False
         End If
-        Dim key As RowKey
-        If value.IsTracked Then
-            Dim entry As RowHistoryEntry = Nothing
+        Dim key As GameData.SizePair
+        If value.IsKey Then
+            Dim entry As GameData.SkillEntry = Nothing
             If _rowHistory Is Nothing Then
-                _rowHistory = New ItemCache(Of RowHistoryEntry)(False)
+                _rowHistory = New BufferList(Of GameData.SkillEntry)(False)
             End If
-            entry.FieldId = value.FieldId
+            entry.Key = value.Id
             ' The position is taken before the Add, so it equals the index the value receives. For
             ' example, with three values already stored, the new entry records position 3. Compare
             ' uses this position as the column index into a row.
@@ -176,39 +176,39 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             _rowHistory.Add(entry)
         End If
         _rowValues.Add(value)
-        key.FieldId = value.FieldId
-        key.KeyId = value.KeyId
+        key.Key = value.Id
+        key.SubKey = value.Size
         _keyIndex.Add(key, _rowValues.Count - 1)
     End Sub
 
     Public Sub Write(ByVal fieldId As Short, ByVal dataType As DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
-        Dim value As New FieldValue()
-        Dim key As RowKey
+        Dim value As New ColumnDefinition()
+        Dim key As GameData.SizePair
         If tracked Then
-            Dim entry As RowHistoryEntry = Nothing
+            Dim entry As GameData.SkillEntry = Nothing
             If _rowHistory Is Nothing Then
-                _rowHistory = New ItemCache(Of RowHistoryEntry)(False)
+                _rowHistory = New BufferList(Of GameData.SkillEntry)(False)
             End If
-            entry.FieldId = fieldId
+            entry.Key = fieldId
             entry.Position = _rowValues.Count
             _rowHistory.Add(entry)
         End If
-        value.FieldId = fieldId
-        value.KeyId = keyId
+        value.Id = fieldId
+        value.Size = keyId
         value.DataType = dataType
-        value.IsTracked = tracked
+        value.IsKey = tracked
         _rowValues.Add(value)
-        key.FieldId = fieldId
-        key.KeyId = keyId
+        key.Key = fieldId
+        key.SubKey = keyId
         _keyIndex.Add(key, _rowValues.Count - 1)
     End Sub
 
-    Public Sub Store(ByVal row As Cell, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
+    Public Sub Store(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
         Dim lockTaken As Boolean
         If _isTracked Then
             ' The write lock is taken only when locking has been enabled. Both the Catch block and
             ' the normal path release it, and the error is rethrown wrapped with the same message.
-            lockTaken = _lockManager.AcquireWrite()
+            lockTaken = _lockManager.TryLock()
         End If
         Dim position, rowId As Integer
         Try
@@ -224,9 +224,9 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                     ' The stored position is the row count, less the pair list count, plus the key
                     ' list count. For example, 10 rows with 2 pairs and 1 key store 9. It is
                     ' recorded before the row is added.
-                    position -= .PairList.Count
-                    position += .KeyList.Count
-                    .RowMap.Add(rowId, position)
+                    position -= .Entries.Count
+                    position += .RemovedKeys.Count
+                    .KeyMap.Add(rowId, position)
                 End With
             End If
             _rows.Add(row)
@@ -235,23 +235,23 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             End If
         Catch ex As Exception
             If _isTracked Then
-                _lockManager.ReleaseWrite(lockTaken)
+                _lockManager.Unlock(lockTaken)
             End If
             Throw New Exception(ex.Message, ex)
         End Try
         If _isTracked Then
-            _lockManager.ReleaseWrite(lockTaken)
+            _lockManager.Unlock(lockTaken)
         End If
     End Sub
 
-    Protected Overridable Sub OnRowChanged(ByVal row As Cell, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal replace As Boolean)
+    Protected Overridable Sub OnRowChanged(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal replace As Boolean)
     End Sub
 
-    Protected Overridable Function OnRowChanged(ByVal row As Cell, ByVal position As Integer, ByVal flag As Boolean) As Integer
+    Protected Overridable Function OnRowChanged(ByVal row As ValueSequence, ByVal position As Integer, ByVal flag As Boolean) As Integer
         Return position
     End Function
 
-    Public Function IndexOf(ByVal row As Cell) As Integer Implements IRecordSet.IndexOf
+    Public Function IndexOf(ByVal row As ValueSequence) As Integer Implements IRecordSet.IndexOf
         ' This relies on the rows being sorted by _comparer. A match returns a negative value
         ' (found at 2 gives -3). A miss returns the insertion point, because the complement of
         ' BinarySearch's negative result is that point (-5 becomes 4).
@@ -266,7 +266,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Dim index As Integer
         ' The probe is sized to the field count and fills only the first sort column, so
         ' _sortColumns must be set and the comparer must order on that column.
-        Dim probe As New Cell(0, _rowValues.Count)
+        Dim probe As New ValueSequence(0, _rowValues.Count)
         probe.Item(_sortColumns(0)) = value
         index = _rows.BinarySearch(probe, _comparer)
         If index >= 0 Then
@@ -275,10 +275,10 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Return Not index
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As Cell, ByVal notify As Boolean, ByVal validate As Boolean, ByVal count As Integer)
+    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal count As Integer)
     End Sub
 
-    Public Function Search(ByVal value As Object, ByVal column As Integer) As Cell Implements IRecordReader.Search
+    Public Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
         ' A Nothing value returns Nothing without searching.
         If value Is Nothing Then
             Return Nothing
@@ -290,7 +290,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Return _rows(index)
     End Function
 
-    Public Function FindRow(ByVal values As Object(), ByVal columns As Integer()) As Cell
+    Public Function FindRow(ByVal values As Object(), ByVal columns As Integer()) As ValueSequence
         Dim index As Integer = Match(values, columns)
         If index < 0 Then
             Return Nothing
@@ -298,7 +298,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Return _rows(index)
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As Cell)
+    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As ValueSequence)
     End Sub
 
     Protected Overridable Sub OnReset()
@@ -315,7 +315,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Public Overridable Sub Commit() Implements IRecordReader.Commit
         Dim lockTaken As Boolean
         If _isTracked Then
-            lockTaken = _lockManager.AcquireWrite()
+            lockTaken = _lockManager.TryLock()
         End If
         Try
             ' Only the rows, the row counter and the index entries are cleared. The field catalog,
@@ -338,12 +338,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             End If
         Catch ex As Exception
             If _isTracked Then
-                _lockManager.ReleaseWrite(lockTaken)
+                _lockManager.Unlock(lockTaken)
             End If
             Throw New Exception(ex.Message, ex)
         End Try
         If _isTracked Then
-            _lockManager.ReleaseWrite(lockTaken)
+            _lockManager.Unlock(lockTaken)
         End If
     End Sub
 
@@ -353,15 +353,15 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Public Overridable Sub Restore(ByVal clearAll As Boolean) Implements IRecordReader.Restore
         Dim lockTaken As Boolean
         If _isTracked Then
-            lockTaken = _lockManager.AcquireWrite()
+            lockTaken = _lockManager.TryLock()
         End If
         Try
             OnResetting()
             OnRowChanged(0, _rows.Count, True, True)
             _stateFlags = 0
             _rowCounter = 0
-            _orderState = OrderState.None
-            _sortMode = RecordFormat.None
+            _orderState = GameData.RowStatus.None
+            _sortMode = GameData.SortOrder.None
             ' Without clearAll, the filter columns and index tables are kept, emptied, so the same
             ' key layout can be reused.
             If clearAll Then
@@ -412,12 +412,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             _label = Nothing
         Catch ex As Exception
             If _isTracked Then
-                _lockManager.ReleaseWrite(lockTaken)
+                _lockManager.Unlock(lockTaken)
             End If
             Throw New Exception(ex.Message, ex)
         End Try
         If _isTracked Then
-            _lockManager.ReleaseWrite(lockTaken)
+            _lockManager.Unlock(lockTaken)
         End If
     End Sub
 
@@ -428,26 +428,26 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Rewind(Nothing)
     End Sub
 
-    Public ReadOnly Property Cells As Cell() Implements IRecordReader.Cells
+    Public ReadOnly Property Cells As ValueSequence() Implements IRecordReader.Cells
         Get
             Return _rows.ToArray()
         End Get
     End Property
 
-    Public Function ReadAt(ByVal index As Integer, ByVal editing As Boolean) As Cell Implements IRecordSet.ReadAt
+    Public Function ReadAt(ByVal index As Integer, ByVal editing As Boolean) As ValueSequence Implements IRecordSet.ReadAt
         If _isTracked Then
             ' BeginChange for Edit is ended only in Compare, so every ReadAt must be followed by a
             ' Compare call.
-            _lockManager.BeginChange(RecordChange.Edit)
+            _lockManager.Enter(GameData.AccountStatus.Exclusive)
         End If
         _isEditing = editing
-        If _editMode = SortState.None Then
+        If _editMode = GameData.RowMode.None Then
             SetEditIndex(index)
         Else
             _editIndex = index
         End If
         ' Edits go to a clone, and the stored row is unchanged until Compare commits it.
-        _editRow = DirectCast(_rows(_editIndex).Clone(), Cell)
+        _editRow = DirectCast(_rows(_editIndex).Clone(), ValueSequence)
         Return _editRow
     End Function
 
@@ -464,7 +464,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             ' _editIndex.
             _rows(_editIndex) = _editRow
             newId = GetEditedKey()
-            If _editMode = SortState.None Then
+            If _editMode = GameData.RowMode.None Then
                 Dim oldValue As Object
                 Dim i As Integer
                 Dim columns As Integer()
@@ -472,11 +472,11 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                 Dim j As Integer
                 If _rowHistory IsNot Nothing Then
                     For i = 0 To _rowHistory.Count - 1
-                        Dim entry As RowHistoryEntry = _rowHistory.Item(i)
+                        Dim entry As GameData.SkillEntry = _rowHistory.Item(i)
                         ' For each tracked field whose value changed, the replaced value is
                         ' disposed. A non-Nothing value that is not IDisposable makes the
                         ' DirectCast throw.
-                        If Not CompareUtil.Matches(_editRow.Item(entry.Position), _originalRow.Item(entry.Position)) Then
+                        If Not ValueComparer.ValuesEqual(_editRow.Item(entry.Position), _originalRow.Item(entry.Position)) Then
                             oldValue = _originalRow.Item(entry.Position)
                             If oldValue IsNot Nothing Then
                                 DirectCast(oldValue, IDisposable).Dispose()
@@ -491,7 +491,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                     ' empty.
                     If _rowIndexMap.TryGetValue(originalId, columns) Then
                         For j = 0 To columns.Length - 1
-                            If Not CompareUtil.Matches(_editRow.Item(columns(j)), _originalRow.Item(columns(j))) Then
+                            If Not ValueComparer.ValuesEqual(_editRow.Item(columns(j)), _originalRow.Item(columns(j))) Then
                                 staleValue = _originalRow.Item(columns(j))
                                 If staleValue IsNot Nothing Then
                                     DirectCast(staleValue, IDisposable).Dispose()
@@ -519,7 +519,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         _originalRow = Nothing
         _pendingRowKeys = Nothing
         If _isTracked Then
-            _lockManager.EndChange(RecordChange.Edit)
+            _lockManager.Leave(GameData.AccountStatus.Exclusive)
         End If
         If originalId <> newId Then
             Return newId
@@ -540,10 +540,10 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub BeginIndexing() Implements IRecordSet.__n00ee7ee00aec17261ecbe0a2
+    Public Sub BeginIndexing() Implements IRecordSet.Compact
         If _isTracked Then
             ' This BeginChange for Index is ended in Prune.
-            _lockManager.BeginChange(RecordChange.Index)
+            _lockManager.Enter(GameData.AccountStatus.Update)
         End If
         If _indexState IsNot Nothing Then
             _hasPendingIndex = True
@@ -554,9 +554,9 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Dim i As Integer
         With _indexState
             ' Each row id is mapped to its current position in the row collection.
-            .Clear()
+            .Reset()
             For i = 0 To _rows.Count - 1
-                .RowMap.Item(_rows(i).RowId) = i
+                .KeyMap.Item(_rows(i).RowId) = i
             Next
             OnIndexRebuilt()
         End With
@@ -572,7 +572,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End If
         _hasPendingIndex = False
         If _isTracked Then
-            _lockManager.EndChange(RecordChange.Index)
+            _lockManager.Leave(GameData.AccountStatus.Update)
         End If
     End Sub
 
@@ -581,7 +581,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         _cascadeUpdate = cascadeUpdate
     End Sub
 
-    Public ReadOnly Property GetIndexPairs(ByVal withLock As Boolean) As IdTable(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
+    Public ReadOnly Property GetIndexPairs(ByVal withLock As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
         Get
             ' Without the lock flag, or when locking is off, the live map is returned. Otherwise
             ' the caller gets the result of Clone taken under a read lock, or Nothing when there
@@ -589,12 +589,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             If Not withLock OrElse Not _isTracked Then
                 Return _rowIndexMap
             End If
-            Dim copy As IdTable(Of Integer, Integer()) = Nothing
-            _lockManager.EnterRead(RecordChange.Read)
+            Dim copy As DisposableDictionary(Of Integer, Integer()) = Nothing
+            _lockManager.BeginAccess(GameData.AccountStatus.[Shared])
             If _rowIndexMap IsNot Nothing Then
-                copy = DirectCast(_rowIndexMap.Clone(), IdTable(Of Integer, Integer()))
+                copy = DirectCast(_rowIndexMap.Clone(), DisposableDictionary(Of Integer, Integer()))
             End If
-            _lockManager.ExitRead(RecordChange.Read)
+            _lockManager.EndAccess(GameData.AccountStatus.[Shared])
             Return copy
         End Get
     End Property
@@ -630,13 +630,13 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Public Sub Refresh() Implements IRecordSet.Refresh
         ' Refresh and Flush must be called in pairs. They do nothing when locking is off.
         If _isTracked Then
-            _lockManager.EnterRead(RecordChange.Read)
+            _lockManager.BeginAccess(GameData.AccountStatus.[Shared])
         End If
     End Sub
 
     Public Sub Flush() Implements IRecordSet.Flush
         If _isTracked Then
-            _lockManager.ExitRead(RecordChange.Read)
+            _lockManager.EndAccess(GameData.AccountStatus.[Shared])
         End If
     End Sub
 
@@ -650,14 +650,14 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             ' Setting it to False clears only the flag, and tracking stays on.
             If value AndAlso Not _isTracked Then
                 _isTracked = True
-                _lockManager = New LockManager()
+                _lockManager = New SessionCache()
             End If
         End Set
     End Property
 
     Public Sub Move(ByVal rowId As Integer, ByVal columns As Integer()) Implements IRecordSet.Move
         If _rowIndexMap Is Nothing Then
-            _rowIndexMap = New IdTable(Of Integer, Integer())(False)
+            _rowIndexMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
         Dim changed As Boolean
         If Not _rowIndexMap.ContainsKey(rowId) Then
@@ -669,7 +669,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             For i = 0 To columns.Length - 1
                 ' Only columns not already listed are appended. For example, current {2, 5} with
                 ' columns {5, 7} becomes {2, 5, 7}.
-                If Not CompareUtil.Matches(columns(i), current) Then
+                If Not ValueComparer.Contains(columns(i), current) Then
                     changed = True
                     ReDim Preserve current(current.Length)
                     current(current.Length - 1) = columns(i)
@@ -686,7 +686,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             Dim columns As Integer() = Nothing
             If _rowIndexMap.TryGetValue(rowId, columns) Then
                 ' A column not listed for the row leaves the map unchanged.
-                Dim position As Integer = CompareUtil.IndexOf(column, columns)
+                Dim position As Integer = ValueComparer.IndexOf(column, columns)
                 If position >= 0 Then
                     Dim remaining As Integer()
                     ' The row id must resolve through Find, because a result of -1 would index
@@ -727,20 +727,20 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                 _pendingRowKeys = New Integer() {column}
                 Return
             End If
-            If Not CompareUtil.Matches(column, _pendingRowKeys) Then
+            If Not ValueComparer.Contains(column, _pendingRowKeys) Then
                 ReDim Preserve _pendingRowKeys(_pendingRowKeys.Length)
                 _pendingRowKeys(_pendingRowKeys.Length - 1) = column
             End If
             Return
         End If
         If _rowIndexMap Is Nothing Then
-            _rowIndexMap = New IdTable(Of Integer, Integer())(False)
+            _rowIndexMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
         If Not _rowIndexMap.ContainsKey(rowId) Then
             _rowIndexMap.Add(rowId, New Integer() {column})
         Else
             current = _rowIndexMap.Item(rowId)
-            If Not CompareUtil.Matches(column, current) Then
+            If Not ValueComparer.Contains(column, current) Then
                 ReDim Preserve current(current.Length)
                 current(current.Length - 1) = column
                 _rowIndexMap.Item(rowId) = current
@@ -764,14 +764,14 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Dim position As Integer
         With _indexState
             ' An unknown row id gives -1.
-            If Not .RowMap.TryGetValue(rowId, position) Then
+            If Not .KeyMap.TryGetValue(rowId, position) Then
                 Return -1
             End If
-            Return .ResolvePosition(position, rowId)
+            Return .Resolve(position, rowId)
         End With
     End Function
 
-    Public ReadOnly Property First As Cell Implements IRecordSet.First
+    Public ReadOnly Property First As ValueSequence Implements IRecordSet.First
         Get
             ' First and Last are meaningful only between ReadAt and Compare. First is the stored
             ' row and Last is the edited clone.
@@ -779,7 +779,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public ReadOnly Property Last As Cell Implements IRecordSet.Last
+    Public ReadOnly Property Last As ValueSequence Implements IRecordSet.Last
         Get
             Return _editRow
         End Get

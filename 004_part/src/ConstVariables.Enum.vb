@@ -113,12 +113,11 @@ Partial Friend Class GameData
     End Structure
 
     ''' <summary>
-    ''' Width and Height are Short, capped at 32767. Their product is also Short: 200 * 200 = 40000
-    ''' exceeds 32767 and throws, so compute area as CInt(Width) * Height.
+    ''' Key and SubKey are Short, capped at 32767.
     ''' </summary>
     Public Structure SizePair
-        Public Width As Short
-        Public Height As Short
+        Public Key As Short
+        Public SubKey As Short
     End Structure
 
     ''' <summary>
@@ -209,11 +208,11 @@ Partial Friend Class GameData
     End Structure
 
     ''' <summary>
-    ''' Id is Short and Level is Integer. A Level copied into a Short field overflows above 32767.
+    ''' Key is Short and Position is Integer. A Position copied into a Short field overflows above 32767.
     ''' </summary>
     Public Structure SkillEntry
-        Public Id As Short
-        Public Level As Integer
+        Public Key As Short
+        Public Position As Integer
     End Structure
 
     ''' <summary>
@@ -6483,14 +6482,14 @@ Partial Friend Class GameData
     ''' Value1 Or Value2 gives 3, which has no member in RowStatus.
     ''' </summary>
     Public Enum RowStatus As Short
-        Value0 = 0
+        None = 0
         Value1 = 1
         Value2 = 2
         Value4 = 4
     End Enum
 
     Public Enum RowMode As Short
-        Value0 = 0
+        None = 0
         Value1 = 1
         Value2 = 2
     End Enum
@@ -6522,7 +6521,7 @@ Partial Friend Class GameData
     End Enum
 
     Public Enum SortOrder As Short
-        Value0 = 0
+        None = 0
         Value1 = 1
     End Enum
 

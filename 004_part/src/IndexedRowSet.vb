@@ -1,7 +1,7 @@
 Imports RENVEDOR.Common
 
 Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
-    Implements IBitVector
+    Implements IRecordSet
 
 #Region " Class Members(Field) "
 
@@ -15,25 +15,25 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected _trackingEnabled As Boolean
     Protected KeyWidth2 As Short
     Protected _recordCountMark As Integer
-    Protected _records As BufferList(Of ColumnDescriptor)
+    Protected _records As BufferList(Of ColumnDefinition)
     Protected _recordIndexMap As ArrayMap(Of GameData.SizePair, Integer)
     Protected _changeLog As BufferList(Of GameData.SkillEntry)
-    Protected _rows As CloneableList(Of DataRow)
+    Protected _rows As CloneableList(Of ValueSequence)
     Protected _sortOrder As GameData.SortOrder
     Protected _indexColumns As Integer()
     Protected _index1 As DisposableDictionary(Of TKey1, Integer)
     Protected _index2 As DisposableDictionary(Of GameData.DualKeyEntry(Of TKey1, TKey2), Integer)
     Protected _index3 As DisposableDictionary(Of GameData.TripleKeyEntry(Of TKey1, TKey2, TKey3), Integer)
     Protected _sortColumns As Integer()
-    Protected _rowComparer As IComparer(Of DataRow)
+    Protected _rowComparer As IComparer(Of ValueSequence)
     Protected _indexState As IndexState
     Protected _preferClone As Boolean
     Protected _currentIndex As Integer = -1
     Protected _pendingIndex As Integer = -1
-    Protected _currentRow As DataRow
-    Protected _originalRow As DataRow
+    Protected _currentRow As ValueSequence
+    Protected _originalRow As ValueSequence
     Protected _currentMode As GameData.RowMode
-    Protected _rowById As DisposableDictionary(Of Integer, DataRow)
+    Protected _rowById As DisposableDictionary(Of Integer, ValueSequence)
     Protected _hasFilter As Boolean
     Protected _filterMap As DisposableDictionary(Of Integer, Boolean)
     Protected ChangeCount2 As Integer
@@ -50,63 +50,81 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
 
 #Region " Class Members(Property) "
 
-    Public Function Width() As Short Implements IBitVector.Width
-        Return KeyWidth2
-    End Function
+    Public Property Width() As Short Implements IRecordSet.Scale
+        Get
+            Return KeyWidth2
+        End Get
+        Set(ByVal value As Short)
+            KeyWidth2 = value
+        End Set
+    End Property
 
-    Public Sub Width(ByVal value As Short) Implements IBitVector.Width
-        KeyWidth2 = value
-    End Sub
+    Public ReadOnly Property ItemAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+        Get
+            Return _records(index)
+        End Get
+    End Property
 
-    Public Function ItemAt(ByVal index As Integer) As ColumnDescriptor Implements IRecordSet.ItemAt
-        Return _records.GetAt(index)
-    End Function
+    Public ReadOnly Property ItemByKey(ByVal key As Short, ByVal subKey As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+        Get
+            Dim pair As GameData.SizePair
+            pair.Key = key
+            pair.SubKey = subKey
+            Return _records(_recordIndexMap.GetValue(pair))
+        End Get
+    End Property
 
-    Public Function ItemByKey(ByVal key As Short, ByVal subKey As Short) As ColumnDescriptor Implements IRecordSet.ItemByKey
-        Dim pair As GameData.SizePair
-        pair.Key = key
-        pair.SubKey = subKey
-        Return _records.GetAt(_recordIndexMap.GetValue(pair))
-    End Function
+    Public ReadOnly Property IndexOfItem(ByVal key As Short, ByVal subKey As Short) As Integer Implements IRecordReader.FindKeyIndex
+        Get
+            Dim index As Integer
+            Dim pair As GameData.SizePair
+            pair.Key = key
+            pair.SubKey = subKey
+            If Not _recordIndexMap.TryGetValue(pair, index) Then
+                Return -1
+            End If
+            Return index
+        End Get
+    End Property
 
-    Public Function IndexOfItem(ByVal key As Short, ByVal subKey As Short) As Integer Implements IRecordSet.IndexOfItem
-        Dim index As Integer
-        Dim pair As GameData.SizePair
-        pair.Key = key
-        pair.SubKey = subKey
-        If Not _recordIndexMap.TryGetValue(pair, index) Then
-            Return -1
-        End If
-        Return index
-    End Function
+    Public ReadOnly Property Length() As Integer Implements IRecordReader.FieldCount
+        Get
+            Return _records.Count()
+        End Get
+    End Property
 
-    Public Function Length() As Integer Implements IRecordSet.Length
-        Return _records.Count()
-    End Function
+    Public Overridable ReadOnly Property RowCount() As Integer Implements IRecordReader.Length
+        Get
+            Return _rows.Count
+        End Get
+    End Property
 
-    Public Overridable Function RowCount() As Integer Implements IRecordSet.RowCount
-        Return _rows.Count
-    End Function
+    Public Overridable ReadOnly Property RowAt(ByVal index As Integer) As ValueSequence Implements IRecordReader.GetRow
+        Get
+            Return _rows(index)
+        End Get
+    End Property
 
-    Public Overridable Function RowAt(ByVal index As Integer) As DataRow Implements IRecordSet.RowAt
-        Return _rows(index)
-    End Function
+    Public ReadOnly Property Positions() As Integer() Implements IRecordReader.Offsets
+        Get
+            Return _sortColumns
+        End Get
+    End Property
 
-    Public Function Positions() As Integer() Implements IBitVector.Positions
-        Return _sortColumns
-    End Function
+    Public Property Kind() As GameData.SortOrder Implements IRecordSet.Layout
+        Get
+            Return _sortOrder
+        End Get
+        Set(ByVal value As GameData.SortOrder)
+            _sortOrder = value
+        End Set
+    End Property
 
-    Public Function Kind() As GameData.SortOrder Implements IBitVector.Kind
-        Return _sortOrder
-    End Function
-
-    Public Sub Kind(ByVal value As GameData.SortOrder) Implements IBitVector.Kind
-        _sortOrder = value
-    End Sub
-
-    Public Function Indices() As Integer() Implements IBitVector.Indices
-        Return _indexColumns
-    End Function
+    Public ReadOnly Property Indices() As Integer() Implements IRecordSet.Indexes
+        Get
+            Return _indexColumns
+        End Get
+    End Property
 
 #End Region
 
@@ -116,9 +134,9 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         ' Only this constructor sets _ownsStorage, and Reset clears column definitions only when
         ' it is True.
         _ownsStorage = True
-        _records = New BufferList(Of ColumnDescriptor)(False)
+        _records = New BufferList(Of ColumnDefinition)(False)
         _recordIndexMap = New ArrayMap(Of GameData.SizePair, Integer)(False)
-        _rows = New CloneableList(Of DataRow)(False)
+        _rows = New CloneableList(Of ValueSequence)(False)
         _indexState = New IndexState()
     End Sub
 
@@ -130,11 +148,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
 
 #Region " Method "
 
-    Public Sub SetBits(ByVal column As Integer) Implements IBitVector.SetBits
+    Public Sub SetBits(ByVal column As Integer) Implements IRecordSet.Assign
         Me.SetBits(New Integer() {column})
     End Sub
 
-    Public Sub SetBits(ByVal columns As Integer()) Implements IBitVector.SetBits
+    Public Sub SetBits(ByVal columns As Integer()) Implements IRecordSet.Assign
         ' The dictionaries are rebuilt only when the column set changes. Dictionaries of other
         ' widths are kept, and a length outside 1 to 3 records the columns without creating any
         ' dictionary.
@@ -153,15 +171,15 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Remove(ByVal column As Integer) Implements IBitVector.Remove
+    Public Sub Remove(ByVal column As Integer) Implements IRecordReader.Remove
         Me.Remove(New Integer() {column})
     End Sub
 
-    Public Sub Assign(ByVal column As ColumnDescriptor, ByVal clearKey As Boolean) Implements IRecordSet.Assign
+    Public Sub Assign(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.Write
         ' With clearKey the key flag is dropped before the check below, so no change-log entry is
         ' written for this column.
         If clearKey AndAlso column.IsKey() Then
-            column.IsKey(False)
+            column.IsKey = False
         End If
         Dim pair As GameData.SizePair
         If column.IsKey() Then
@@ -183,8 +201,8 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         _recordIndexMap.Add(pair, _records.Count() - 1)
     End Sub
 
-    Public Sub Assign(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordSet.Assign
-        Dim column As New ColumnDescriptor()
+    Public Sub Assign(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordReader.Write
+        Dim column As New ColumnDefinition()
         Dim pair As GameData.SizePair
         If isKey Then
             Dim entry As New GameData.SkillEntry()
@@ -195,17 +213,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             entry.Position = _records.Count()
             _changeLog.Add(entry)
         End If
-        column.Id(id)
-        column.Size(size)
-        column.DataType(dataType)
-        column.IsKey(isKey)
+        column.Id = id
+        column.Size = size
+        column.DataType = dataType
+        column.IsKey = isKey
         _records.Add(column)
         pair.Key = id
         pair.SubKey = size
         _recordIndexMap.Add(pair, _records.Count() - 1)
     End Sub
 
-    Public Sub AddRow(ByVal row As DataRow, ByVal notify As Boolean, ByVal validate As Boolean, ByVal deferred As Boolean) Implements IRecordSet.AddRow
+    Public Sub AddRow(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal deferred As Boolean) Implements IRecordReader.Store
         ' The tracker is released on both exit paths. Exceptions are rethrown wrapped, with the
         ' original kept as InnerException.
         Dim locked As Boolean
@@ -216,7 +234,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Try
             ' This is read before _rows.Add, so the count excludes the new row.
             position = _rows.Count
-            rowId = row.Id()
+            rowId = row.RowId
             If _indexColumns IsNot Nothing Then
                 OnRowChanged(row, rowId)
             End If
@@ -244,14 +262,14 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Protected Overridable Sub OnRowChanged(ByVal row As DataRow, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal deferred As Boolean)
+    Protected Overridable Sub OnRowChanged(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal deferred As Boolean)
     End Sub
 
-    Protected Overridable Function OnRowChanged(ByVal row As DataRow, ByVal rowId As Integer, ByVal replace As Boolean) As Integer
+    Protected Overridable Function OnRowChanged(ByVal row As ValueSequence, ByVal rowId As Integer, ByVal replace As Boolean) As Integer
         Return rowId
     End Function
 
-    Public Function IndexOf(ByVal row As DataRow) As Integer Implements IBitVector.IndexOf
+    Public Function IndexOf(ByVal row As ValueSequence) As Integer Implements IRecordSet.IndexOf
         ' If the row is found at index 3, this returns -4. If it is absent with insertion point 2,
         ' BinarySearch returns -3 and Not -3 gives 2. A negative result therefore means the row is
         ' already present.
@@ -262,12 +280,12 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return Not index
     End Function
 
-    Public Function IndexOf(ByVal value As Object) As Integer Implements IBitVector.IndexOf
+    Public Function IndexOf(ByVal value As Object) As Integer Implements IRecordSet.IndexOf
         Dim index As Integer
         ' The probe has one field per column and only the first sort column is filled.
         ' _sortColumns must be set, and _rowComparer must order rows the way _rows is sorted.
-        Dim probe As New DataRow(0, _records.Count())
-        probe.SetValue(_sortColumns(0), value)
+        Dim probe As New ValueSequence(0, _records.Count())
+        probe(_sortColumns(0)) = value
         index = _rows.BinarySearch(probe, _rowComparer)
         If index >= 0 Then
             Return -index - 1
@@ -275,10 +293,10 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return Not index
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal index As Integer, ByVal row As DataRow, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer)
+    Protected Overridable Sub OnRowChanged(ByVal index As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer)
     End Sub
 
-    Public Function Extract(ByVal value As Object, ByVal column As Integer) As DataRow Implements IBitVector.Extract
+    Public Function Extract(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
         ' A Nothing value returns Nothing without calling Store.
         If value Is Nothing Then
             Return Nothing
@@ -290,7 +308,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return _rows(index)
     End Function
 
-    Public Function Extract(ByVal values As Object(), ByVal columns As Integer()) As DataRow Implements IBitVector.Extract
+    Public Function Extract(ByVal values As Object(), ByVal columns As Integer()) As ValueSequence
         Dim index As Integer = Store(values, columns)
         If index < 0 Then
             Return Nothing
@@ -298,17 +316,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return _rows(index)
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal index As Integer, ByVal row As DataRow)
+    Protected Overridable Sub OnRowChanged(ByVal index As Integer, ByVal row As ValueSequence)
     End Sub
 
     Protected Overridable Sub OnRefresh()
     End Sub
 
-    Public Sub Mark(ByVal index As Integer, ByVal deferred As Boolean) Implements IRecordSet.Mark
+    Public Sub Mark(ByVal index As Integer, ByVal deferred As Boolean) Implements IRecordReader.Seek
         OnRowChanged(index, 1, False, deferred)
     End Sub
 
-    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal deferred As Boolean) Implements IRecordSet.Move
+    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal deferred As Boolean) Implements IRecordReader.Skip
         OnRowChanged(index, total, False, True)
     End Sub
 
@@ -316,7 +334,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' Unlike Reset, this keeps column definitions, the filter and the index dictionaries, which
     ''' are emptied but not dropped.
     ''' </summary>
-    Public Overridable Sub Empty() Implements IRecordSet.Empty
+    Public Overridable Sub Empty() Implements IRecordReader.Commit
         Dim locked As Boolean
         If _trackingEnabled Then
             locked = _changeTracker.TryLock()
@@ -356,7 +374,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' With full False the index dictionaries and filter map are emptied but kept for reuse. With
     ''' full True they are dropped.
     ''' </summary>
-    Public Overridable Sub Reset(ByVal full As Boolean) Implements IRecordSet.Reset
+    Public Overridable Sub Reset(ByVal full As Boolean) Implements IRecordReader.Restore
         Dim locked As Boolean
         If _trackingEnabled Then
             locked = _changeTracker.TryLock()
@@ -427,15 +445,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnReset()
     End Sub
 
-    Public Sub Clear() Implements IBitVector.Clear
+    Public Sub Clear() Implements IRecordSet.Rewind
         Me.Clear(Nothing)
     End Sub
 
-    Public Function Blocks() As DataRow() Implements IBitVector.Blocks
-        Return _rows.ToArray()
-    End Function
+    Public ReadOnly Property Blocks() As ValueSequence() Implements IRecordReader.Cells
+        Get
+            Return _rows.ToArray()
+        End Get
+    End Property
 
-    Public Function GetBlock(ByVal index As Integer, ByVal preferClone As Boolean) As DataRow Implements IBitVector.GetBlock
+    Public Function GetBlock(ByVal index As Integer, ByVal preferClone As Boolean) As ValueSequence Implements IRecordSet.ReadAt
         If _trackingEnabled Then
             ' No Leave matches this Enter inside the method, so the exclusive hold lasts past the
             ' return.
@@ -451,7 +471,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
         ' _currentRow holds the Clone result, not the stored row. Current returns the stored row
         ' at _currentIndex, and Last returns this clone.
-        _currentRow = CType(_rows(_currentIndex).Clone(), DataRow)
+        _currentRow = CType(_rows(_currentIndex).Clone(), ValueSequence)
         Return _currentRow
     End Function
 
@@ -460,18 +480,19 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Protected Overridable Function GetCurrentKey() As Integer
-        Return _currentRow.Id()
+        Return _currentRow.RowId
     End Function
 
-    Public Function Count() As Integer Implements IBitVector.Count
-        Return ChangeCount2
-    End Function
+    Public Property Count() As Integer Implements IRecordSet.Capacity
+        Get
+            Return ChangeCount2
+        End Get
+        Set(ByVal value As Integer)
+            ChangeCount2 = value
+        End Set
+    End Property
 
-    Public Sub Count(ByVal value As Integer) Implements IBitVector.Count
-        ChangeCount2 = value
-    End Sub
-
-    Public Sub Flush() Implements IBitVector.Flush
+    Public Sub Flush() Implements IRecordSet.Compact
         ' This Enter of Update is matched by the Leave in Close, so calls must come in pairs.
         If _trackingEnabled Then
             _changeTracker.Enter(GameData.AccountStatus.Update)
@@ -488,7 +509,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         With _indexState
             .Reset()
             For i = 0 To _rows.Count - 1
-                .KeyMap().SetValue(_rows(i).Id(), i)
+                .KeyMap().SetValue(_rows(i).RowId, i)
             Next
             OnIndexesRebuilt()
         End With
@@ -497,7 +518,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnIndexesRebuilt()
     End Sub
 
-    Public Sub Close() Implements IBitVector.Close
+    Public Sub Close() Implements IRecordSet.Prune
         If _filterMap IsNot Nothing Then
             _filterMap.Reset()
             _filterMap = Nothing
@@ -508,25 +529,27 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Sort(ByVal allowAdd As Boolean, ByVal allowRemove As Boolean) Implements IBitVector.Sort
+    Public Sub Sort(ByVal allowAdd As Boolean, ByVal allowRemove As Boolean) Implements IRecordSet.Configure
         _allowAdd = allowAdd
         _allowRemove = allowRemove
     End Sub
 
-    Public Function Split(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IBitVector.Split
-        ' Without safe or tracking, this returns the live map, which may be Nothing. Otherwise it
-        ' returns a clone taken under shared access.
-        If Not safe OrElse Not _trackingEnabled Then
-            Return _lookupMap
-        End If
-        Dim copy As DisposableDictionary(Of Integer, Integer()) = Nothing
-        _changeTracker.BeginAccess(GameData.AccountStatus.Shared)
-        If _lookupMap IsNot Nothing Then
-            copy = CType(_lookupMap.Clone(), DisposableDictionary(Of Integer, Integer()))
-        End If
-        _changeTracker.EndAccess(GameData.AccountStatus.Shared)
-        Return copy
-    End Function
+    Public ReadOnly Property Split(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
+        Get
+            ' Without safe or tracking, this returns the live map, which may be Nothing. Otherwise it
+            ' returns a clone taken under shared access.
+            If Not safe OrElse Not _trackingEnabled Then
+                Return _lookupMap
+            End If
+            Dim copy As DisposableDictionary(Of Integer, Integer()) = Nothing
+            _changeTracker.BeginAccess(GameData.AccountStatus.Shared)
+            If _lookupMap IsNot Nothing Then
+                copy = CType(_lookupMap.Clone(), DisposableDictionary(Of Integer, Integer()))
+            End If
+            _changeTracker.EndAccess(GameData.AccountStatus.Shared)
+            Return copy
+        End Get
+    End Property
 
     ''' <summary>
     ''' Reset(True) runs first because it reads the fields nulled below. The _disposed flag makes a
@@ -553,37 +576,38 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         GC.SuppressFinalize(Me)
     End Sub
 
-    Public Sub Trim() Implements IBitVector.Trim
+    Public Sub Trim() Implements IRecordSet.Truncate
         _rowCountMark = _records.Count()
     End Sub
 
-    Public Sub Commit() Implements IBitVector.Commit
+    Public Sub Commit() Implements IRecordSet.Refresh
         ' BeginAccess here is matched by EndAccess in Rewind, so the two must be called in pairs.
         If _trackingEnabled Then
             _changeTracker.BeginAccess(GameData.AccountStatus.Shared)
         End If
     End Sub
 
-    Public Sub Rewind() Implements IBitVector.Rewind
+    Public Sub Rewind() Implements IRecordSet.Flush
         If _trackingEnabled Then
             _changeTracker.EndAccess(GameData.AccountStatus.Shared)
         End If
     End Sub
 
-    Public Function IsOpen() As Boolean Implements IBitVector.IsOpen
-        Return _isOpen
-    End Function
+    Public Property IsOpen() As Boolean Implements IRecordSet.IsLocked
+        Get
+            Return _isOpen
+        End Get
+        Set(ByVal value As Boolean)
+            _isOpen = value
+            ' Once on, tracking stays on. Setting False does not remove the tracker.
+            If value AndAlso Not _trackingEnabled Then
+                _trackingEnabled = True
+                _changeTracker = New SessionCache()
+            End If
+        End Set
+    End Property
 
-    Public Sub IsOpen(ByVal value As Boolean) Implements IBitVector.IsOpen
-        _isOpen = value
-        ' Once on, tracking stays on. Setting False does not remove the tracker.
-        If value AndAlso Not _trackingEnabled Then
-            _trackingEnabled = True
-            _changeTracker = New SessionCache()
-        End If
-    End Sub
-
-    Public Sub Replace(ByVal key As Integer, ByVal values As Integer()) Implements IBitVector.Replace
+    Public Sub Replace(ByVal key As Integer, ByVal values As Integer()) Implements IRecordSet.Move
         If _lookupMap Is Nothing Then
             _lookupMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
@@ -608,7 +632,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Replace(ByVal key As Integer, ByVal value As Integer) Implements IBitVector.Replace
+    Public Sub Replace(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Move
         Dim existing As Integer()
         ' While a fetched row is current and key resolves to its index, values are collected in
         ' _pendingKeys instead of _lookupMap, without duplicates.
@@ -638,7 +662,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Reverse() Implements IBitVector.Reverse
+    Public Sub Reverse() Implements IRecordSet.Sort
         ' This also discards the change-log entries written for key columns by Assign.
         If _lookupMap IsNot Nothing Then
             _lookupMap.Reset()
@@ -650,7 +674,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Function Find(ByVal key As Integer) As Integer Implements IBitVector.Find
+    Public Function Find(ByVal key As Integer) As Integer Implements IRecordSet.Find
         Dim slot As Integer
         With _indexState
             ' A key missing from the key map gives -1. Otherwise the stored slot is passed through
@@ -662,13 +686,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End With
     End Function
 
-    Public Function Current() As DataRow Implements IBitVector.Current
-        Return _rows(_currentIndex)
-    End Function
+    Public ReadOnly Property Current() As ValueSequence Implements IRecordSet.First
+        Get
+            Return _rows(_currentIndex)
+        End Get
+    End Property
 
-    Public Function Last() As DataRow Implements IBitVector.Last
-        Return _currentRow
-    End Function
+    Public ReadOnly Property Last() As ValueSequence Implements IRecordSet.Last
+        Get
+            Return _currentRow
+        End Get
+    End Property
 
 #End Region
 
