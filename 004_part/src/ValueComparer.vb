@@ -16,4 +16,43 @@ Friend Class ValueComparer
         Return True
     End Function
 
+    Friend Shared Function ArraysEqual(ByVal a As Integer(), ByVal b As Integer()) As Boolean
+        If a Is Nothing OrElse b Is Nothing Then
+            Return a Is b
+        End If
+        If a.Length <> b.Length Then
+            Return False
+        End If
+        For i As Integer = 0 To a.Length - 1
+            If a(i) <> b(i) Then
+                Return False
+            End If
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' 値の位置、なければ -1
+    ''' </summary>
+    Friend Shared Function IndexOf(ByVal value As Integer, ByVal values As Integer()) As Integer
+        Return Array.IndexOf(values, value)
+    End Function
+
+    Friend Shared Function Contains(ByVal value As Integer, ByVal values As Integer()) As Boolean
+        Return IndexOf(value, values) >= 0
+    End Function
+
+    ''' <summary>
+    ''' セルの値が等しいか (Nothing 同士は等しい、配列は要素ごとに比べる)
+    ''' </summary>
+    Friend Shared Function ValuesEqual(ByVal x As Object, ByVal y As Object) As Boolean
+        If x Is Nothing OrElse y Is Nothing Then
+            Return x Is y
+        End If
+        If TypeOf x Is Array AndAlso TypeOf y Is Array Then
+            Return CType(x, System.Collections.IStructuralEquatable).Equals(y, System.Collections.StructuralComparisons.StructuralEqualityComparer)
+        End If
+        Return x.Equals(y)
+    End Function
+
 End Class

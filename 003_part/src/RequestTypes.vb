@@ -1,0 +1,24 @@
+''' <summary>
+''' Types that 003's interfaces name and that no part declares. None of their members is read
+''' anywhere, so each is in its plainest form.
+''' </summary>
+Friend Class RequestContext
+End Class
+
+Friend Enum QueryOptions
+    None = 0
+End Enum
+
+Friend Enum RecordKind
+    None = 0
+End Enum
+
+Friend Delegate Sub Handler()
+
+''' <summary>
+''' What IRecordReader.Resolve finds: the row and its position (-1 and Nothing when no row matches).
+''' </summary>
+Friend Structure Reference
+    Public Position As Integer
+    Public Row As ValueSequence
+End Structure
