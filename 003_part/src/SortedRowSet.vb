@@ -158,49 +158,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub Write(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.Write
-        ' Clearing IsTracked first means the value is stored and keyed but gets no history entry.
-        If resetTracking AndAlso value.IsKey Then
-            value.IsKey = False
-        End If
-        Dim key As GameData.SizePair
-        If value.IsKey Then
-            Dim entry As GameData.SkillEntry = Nothing
-            If _rowHistory Is Nothing Then
-                _rowHistory = New BufferList(Of GameData.SkillEntry)(False)
-            End If
-            entry.Key = value.Id
-            ' The position is taken before the Add, so it equals the index the value receives. For
-            ' example, with three values already stored, the new entry records position 3. Compare
-            ' uses this position as the column index into a row.
-            entry.Position = _rowValues.Count
-            _rowHistory.Add(entry)
-        End If
-        _rowValues.Add(value)
-        key.Key = value.Id
-        key.SubKey = value.Size
-        _keyIndex.Add(key, _rowValues.Count - 1)
+        ' Clearing the flag first means the value is stored and keyed but gets no history entry.
+        RecordCore.AddField(_rowValues, _keyIndex, _rowHistory, value, resetTracking)
     End Sub
 
     Public Sub Write(ByVal fieldId As Short, ByVal dataType As DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
-        Dim value As New ColumnDefinition()
-        Dim key As GameData.SizePair
-        If tracked Then
-            Dim entry As GameData.SkillEntry = Nothing
-            If _rowHistory Is Nothing Then
-                _rowHistory = New BufferList(Of GameData.SkillEntry)(False)
-            End If
-            entry.Key = fieldId
-            entry.Position = _rowValues.Count
-            _rowHistory.Add(entry)
-        End If
-        value.Id = fieldId
-        value.Size = keyId
-        value.DataType = dataType
-        value.IsKey = tracked
-        _rowValues.Add(value)
-        key.Key = fieldId
-        key.SubKey = keyId
-        _keyIndex.Add(key, _rowValues.Count - 1)
+        RecordCore.AddField(_rowValues, _keyIndex, _rowHistory, RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
     End Sub
 
     Public Sub Store(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
@@ -458,52 +421,14 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Public Function Compare(ByVal cancel As Boolean, ByVal flag As Boolean) As Integer Implements IRecordSet.Compare
         _originalRow = _rows(_editIndex)
         Dim originalId As Integer = _originalRow.RowId
-        Dim newId As Integer
+        Dim newId As Integer = originalId
         If Not cancel Then
             ' The edited row is put in place before GetEditedKey, so overrides see the new row at
             ' _editIndex.
             _rows(_editIndex) = _editRow
             newId = GetEditedKey()
             If _editMode = GameData.RowMode.None Then
-                Dim oldValue As Object
-                Dim i As Integer
-                Dim columns As Integer()
-                Dim staleValue As Object
-                Dim j As Integer
-                If _rowHistory IsNot Nothing Then
-                    For i = 0 To _rowHistory.Count - 1
-                        Dim entry As GameData.SkillEntry = _rowHistory.Item(i)
-                        ' For each tracked field whose value changed, the replaced value is
-                        ' disposed. A non-Nothing value that is not IDisposable makes the
-                        ' DirectCast throw.
-                        If Not ValueComparer.ValuesEqual(_editRow.Item(entry.Position), _originalRow.Item(entry.Position)) Then
-                            oldValue = _originalRow.Item(entry.Position)
-                            If oldValue IsNot Nothing Then
-                                DirectCast(oldValue, IDisposable).Dispose()
-                            End If
-                        End If
-                    Next
-                End If
-                If _rowIndexMap IsNot Nothing Then
-                    columns = Nothing
-                    ' The map entry for the original row id is consumed here. Its changed column
-                    ' values are disposed and the entry is removed, and the map is dropped once
-                    ' empty.
-                    If _rowIndexMap.TryGetValue(originalId, columns) Then
-                        For j = 0 To columns.Length - 1
-                            If Not ValueComparer.ValuesEqual(_editRow.Item(columns(j)), _originalRow.Item(columns(j))) Then
-                                staleValue = _originalRow.Item(columns(j))
-                                If staleValue IsNot Nothing Then
-                                    DirectCast(staleValue, IDisposable).Dispose()
-                                End If
-                            End If
-                        Next
-                        _rowIndexMap.Remove(originalId)
-                        If _rowIndexMap.Count = 0 Then
-                            _rowIndexMap = Nothing
-                        End If
-                    End If
-                End If
+                RecordCore.DisposeReplaced(_editRow, _originalRow, _rowHistory, _rowIndexMap)
                 ' Columns queued by Move while this row was being edited are now recorded under
                 ' the edited row's id.
                 If _pendingRowKeys IsNot Nothing Then
@@ -682,40 +607,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub Swap(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Swap
-        If _rowIndexMap IsNot Nothing Then
-            Dim columns As Integer() = Nothing
-            If _rowIndexMap.TryGetValue(rowId, columns) Then
-                ' A column not listed for the row leaves the map unchanged.
-                Dim position As Integer = ValueComparer.IndexOf(column, columns)
-                If position >= 0 Then
-                    Dim remaining As Integer()
-                    ' The row id must resolve through Find, because a result of -1 would index
-                    ' outside the rows. The value is disposed before the column is dropped.
-                    Dim value As Object = _rows(Find(rowId)).Item(columns(position))
-                    If value IsNot Nothing Then
-                        DirectCast(value, IDisposable).Dispose()
-                    End If
-                    If columns.Length = 1 Then
-                        _rowIndexMap.Remove(rowId)
-                        If _rowIndexMap.Count = 0 Then
-                            _rowIndexMap = Nothing
-                            Return
-                        End If
-                    Else
-                        ' The column is removed by copying around it. For example, {3, 8, 9} with
-                        ' the column at position 1 becomes {3, 9}.
-                        remaining = New Integer(columns.Length - 2) {}
-                        If position > 0 Then
-                            Array.Copy(columns, remaining, position)
-                        End If
-                        If columns.Length - 2 >= position Then
-                            Array.Copy(columns, position + 1, remaining, position, columns.Length - position - 1)
-                        End If
-                        _rowIndexMap.Item(rowId) = remaining
-                    End If
-                End If
-            End If
-        End If
+        RecordCore.Unflag(_rows, Find(rowId), _rowIndexMap, rowId, column)
     End Sub
 
     Public Sub Move(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Move
@@ -784,6 +676,132 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             Return _editRow
         End Get
     End Property
+
+    ''' <summary>
+    ''' Sorts the rows on the columns and rebuilds the row positions.
+    ''' </summary>
+    Private Sub SetOrignalSort(ByVal columns As Integer())
+        RecordCore.SetSort(_rows, _rowValues, columns, _sortColumns, _comparer)
+        If _indexState IsNot Nothing Then
+            RebuildIndex()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Key hook: the row's key values map to its id (which an override of the Function may change).
+    ''' </summary>
+    Private Sub OnRowChanged(ByVal row As ValueSequence, ByVal rowId As Integer)
+        RecordCore.SetKey(_filterColumns, row, OnRowChanged(row, rowId, False), False, _singleIndex, _pairIndex, _tripleIndex)
+    End Sub
+
+    ''' <summary>
+    ''' Removes count rows from start, with their key entries and flags; positions are rebuilt, or
+    ''' reset when clearing.
+    ''' </summary>
+    Private Sub OnRowChanged(ByVal start As Integer, ByVal count As Integer, ByVal clearing As Boolean, ByVal dispose As Boolean)
+        Dim i As Integer
+        For i = start To start + count - 1
+            If _filterColumns IsNot Nothing Then
+                RecordCore.SetKey(_filterColumns, _rows(i), _rows(i).RowId, True, _singleIndex, _pairIndex, _tripleIndex)
+            End If
+            OnRowChanged(i, _rows(i))
+        Next
+        RecordCore.RemoveRows(_rows, start, count, dispose, _rowIndexMap, _rowHistory)
+        If _indexState IsNot Nothing Then
+            If clearing Then
+                _indexState.Reset()
+            Else
+                RebuildIndex()
+            End If
+        End If
+    End Sub
+
+    Public Function Match(ByVal value As Object, ByVal column As Integer, ByVal exact As Boolean) As Integer Implements IRecordReader.Match
+        Return RecordCore.ScanMatch(_rows, value, column)
+    End Function
+
+    Public Function Match(ByVal values As Object(), ByVal columns As Integer()) As Integer Implements IRecordReader.Match
+        Return RecordCore.ScanMatch(_rows, values, columns)
+    End Function
+
+    Public Function Collect(ByVal value As Object, ByVal column As Integer) As ValueSequence() Implements IRecordReader.Collect
+        Return RecordCore.Collect(_rows, value, column)
+    End Function
+
+    Public Function Rank(ByVal value As Object, ByVal column As Integer) As Integer() Implements IRecordReader.Rank
+        Return RecordCore.Rank(_rows, value, column)
+    End Function
+
+    Public Function Resolve(ByVal value As Object, ByVal column As Integer) As Reference Implements IRecordReader.Resolve
+        Return RecordCore.Resolve(_rows, value, column)
+    End Function
+
+    Public Function Read(ByVal index As Integer) As ValueSequence Implements IRecordReader.Read
+        Return GetRow(index)
+    End Function
+
+    Public Sub ReadBatch(ByVal indexes As Integer(), ByVal flags As Boolean(), ByVal start As Integer, ByVal count As Integer) Implements IRecordReader.ReadBatch
+        Throw RecordCore.ReadNotSupported()
+    End Sub
+
+    Public Function BeginRead(ByVal stream As IStreamWrapper, ByVal offset As Long, ByVal context As RequestContext, ByVal count As Integer, ByVal validate As Boolean, ByVal keepOpen As Boolean, ByVal async As Boolean) As OperationResult Implements IRecordReader.BeginRead
+        Throw RecordCore.ReadNotSupported()
+    End Function
+
+    Public Function BeginReadRange(ByVal stream As IStreamWrapper, ByVal offset As Long, ByVal start As Long, ByVal length As Long, ByVal context As RequestContext, ByVal count As Integer, ByVal validate As Boolean) As OperationResult Implements IRecordReader.BeginReadRange
+        Throw RecordCore.ReadNotSupported()
+    End Function
+
+    ''' <summary>
+    ''' Store at a position: key hook, the row inserted, positions rebuilt, then the insert hook.
+    ''' </summary>
+    Public Sub Insert(ByVal index As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean) Implements IRecordSet.Insert
+        Dim lockTaken As Boolean
+        If _isTracked Then
+            lockTaken = _lockManager.TryLock()
+        End If
+        Try
+            If _filterColumns IsNot Nothing Then
+                OnRowChanged(row, row.RowId)
+            End If
+            _rows.Insert(index, row)
+            If _indexState IsNot Nothing Then
+                RebuildIndex()
+            End If
+            OnRowChanged(index, row, notify, validate, 1)
+        Finally
+            If _isTracked Then
+                _lockManager.Unlock(lockTaken)
+            End If
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The row whose key columns hold keys, through the key table; defaultValue when none.
+    ''' </summary>
+    Public Function Lookup(ByVal keys As Object(), ByVal defaultValue As Object) As Object Implements IRecordSet.Lookup
+        Dim position As Integer = Find(RecordCore.FindKey(keys, _singleIndex, _pairIndex, _tripleIndex))
+        If position < 0 Then
+            Return defaultValue
+        End If
+        Return _rows(position)
+    End Function
+
+    ''' <summary>
+    ''' Puts the cursor back at its start.
+    ''' </summary>
+    Public Sub Rewind(ByRef position As GameData.Cursor) Implements IRecordSet.Rewind
+        position = Nothing
+    End Sub
+
+    Public Function Slice(ByVal index As Integer) As ValueSequence() Implements IRecordSet.Slice
+        Return RecordCore.Slice(_rows, index)
+    End Function
+
+    Public Function Slice(ByVal indexes As Integer()) As ValueSequence() Implements IRecordSet.Slice
+        Return RecordCore.Slice(_rows, indexes)
+    End Function
+
 
     Public Property Label As String Implements IRecordReader.Label
         Get

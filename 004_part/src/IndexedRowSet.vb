@@ -45,6 +45,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Private _isOpen As Boolean
     Protected _pendingKeys As Integer()
     Private _disposed As Boolean = False
+    Private _label As String
 
 #End Region
 
@@ -176,51 +177,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub Assign(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.Write
-        ' With clearKey the key flag is dropped before the check below, so no change-log entry is
-        ' written for this column.
-        If clearKey AndAlso column.IsKey() Then
-            column.IsKey = False
-        End If
-        Dim pair As GameData.SizePair
-        If column.IsKey() Then
-            Dim entry As New GameData.SkillEntry()
-            If _changeLog Is Nothing Then
-                _changeLog = New BufferList(Of GameData.SkillEntry)(False)
-            End If
-            entry.Key = column.Id()
-            ' This is read before the Add, so it equals the index the column gets in _records, the
-            ' same value stored in _recordIndexMap.
-            entry.Position = _records.Count()
-            _changeLog.Add(entry)
-        End If
-        _records.Add(column)
-        ' Lookups use the (Id, Size) pair, so the same id with a different size is a separate
-        ' entry.
-        pair.Key = column.Id()
-        pair.SubKey = column.Size()
-        _recordIndexMap.Add(pair, _records.Count() - 1)
+        ' With clearKey the key flag is dropped first, so no change-log entry is written for this
+        ' column.
+        RecordCore.AddField(_records, _recordIndexMap, _changeLog, column, clearKey)
     End Sub
 
     Public Sub Assign(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordReader.Write
-        Dim column As New ColumnDefinition()
-        Dim pair As GameData.SizePair
-        If isKey Then
-            Dim entry As New GameData.SkillEntry()
-            If _changeLog Is Nothing Then
-                _changeLog = New BufferList(Of GameData.SkillEntry)(False)
-            End If
-            entry.Key = id
-            entry.Position = _records.Count()
-            _changeLog.Add(entry)
-        End If
-        column.Id = id
-        column.Size = size
-        column.DataType = dataType
-        column.IsKey = isKey
-        _records.Add(column)
-        pair.Key = id
-        pair.SubKey = size
-        _recordIndexMap.Add(pair, _records.Count() - 1)
+        RecordCore.AddField(_records, _recordIndexMap, _changeLog, RecordCore.NewField(id, dataType, size, isKey), False)
     End Sub
 
     Public Sub AddRow(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal deferred As Boolean) Implements IRecordReader.Store
@@ -431,6 +394,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
                     _changeLog = Nothing
                 End If
             End If
+            _label = Nothing
         Catch ex As Exception
             If _trackingEnabled Then
                 _changeTracker.Unlock(locked)
@@ -696,6 +660,171 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Get
             Return _currentRow
         End Get
+    End Property
+
+
+    ''' <summary>
+    ''' Sorts the rows on the columns and rebuilds the row positions.
+    ''' </summary>
+    Public Sub Remove(ByVal columns As Integer())
+        RecordCore.SetSort(_rows, _records, columns, _sortColumns, _rowComparer)
+        If _indexState IsNot Nothing Then
+            RebuildIndexes()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Key hook: the row's key values map to its id (which an override of the Function may change).
+    ''' </summary>
+    Private Sub OnRowChanged(ByVal row As ValueSequence, ByVal rowId As Integer)
+        RecordCore.SetKey(_indexColumns, row, OnRowChanged(row, rowId, False), False, _index1, _index2, _index3)
+    End Sub
+
+    ''' <summary>
+    ''' Removes count rows from start, with their key entries and flags; positions are rebuilt, or
+    ''' reset when clearing.
+    ''' </summary>
+    Private Sub OnRowChanged(ByVal start As Integer, ByVal count As Integer, ByVal clearing As Boolean, ByVal dispose As Boolean)
+        Dim i As Integer
+        For i = start To start + count - 1
+            If _indexColumns IsNot Nothing Then
+                RecordCore.SetKey(_indexColumns, _rows(i), _rows(i).RowId, True, _index1, _index2, _index3)
+            End If
+            OnRowChanged(i, _rows(i))
+        Next
+        RecordCore.RemoveRows(_rows, start, count, dispose, _lookupMap, _changeLog)
+        If _indexState IsNot Nothing Then
+            If clearing Then
+                _indexState.Reset()
+            Else
+                RebuildIndexes()
+            End If
+        End If
+    End Sub
+
+    Public Function Store(ByVal value As Object, ByVal column As Integer, ByVal exact As Boolean) As Integer Implements IRecordReader.Match
+        Return RecordCore.ScanMatch(_rows, value, column)
+    End Function
+
+    Public Function Store(ByVal values As Object(), ByVal columns As Integer()) As Integer Implements IRecordReader.Match
+        Return RecordCore.ScanMatch(_rows, values, columns)
+    End Function
+
+    Public Function Collect(ByVal value As Object, ByVal column As Integer) As ValueSequence() Implements IRecordReader.Collect
+        Return RecordCore.Collect(_rows, value, column)
+    End Function
+
+    Public Function Rank(ByVal value As Object, ByVal column As Integer) As Integer() Implements IRecordReader.Rank
+        Return RecordCore.Rank(_rows, value, column)
+    End Function
+
+    Public Function Resolve(ByVal value As Object, ByVal column As Integer) As Reference Implements IRecordReader.Resolve
+        Return RecordCore.Resolve(_rows, value, column)
+    End Function
+
+    Public Function Read(ByVal index As Integer) As ValueSequence Implements IRecordReader.Read
+        Return RowAt(index)
+    End Function
+
+    Public Sub ReadBatch(ByVal indexes As Integer(), ByVal flags As Boolean(), ByVal start As Integer, ByVal count As Integer) Implements IRecordReader.ReadBatch
+        Throw RecordCore.ReadNotSupported()
+    End Sub
+
+    Public Function BeginRead(ByVal stream As IStreamWrapper, ByVal offset As Long, ByVal context As RequestContext, ByVal count As Integer, ByVal validate As Boolean, ByVal keepOpen As Boolean, ByVal async As Boolean) As OperationResult Implements IRecordReader.BeginRead
+        Throw RecordCore.ReadNotSupported()
+    End Function
+
+    Public Function BeginReadRange(ByVal stream As IStreamWrapper, ByVal offset As Long, ByVal start As Long, ByVal length As Long, ByVal context As RequestContext, ByVal count As Integer, ByVal validate As Boolean) As OperationResult Implements IRecordReader.BeginReadRange
+        Throw RecordCore.ReadNotSupported()
+    End Function
+
+    ''' <summary>
+    ''' Store at a position: key hook, the row inserted, positions rebuilt, then the insert hook.
+    ''' </summary>
+    Public Sub Insert(ByVal index As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean) Implements IRecordSet.Insert
+        Dim lockTaken As Boolean
+        If _trackingEnabled Then
+            lockTaken = _changeTracker.TryLock()
+        End If
+        Try
+            If _indexColumns IsNot Nothing Then
+                OnRowChanged(row, row.RowId)
+            End If
+            _rows.Insert(index, row)
+            If _indexState IsNot Nothing Then
+                RebuildIndexes()
+            End If
+            OnRowChanged(index, row, notify, validate, 1)
+        Finally
+            If _trackingEnabled Then
+                _changeTracker.Unlock(lockTaken)
+            End If
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The row whose key columns hold keys, through the key table; defaultValue when none.
+    ''' </summary>
+    Public Function Lookup(ByVal keys As Object(), ByVal defaultValue As Object) As Object Implements IRecordSet.Lookup
+        Dim position As Integer = Find(RecordCore.FindKey(keys, _index1, _index2, _index3))
+        If position < 0 Then
+            Return defaultValue
+        End If
+        Return _rows(position)
+    End Function
+
+    ''' <summary>
+    ''' Puts the cursor back at its start.
+    ''' </summary>
+    Public Sub Clear(ByRef position As GameData.Cursor) Implements IRecordSet.Rewind
+        position = Nothing
+    End Sub
+
+    Public Function Slice(ByVal index As Integer) As ValueSequence() Implements IRecordSet.Slice
+        Return RecordCore.Slice(_rows, index)
+    End Function
+
+    Public Function Slice(ByVal indexes As Integer()) As ValueSequence() Implements IRecordSet.Slice
+        Return RecordCore.Slice(_rows, indexes)
+    End Function
+
+    Public Function Compare(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer Implements IRecordSet.Compare
+        _originalRow = _rows(_currentIndex)
+        Dim newId As Integer = _originalRow.RowId
+        If Not cancel Then
+            ' The clone is put in place before GetCurrentKey, so overrides see the new row.
+            _rows(_currentIndex) = _currentRow
+            newId = GetCurrentKey()
+            If _currentMode = GameData.RowMode.None Then
+                RecordCore.DisposeReplaced(_currentRow, _originalRow, _changeLog, _lookupMap)
+                If _pendingKeys IsNot Nothing Then
+                    Replace(_currentRow.RowId, _pendingKeys)
+                End If
+            End If
+        End If
+        _preferClone = False
+        _currentIndex = -1
+        _pendingIndex = -1
+        _currentRow = Nothing
+        _originalRow = Nothing
+        _pendingKeys = Nothing
+        If _trackingEnabled Then
+            _changeTracker.Leave(GameData.AccountStatus.Exclusive)
+        End If
+        Return newId
+    End Function
+
+    Public Sub Swap(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Swap
+        RecordCore.Unflag(_rows, Find(key), _lookupMap, key, value)
+    End Sub
+
+    Public Property Label As String Implements IRecordReader.Label
+        Get
+            Return _label
+        End Get
+        Set(ByVal value As String)
+            _label = value
+        End Set
     End Property
 
 #End Region
