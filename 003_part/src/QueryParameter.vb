@@ -14,6 +14,15 @@ Partial Friend Class QueryParameter
     Public Sub New()
     End Sub
 
+    Public Property Value() As Object
+        Get
+            Return _value
+        End Get
+        Set(ByVal value As Object)
+            _value = value
+        End Set
+    End Property
+
     Public Function Clone() As Object Implements ICloneable.Clone
         ' A value that is Nothing or not ICloneable is shared with the copy. Only an ICloneable
         ' value gets its own Clone.

@@ -5,11 +5,11 @@ Partial Friend Class RowStoreBase
     ''' The value list, key index and row collection are created with each instance, so the empty
     ''' constructor leaves a usable store.
     ''' </summary>
-    Protected _valueList As ItemCache(Of FieldValue) = New ItemCache(Of FieldValue)(False)
-    Protected _keyIndexMap As KeyIndex(Of RowKey, Integer) = New KeyIndex(Of RowKey, Integer)(False)
-    Protected _rowStore As RowCollection(Of Cell) = New RowCollection(Of Cell)(False)
+    Protected _valueList As BufferList(Of ColumnDefinition) = New BufferList(Of ColumnDefinition)(False)
+    Protected _keyIndexMap As ArrayMap(Of GameData.SizePair, Integer) = New ArrayMap(Of GameData.SizePair, Integer)(False)
+    Protected _rowStore As CloneableList(Of ValueSequence) = New CloneableList(Of ValueSequence)(False)
     Protected _sortOrderColumns As Integer()
-    Protected _rowComparer As IComparer(Of Cell)
+    Protected _rowComparer As IComparer(Of ValueSequence)
     Private _isDisposed As Boolean = False
     Private _label As String
 
@@ -19,6 +19,160 @@ Partial Friend Class RowStoreBase
     Public Sub Dispose() Implements IDisposable.Dispose
         DisposeCore(True)
         GC.SuppressFinalize(Me)
+    End Sub
+
+    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+        Get
+            Return _valueList(index)
+        End Get
+    End Property
+
+    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+        Get
+            Return _valueList(_keyIndexMap.GetValue(RecordCore.FieldKey(fieldId, keyId)))
+        End Get
+    End Property
+
+    Public ReadOnly Property FindKeyIndex(ByVal fieldId As Short, ByVal keyId As Short) As Integer Implements IRecordReader.FindKeyIndex
+        Get
+            Return RecordCore.FieldIndex(_keyIndexMap, fieldId, keyId)
+        End Get
+    End Property
+
+    Public ReadOnly Property FieldCount As Integer Implements IRecordReader.FieldCount
+        Get
+            Return _valueList.Count
+        End Get
+    End Property
+
+    Public ReadOnly Property Length As Integer Implements IRecordReader.Length
+        Get
+            Return _rowStore.Count
+        End Get
+    End Property
+
+    Public ReadOnly Property GetRow(ByVal index As Integer) As ValueSequence Implements IRecordReader.GetRow
+        Get
+            Return _rowStore(index)
+        End Get
+    End Property
+
+    Public ReadOnly Property Offsets As Integer() Implements IRecordReader.Offsets
+        Get
+            Return _sortOrderColumns
+        End Get
+    End Property
+
+    Public ReadOnly Property Cells As ValueSequence() Implements IRecordReader.Cells
+        Get
+            Return _rowStore.ToArray()
+        End Get
+    End Property
+
+    Public Property Label As String Implements IRecordReader.Label
+        Get
+            Return _label
+        End Get
+        Set(ByVal value As String)
+            _label = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' A reader keeps no history of tracked fields, so the list built here is dropped.
+    ''' </summary>
+    Public Sub Write(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.Write
+        RecordCore.AddField(_valueList, _keyIndexMap, Nothing, value, resetTracking)
+    End Sub
+
+    Public Sub Write(ByVal fieldId As Short, ByVal dataType As RENVEDOR.Common.RENVEDORDefine.DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
+        Write(RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
+    End Sub
+
+    Public Sub Store(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
+        _rowStore.Add(row)
+    End Sub
+
+    Public Sub Seek(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
+        RecordCore.RemoveRows(_rowStore, index, 1, dispose, Nothing, Nothing)
+    End Sub
+
+    Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
+        RecordCore.RemoveRows(_rowStore, start, count, True, Nothing, Nothing)
+    End Sub
+
+    Public Overridable Sub Commit() Implements IRecordReader.Commit
+        Skip(0, _rowStore.Count, True)
+    End Sub
+
+    Public Overridable Sub Restore(ByVal clearAll As Boolean) Implements IRecordReader.Restore
+        Commit()
+        _sortOrderColumns = Nothing
+        _rowComparer = Nothing
+        _valueList.Reset()
+        _keyIndexMap.Reset()
+        _label = Nothing
+    End Sub
+
+    Public Sub Remove(ByVal index As Integer) Implements IRecordReader.Remove
+        RecordCore.SetSort(_rowStore, _valueList, New Integer() {index}, _sortOrderColumns, _rowComparer)
+    End Sub
+
+    Public Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
+        If value Is Nothing Then
+            Return Nothing
+        End If
+        Dim index As Integer = Match(value, column, False)
+        If index < 0 Then
+            Return Nothing
+        End If
+        Return _rowStore(index)
+    End Function
+
+    Public Function Match(ByVal value As Object, ByVal column As Integer, ByVal exact As Boolean) As Integer Implements IRecordReader.Match
+        Return RecordCore.ScanMatch(_rowStore, value, column)
+    End Function
+
+    Public Function Match(ByVal values As Object(), ByVal columns As Integer()) As Integer Implements IRecordReader.Match
+        Return RecordCore.ScanMatch(_rowStore, values, columns)
+    End Function
+
+    Public Function Collect(ByVal value As Object, ByVal column As Integer) As ValueSequence() Implements IRecordReader.Collect
+        Return RecordCore.Collect(_rowStore, value, column)
+    End Function
+
+    Public Function Rank(ByVal value As Object, ByVal column As Integer) As Integer() Implements IRecordReader.Rank
+        Return RecordCore.Rank(_rowStore, value, column)
+    End Function
+
+    Public Function Resolve(ByVal value As Object, ByVal column As Integer) As Reference Implements IRecordReader.Resolve
+        Return RecordCore.Resolve(_rowStore, value, column)
+    End Function
+
+    Public Function Read(ByVal index As Integer) As ValueSequence Implements IRecordReader.Read
+        Return GetRow(index)
+    End Function
+
+    Public Sub ReadBatch(ByVal indexes As Integer(), ByVal flags As Boolean(), ByVal start As Integer, ByVal count As Integer) Implements IRecordReader.ReadBatch
+        Throw RecordCore.ReadNotSupported()
+    End Sub
+
+    Public Function BeginRead(ByVal stream As IStreamWrapper, ByVal offset As Long, ByVal context As RequestContext, ByVal count As Integer, ByVal validate As Boolean, ByVal keepOpen As Boolean, ByVal async As Boolean) As OperationResult Implements IRecordReader.BeginRead
+        Throw RecordCore.ReadNotSupported()
+    End Function
+
+    Public Function BeginReadRange(ByVal stream As IStreamWrapper, ByVal offset As Long, ByVal start As Long, ByVal length As Long, ByVal context As RequestContext, ByVal count As Integer, ByVal validate As Boolean) As OperationResult Implements IRecordReader.BeginReadRange
+        Throw RecordCore.ReadNotSupported()
+    End Function
+
+    Protected Overridable Sub DisposeCore(ByVal disposing As Boolean)
+        If Not _isDisposed Then
+            Restore(True)
+            _valueList = Nothing
+            _keyIndexMap = Nothing
+            _rowStore = Nothing
+        End If
+        _isDisposed = True
     End Sub
 
 End Class

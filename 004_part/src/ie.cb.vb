@@ -117,7 +117,7 @@ Friend Class SortedEntryList(Of TKey, TValue)
         _AutoDispose = AutoDispose
 
         ' インスタンスを生成して設定
-        _Comparer = DirectCast(CObj(New KeyedComparer(Of TValue)), System.Collections.Generic.IComparer(Of GameData.KeyValueEntry(Of TKey, TValue)))
+        _Comparer = DirectCast(CObj(New SortKeyComparer(Of TValue)), System.Collections.Generic.IComparer(Of GameData.KeyValueEntry(Of TKey, TValue)))
 
     End Sub
 
@@ -140,7 +140,7 @@ Friend Class SortedEntryList(Of TKey, TValue)
         If Comparer Is Nothing Then
 
             ' インスタンスを生成して設定
-            _Comparer = DirectCast(CObj(New KeyedComparer(Of TValue)), System.Collections.Generic.IComparer(Of GameData.KeyValueEntry(Of TKey, TValue)))
+            _Comparer = DirectCast(CObj(New SortKeyComparer(Of TValue)), System.Collections.Generic.IComparer(Of GameData.KeyValueEntry(Of TKey, TValue)))
 
         Else
 
