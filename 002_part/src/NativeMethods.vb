@@ -435,6 +435,13 @@ Friend Class NativeMethods
     ''' Every icon handle from ExtractIconEx, SHGetFileInfo or ExtractAssociatedIcon must be passed
     ''' here once, or it leaks.
     ''' </summary>
+    ''' <summary>
+    ''' Plays the system sound of a message type (MB_ICON* value).
+    ''' </summary>
+    <DllImport("user32.dll", EntryPoint:="MessageBeep")>
+    Public Shared Function MessageBeep(ByVal type As Integer) As Boolean
+    End Function
+
     <DllImport("user32.dll", EntryPoint:="DestroyIcon")>
     <SuppressUnmanagedCodeSecurity>
     Public Shared Function DestroyIcon(ByVal iconHandle As IntPtr) As Integer

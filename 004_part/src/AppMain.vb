@@ -33,13 +33,13 @@ Friend Module AppMain
         Try
             Select Case kind
                 Case MessageKind.Question
-                    System.Media.SystemSounds.Question.Play()
+                    NativeMethods.MessageBeep(&H20)
                 Case MessageKind.Warning
-                    System.Media.SystemSounds.Exclamation.Play()
+                    NativeMethods.MessageBeep(&H30)
                 Case MessageKind.Critical
-                    System.Media.SystemSounds.Hand.Play()
+                    NativeMethods.MessageBeep(&H10)
                 Case Else
-                    System.Media.SystemSounds.Asterisk.Play()
+                    NativeMethods.MessageBeep(&H40)
             End Select
         Catch ex As Exception
         End Try

@@ -1,21 +1,27 @@
-Imports System.Media
-
 Partial Friend Class UiHelper
 
     ''' <summary>
-    ''' Plays the system sound of a severity; Silent plays none.
+    ''' Plays the system sound of a severity; Silent plays none. Where user32 is absent (Mono), none.
     ''' </summary>
     Public Shared Sub PlaySound(ByVal severity As ApplicationInfo.MessageSeverity)
+        Dim type As Integer
         Select Case severity
             Case ApplicationInfo.MessageSeverity.Information
-                SystemSounds.Asterisk.Play()
+                type = &H40
             Case ApplicationInfo.MessageSeverity.Question
-                SystemSounds.Question.Play()
+                type = &H20
             Case ApplicationInfo.MessageSeverity.Warning
-                SystemSounds.Exclamation.Play()
+                type = &H30
             Case ApplicationInfo.MessageSeverity.Error, ApplicationInfo.MessageSeverity.Critical
-                SystemSounds.Hand.Play()
+                type = &H10
+            Case Else
+                Return
         End Select
+        Try
+            WindowApi.MessageBeep(type)
+        Catch ex As EntryPointNotFoundException
+        Catch ex As DllNotFoundException
+        End Try
     End Sub
 
 End Class

@@ -38,6 +38,13 @@ Friend Class WindowApi
     Public Shared Function ShowWindow(ByVal hWnd As IntPtr, ByVal command As Integer) As Boolean
     End Function
 
+    ''' <summary>
+    ''' Plays the system sound of a message type (MB_ICON* value).
+    ''' </summary>
+    <DllImport("user32.dll")>
+    Public Shared Function MessageBeep(ByVal type As Integer) As Boolean
+    End Function
+
     <DllImport("user32.dll")>
     Public Shared Function SetForegroundWindow(ByVal hWnd As IntPtr) As Boolean
     End Function
