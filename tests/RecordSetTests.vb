@@ -1,0 +1,204 @@
+Imports System.Threading.Tasks
+Imports RENVEDOR.Common.RENVEDORDefine
+Imports Xunit
+
+''' <summary>The record-set twins and the simple-reader twins, through 003's interfaces.</summary>
+Public Class RecordSetTests
+
+    Friend Class Owned
+        Implements IDisposable
+        Public Disposed As Boolean
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Disposed = True
+        End Sub
+    End Class
+
+    Private Shared Function NewReader(ByVal kind As String) As IRecordReader
+        Select Case kind
+            Case "SortedRowSet" : Return New SortedRowSet(Of Integer, Integer, Integer)()
+            Case "IndexedRowSet" : Return New IndexedRowSet(Of Integer, Integer, Integer)()
+            Case "RowStoreBase" : Return New RowStoreBase()
+            Case Else : Return New RecordSetBase()
+        End Select
+    End Function
+
+    ''' <summary>Field 0 a number, field 1 a name; row ids 100, 101, ... hold values(i) and "r" &amp; i.</summary>
+    Private Shared Function Fill(ByVal reader As IRecordReader, ByVal ParamArray values As Integer()) As IRecordReader
+        reader.Write(1, DataTypes.Int32, 0, False)
+        reader.Write(New ColumnDefinition() With {.Id = 2, .DataType = DataTypes.String}, False)
+        For i As Integer = 0 To values.Length - 1
+            Dim row As New ValueSequence(100 + i, reader.FieldCount)
+            row(0) = values(i)
+            row(1) = "r" & i
+            reader.Store(row, False, False, False)
+        Next
+        Return reader
+    End Function
+
+    Private Shared Function Ids(ByVal reader As IRecordReader) As Integer()
+        Return Array.ConvertAll(reader.Cells, Function(r) r.RowId)
+    End Function
+
+    <Theory>
+    <InlineData("SortedRowSet")>
+    <InlineData("IndexedRowSet")>
+    Public Sub StoreFindAfterRemovalsAndSort(ByVal kind As String)
+        Dim rs As IRecordSet = DirectCast(NewReader(kind), IRecordSet)
+        rs.Assign(0)
+        Fill(rs, 5, 3, 9, 1, 7)
+        Assert.Equal(5, rs.Length)
+        Assert.Equal(2, rs.FieldCount)
+        Assert.Equal(9, rs.GetRow(2)(0))
+        Assert.Equal(DataTypes.String, rs.GetFieldValueByKey(2, 0).DataType)
+        Assert.Equal(1, rs.FindKeyIndex(2, 0))
+        Assert.Equal(-1, rs.FindKeyIndex(9, 9))
+
+        rs.Seek(1, True)
+        rs.Skip(0, 1, True)
+        rs.Remove(0)
+        Assert.Equal(New Integer() {103, 104, 102}, Ids(rs))
+        Dim late As New ValueSequence(105, 2)
+        late(0) = 4
+        rs.Store(late, False, False, False)
+        For Each id As Integer In New Integer() {102, 103, 104, 105}
+            Assert.Equal(Array.IndexOf(Ids(rs), id), rs.Find(id))
+        Next
+        Assert.Equal(-1, rs.Find(100))
+
+        ' Binary search on the sort column: found at i gives -i-1, else the insertion point.
+        rs.Seek(3, True)
+        Assert.Equal(-2, rs.IndexOf(CObj(7)))
+        Assert.Equal(2, rs.IndexOf(CObj(8)))
+        Assert.Equal(104, rs.Search("r4", 1).RowId)
+        Assert.Null(rs.Search(Nothing, 1))
+        Assert.Equal(0, rs.Match(New Object() {1, "r3"}, New Integer() {0, 1}))
+        Assert.Equal(-1, rs.Match(New Object() {1, "r4"}, New Integer() {0, 1}))
+        Assert.Equal(102, DirectCast(rs.Lookup(New Object() {9}, Nothing), ValueSequence).RowId)
+        Assert.Equal("none", rs.Lookup(New Object() {5}, "none"))
+    End Sub
+
+    <Theory>
+    <InlineData("SortedRowSet")>
+    <InlineData("IndexedRowSet")>
+    Public Sub EditCancelKeepsAndCommitReplacesAndReleasesTheHold(ByVal kind As String)
+        Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 1, 2), IRecordSet)
+        rs.IsLocked = True
+        Dim edit As ValueSequence = rs.ReadAt(1, True)
+        edit(1) = "changed"
+        Assert.Equal("r1", rs.GetRow(1)(1))
+        Assert.Same(edit, rs.Last)
+        Assert.Equal(101, rs.Compare(True, False))
+        Assert.Equal("r1", rs.GetRow(1)(1))
+
+        rs.ReadAt(1, True)(1) = "x"
+        Assert.Equal(101, rs.Compare(False, False))
+        Assert.Equal("x", rs.GetRow(1)(1))
+        ' The edit's exclusive hold is left, so another thread can store.
+        Assert.True(Task.Run(Sub() rs.Store(New ValueSequence(102, 2), False, False, False)).Wait(5000))
+        Assert.Equal(2, rs.Find(102))
+    End Sub
+
+    <Theory>
+    <InlineData("SortedRowSet")>
+    <InlineData("IndexedRowSet")>
+    Public Sub HoldsBlockOtherWritersUntilEnded(ByVal kind As String)
+        Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 1), IRecordSet)
+        rs.IsLocked = True
+        rs.Compact()
+        rs.Refresh()
+        rs.Store(New ValueSequence(101, 2), False, False, False)
+        Dim other As Task = Task.Run(Sub() rs.Store(New ValueSequence(102, 2), False, False, False))
+        Assert.False(other.Wait(300))
+        rs.Flush()
+        Assert.False(other.Wait(300))
+        rs.Prune()
+        Assert.True(other.Wait(5000))
+        Assert.Equal(3, rs.Length)
+    End Sub
+
+    <Theory>
+    <InlineData("SortedRowSet")>
+    <InlineData("IndexedRowSet")>
+    Public Sub FlaggedValuesAreDisposedWhenUnflaggedOrReplaced(ByVal kind As String)
+        Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 1), IRecordSet)
+        Dim first As New Owned(), second As New Owned(), third As New Owned()
+        rs.GetRow(0)(1) = first
+        rs.Move(100, New Integer() {1})
+        rs.Move(100, 1)
+        Assert.Equal(New Integer() {1}, rs.GetIndexPairs(False)(100))
+        rs.Swap(100, 1)
+        Assert.True(first.Disposed)
+        Assert.Null(rs.GetIndexPairs(False))
+
+        ' Committing an edit disposes the flagged value it replaced; a column flagged during the
+        ' edit is flagged after it.
+        rs.GetRow(0)(1) = second
+        rs.Move(100, 1)
+        rs.ReadAt(0, True)(1) = third
+        rs.Move(100, 0)
+        rs.Compare(False, False)
+        Assert.True(second.Disposed)
+        Assert.False(third.Disposed)
+        Assert.Equal(New Integer() {0}, rs.GetIndexPairs(True)(100))
+
+        ' Sort hands ownership back: nothing is disposed.
+        rs.Move(100, 1)
+        rs.Sort()
+        Assert.Null(rs.GetIndexPairs(False))
+        rs.Seek(0, True)
+        Assert.False(third.Disposed)
+    End Sub
+
+    <Theory>
+    <InlineData("SortedRowSet")>
+    <InlineData("IndexedRowSet")>
+    Public Sub CommitClearsRowsAndRestoreEmptiesEverything(ByVal kind As String)
+        Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 2, 1), IRecordSet)
+        Dim owned As New Owned()
+        rs.Assign(0)
+        rs.Remove(0)
+        rs.Label = "label"
+        rs.GetRow(0)(1) = owned
+        rs.Move(101, 1)
+        rs.Commit()
+        Assert.True(owned.Disposed)
+        Assert.Equal(0, rs.Length)
+        Assert.Equal(2, rs.FieldCount)
+        Assert.Equal(-1, rs.Find(101))
+        Assert.Equal("label", rs.Label)
+
+        rs.Store(New ValueSequence(7, 2), False, False, False)
+        rs.Restore(True)
+        Assert.Equal(0, rs.Length)
+        Assert.Equal(0, rs.FieldCount)
+        Assert.Null(rs.Offsets)
+        Assert.Null(rs.Indexes)
+        Assert.Null(rs.Label)
+        Assert.Equal(-1, rs.Find(7))
+        rs.Dispose()
+        rs.Dispose()
+    End Sub
+
+    <Theory>
+    <InlineData("RowStoreBase")>
+    <InlineData("RecordSetBase")>
+    Public Sub SimpleReaderStoresSortsSearchesAndClears(ByVal kind As String)
+        Dim reader As IRecordReader = Fill(NewReader(kind), 5, 3, 9, 3)
+        reader.Remove(0)
+        Assert.Equal(New Integer() {0}, reader.Offsets)
+        Assert.Equal(New Object() {3, 3, 5, 9}, Array.ConvertAll(reader.Cells, Function(r) r(0)))
+        Assert.Equal(102, reader.Search(9, 0).RowId)
+        Assert.Equal(2, reader.Rank(3, 0).Length)
+        Assert.Equal(2, reader.Resolve(5, 0).Position)
+        Assert.Equal(-1, reader.Match(4, 0, False))
+        reader.Seek(0, True)
+        Assert.Equal(3, reader.Length)
+        reader.Commit()
+        Assert.Equal(0, reader.Length)
+        Assert.Equal(2, reader.FieldCount)
+        reader.Restore(True)
+        Assert.Equal(0, reader.FieldCount)
+        reader.Dispose()
+    End Sub
+
+End Class
