@@ -666,7 +666,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' <summary>
     ''' Sorts the rows on the columns and rebuilds the row positions.
     ''' </summary>
-    Public Sub Remove(ByVal columns As Integer())
+    Private Sub Remove(ByVal columns As Integer())
         RecordCore.SetSort(_rows, _records, columns, _sortColumns, _rowComparer)
         If _indexState IsNot Nothing Then
             RebuildIndexes()
