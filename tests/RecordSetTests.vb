@@ -55,6 +55,7 @@ Public Class RecordSetTests
 
         rs.Seek(1, True)
         rs.Skip(0, 1, True)
+        Assert.Equal(2, rs.Find(104))
         rs.Remove(0)
         Assert.Equal(New Integer() {103, 104, 102}, Ids(rs))
         Dim late As New ValueSequence(105, 2)
