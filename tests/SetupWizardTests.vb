@@ -93,14 +93,17 @@ Public Class SetupWizardTests
             Dim first = DirectCast(Page(wizard), InstallTypePanel)
             first.RadioButton4.Checked = True
             wizard.btnNext.PerformClick()
-            Assert.IsType(Of OptionPanel)(Page(wizard))
+            Assert.IsType(Of LicenseAgreementForm)(Page(wizard))
             Assert.True(wizard.btnBack.Enabled)
             Assert.Equal("RadioButton4", wizard.Values()("InstallTypePanel"))
             wizard.btnBack.PerformClick()
             Assert.Same(first, Page(wizard))
             Assert.True(first.RadioButton4.Checked)
             wizard.btnNext.PerformClick()
-            wizard.btnNext.PerformClick()
+            DirectCast(Page(wizard), LicenseAgreementForm).rdbAgree.Checked = True
+            Do While wizard.Visible
+                wizard.btnNext.PerformClick()
+            Loop
             Assert.Equal(DialogResult.OK, wizard.DialogResult)
             Assert.False(wizard.Visible)
         End Using

@@ -10,6 +10,8 @@ Friend Class AppConfig
     Public Const ProductName As String = "RENVEDOR DirectServer"
     Public Const DatabaseFolderKey As String = "DatabaseFolder"
     Public Const KeyIncludedKey As String = "KeyIncluded"
+    Public Const ClashContentKey As String = "ClashContent"
+    Public Const ClashSolutionKey As String = "ClashSolution"
     Public Const SelectAllKey As Char = ChrW(1)
     Public Const SettingsFileName As String = "DirectServerSetup.txt"
     Public Const AutoStartArgument As String = "/auto"

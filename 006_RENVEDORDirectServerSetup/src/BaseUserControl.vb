@@ -16,6 +16,13 @@ Partial Friend Class BaseUserControl
 
 
     ''' <summary>
+    ''' Whether the wizard's Next button is enabled on this page.
+    ''' </summary>
+    Public Overridable Function CanMoveNext() As Boolean
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Gives the focus to the checked radio button, else to the first visible one in tab order.
     ''' Pages call it from their Enter handler.
     ''' </summary>

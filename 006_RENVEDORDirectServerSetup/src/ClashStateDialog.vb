@@ -24,4 +24,31 @@ Friend Class ClashStateDialog
         ShowClashState()
     End Sub
 
+    ''' <summary>
+    ''' Shows the clash state saved in the setup settings: what clashed and how it can be solved.
+    ''' Once cleared, both boxes stay empty.
+    ''' </summary>
+    Private Sub ShowClashState()
+        If clashCleared Then
+            txtContent.Text = String.Empty
+            txtPossibleSolution.Text = String.Empty
+        Else
+            txtContent.Text = AppConfig.GetSetting(AppConfig.ClashContentKey)
+            txtPossibleSolution.Text = AppConfig.GetSetting(AppConfig.ClashSolutionKey)
+        End If
+        btnClearClashState.Enabled = txtContent.TextLength > 0
+    End Sub
+
+    ''' <summary>
+    ''' Removes the clash state from the saved settings.
+    ''' </summary>
+    Private Sub btnClearClashState_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClearClashState.Click
+        Dim settings As Dictionary(Of String, String) = AppConfig.LoadSettings()
+        settings.Remove(AppConfig.ClashContentKey)
+        settings.Remove(AppConfig.ClashSolutionKey)
+        AppConfig.SaveSettings(settings)
+        clashCleared = True
+        ShowClashState()
+    End Sub
+
 End Class

@@ -58,4 +58,23 @@ Partial Class EncryptionOptionsForm2
         chkScrambleFile.Checked = ConfigReader.GetScrambleFile(False)
         UpdateControlState(False)
     End Sub
+
+    ''' <summary>
+    ''' The key and file settings are usable only while data is encrypted. The include radios
+    ''' are left as OnLoad set them, so a set encrypt file keeps them locked.
+    ''' </summary>
+    Private Sub UpdateControlState(ByVal changed As Boolean)
+        Dim encrypting As Boolean = Not rdbNotEncrypt.Checked
+        mChanged = mChanged OrElse changed
+        txtEncryptKey.Enabled = encrypting
+        btnGenerate.Enabled = encrypting
+        btnCreateEncrypt.Enabled = encrypting
+        Panel1.Enabled = encrypting
+        txtEncryptFile.Enabled = encrypting
+        Button2.Enabled = encrypting
+    End Sub
+
+    Private Sub rdbNotEncrypt_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdbNotEncrypt.CheckedChanged
+        UpdateControlState(True)
+    End Sub
 End Class

@@ -28,6 +28,10 @@ Friend Interface IWizardStep
     ''' The wizard's string settings.
     ''' </summary>
     Function Values() As DisposingDictionary(Of String, String)
+    ''' <summary>
+    ''' Enables Next as the current page allows.
+    ''' </summary>
+    Sub UpdateButtons()
 End Interface
 
 ''' <summary>

@@ -28,6 +28,11 @@ Partial Class LicenseAgreementForm
 
 #Region "Enum"
 
+    ''' <summary>
+    ''' The licence document, shipped beside the program as plain text.
+    ''' </summary>
+    Public Const DocumentFileName As String = "LicenseAgreement.txt"
+
     Public Enum LicenseAgreementState As Short
         Pending = 0
         Opened = 1
@@ -45,6 +50,39 @@ Partial Class LicenseAgreementForm
         rdbAgree.Text = Localizer.GetResource(LangResourceIds.Agree)
         rdbNotAgree.Text = Localizer.GetResource(LangResourceIds.NotAgree)
         GroupBox1.Text = Localizer.GetResource(LangResourceIds.Precautions)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the licence document into mStream and shows it as plain text. A missing document
+    ''' leaves the box empty.
+    ''' </summary>
+    Private Sub LoadDocument()
+        Dim path As String = SetupReserve.GetBaseFolder(True) & DocumentFileName
+        If Not SetupReserve.FileExists(path) Then
+            Return
+        End If
+        mStream = New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read)
+        mContentsType = LicenseAgreementState.Opened
+        rtxDocument.LoadFile(mStream, RichTextBoxStreamType.PlainText)
+        mContentsType = LicenseAgreementState.Reading
+    End Sub
+
+    ''' <summary>
+    ''' The wizard moves on only when the user agrees.
+    ''' </summary>
+    Public Overrides Function CanMoveNext() As Boolean
+        Return rdbAgree.Checked
+    End Function
+
+    Private Sub rdbAgree_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdbAgree.CheckedChanged
+        If rdbAgree.Checked Then
+            mContentsType = LicenseAgreementState.Accepted
+        Else
+            mContentsType = LicenseAgreementState.Declined
+        End If
+        If Me.GetSetupSettings() IsNot Nothing Then
+            Me.GetSetupSettings().UpdateButtons()
+        End If
     End Sub
 
     ''' <summary>

@@ -22,4 +22,24 @@ Partial Class ProtocolSelectionPanel
     'コード エディターを使って変更しないでください。
     Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton()
+        Me.SuspendLayout()
+        Me.RadioButton1.Location = New System.Drawing.Point(24, 16)
+        Me.RadioButton1.Size = New System.Drawing.Size(420, 22)
+        Me.RadioButton1.TabIndex = 0
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton2.Location = New System.Drawing.Point(24, 44)
+        Me.RadioButton2.Size = New System.Drawing.Size(420, 22)
+        Me.RadioButton2.TabIndex = 1
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.Controls.Add(Me.RadioButton1)
+        Me.Controls.Add(Me.RadioButton2)
+        Me.Name = "ProtocolSelectionPanel"
+        Me.Size = New System.Drawing.Size(456, 240)
+        Me.ResumeLayout(False)
+    End Sub
 End Class

@@ -23,4 +23,8 @@ Partial Class ProtocolSelectionPanel
         Me.RadioButton2.Text = Localizer.GetResource(LangResourceIds.SplitFiles)
     End Sub
 
+    Private Sub ProtocolSelectionPanel_Enter(ByVal sender As Object, ByVal e As EventArgs)
+        FocusChoice()
+    End Sub
+
 End Class

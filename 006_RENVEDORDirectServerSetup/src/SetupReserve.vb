@@ -19,6 +19,21 @@ Friend Class SetupReserve
         Return folder
     End Function
 
+    ''' <summary>
+    ''' Formats a number with digits decimals, grouped when groupDigits is True. -1 takes the
+    ''' system's decimals and -2 the number's own, which FormatNumber does not take.
+    ''' </summary>
+    Public Shared Function FormatValue(ByVal value As Object, ByVal digits As Integer, ByVal groupDigits As Boolean) As String
+        Dim group As TriState = TriState.False
+        If groupDigits Then
+            group = TriState.True
+        End If
+        If digits = -2 Then
+            Return CDbl(value).ToString(If(groupDigits, "#,##0.##########", "0.##########"))
+        End If
+        Return FormatNumber(value, digits, TriState.UseDefault, TriState.UseDefault, group)
+    End Function
+
     Public Shared Function FileExists(ByVal path As String) As Boolean
         Return System.IO.File.Exists(path)
     End Function

@@ -3,7 +3,7 @@ Partial Friend Class WizardForm
     ''' <summary>
     ''' The pages in step order; step 0 is the install type page that OnLoad shows.
     ''' </summary>
-    Private Shared ReadOnly StepTypes() As Type = {GetType(InstallTypePanel), GetType(OptionPanel)}
+    Private Shared ReadOnly StepTypes() As Type = {GetType(InstallTypePanel), GetType(LicenseAgreementForm), GetType(OptionPanel), GetType(ProtocolSelectionPanel), GetType(DatabaseOptionsForm), GetType(DatabasePathPanel), GetType(EncryptionOptionsForm2)}
 
     ''' <summary>
     ''' Builds the controls, disables Back and seeds the string settings with the saved ones, so a
@@ -73,6 +73,11 @@ Partial Friend Class WizardForm
         Panel2.Controls.Add(page)
         page.Focus()
         btnBack.Enabled = _stepIndex > 0
+        UpdateButtons()
+    End Sub
+
+    Public Sub UpdateButtons() Implements IWizardStep.UpdateButtons
+        btnNext.Enabled = DirectCast(Panel2.Controls(0), BaseUserControl).CanMoveNext()
     End Sub
 
     ''' <summary>
