@@ -101,9 +101,9 @@ Public Class SetupWizardTests
             Assert.True(first.RadioButton4.Checked)
             wizard.btnNext.PerformClick()
             DirectCast(Page(wizard), LicenseAgreementForm).rdbAgree.Checked = True
-            Do While wizard.Visible
-                wizard.btnNext.PerformClick()
-            Loop
+            For count As Integer = 1 To 10
+                If wizard.Visible Then wizard.btnNext.PerformClick()
+            Next
             Assert.Equal(DialogResult.OK, wizard.DialogResult)
             Assert.False(wizard.Visible)
         End Using

@@ -16,6 +16,13 @@ Partial Friend Class BaseUserControl
 
 
     ''' <summary>
+    ''' The host of this page, late bound (the wizard, which holds the port setting page).
+    ''' </summary>
+    Public Function lqm() As Object
+        Return Me.FindForm()
+    End Function
+
+    ''' <summary>
     ''' Whether the wizard's Next button is enabled on this page.
     ''' </summary>
     Public Overridable Function CanMoveNext() As Boolean

@@ -49,19 +49,21 @@ Friend Class NetworkSettingsForm
         Dim i As Integer
 
         portList = CType(Me.lqm().objPortSettingPage.GetList(AppConfig.kza), js)
-        ' The list is sized to Count up front, so SetItemAt fills every index from 0 to Count - 1.
+        ' The list is sized to Count up front, so SetItemAtIndex fills every index from 0 to Count - 1.
         ' An empty portList leaves cmbDsn empty.
         portNames = New ManagedArrayList(Of String)(DirectCast(portList, jt).Count, False, False)
 
         For i = 0 To DirectCast(portList, jt).Count - 1
-            portNames.SetItemAt(i, portList.GetItem(i).rl(1))
+            portNames.SetItemAtIndex(portList.GetItem(i).rl(1), i)
         Next
 
         ' The sort must come before AddRange, because the combo shows items in the order it
         ' receives them.
         portNames.SortItems(New k())
 
-        cmbDsn.Items.AddRange(portNames.ToTrimmedArray())
+        If portNames.Count > 0 Then
+            cmbDsn.Items.AddRange(portNames.ToTrimmedArray())
+        End If
 
         ' portData is loaded only after the combo is filled.
         portData = ArrayHelpers.aha()

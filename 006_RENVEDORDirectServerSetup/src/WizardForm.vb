@@ -3,7 +3,12 @@ Partial Friend Class WizardForm
     ''' <summary>
     ''' The pages in step order; step 0 is the install type page that OnLoad shows.
     ''' </summary>
-    Private Shared ReadOnly StepTypes() As Type = {GetType(InstallTypePanel), GetType(LicenseAgreementForm), GetType(OptionPanel), GetType(ProtocolSelectionPanel), GetType(DatabaseOptionsForm), GetType(DatabasePathPanel), GetType(EncryptionOptionsForm2)}
+    ''' <summary>
+    ''' The saved port lists that NetworkSettingsForm reads through lqm().
+    ''' </summary>
+    Public ReadOnly objPortSettingPage As New PortSettingPage
+
+    Private Shared ReadOnly StepTypes() As Type = {GetType(InstallTypePanel), GetType(LicenseAgreementForm), GetType(OptionPanel), GetType(ProtocolSelectionPanel), GetType(DatabaseOptionsForm), GetType(DatabasePathPanel), GetType(EncryptionOptionsForm2), GetType(NetworkSettingsForm)}
 
     ''' <summary>
     ''' Builds the controls, disables Back and seeds the string settings with the saved ones, so a
