@@ -9,6 +9,41 @@ Partial Friend Class BackupInfoForm
     End Sub
 
     ''' <summary>
+    ''' The record, with the folder chosen by Change.
+    ''' </summary>
+    Public ReadOnly Property BackupRecord() As AppConfig.BackupRecord
+        Get
+            Return _backupRecord
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Change picks another backup folder in ConnectionInfoForm; its files and its date become the
+    ''' record's.
+    ''' </summary>
+    Private Sub btnChange_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnChange.Click
+        Dim contents As New AppConfig.SetupState
+        Dim folder As String
+        If _backupRecord.Files IsNot Nothing AndAlso _backupRecord.Files.Length > 0 Then
+            contents.TargetPath = System.IO.Path.GetDirectoryName(_backupRecord.Files(0))
+        End If
+        Using dialog As New ConnectionInfoForm(ConnectionInfoForm.ConnectionInfoMode.Default, contents)
+            If dialog.ShowDialog(Me) <> DialogResult.OK Then
+                Return
+            End If
+            folder = dialog.DirectoryContents.TargetPath
+        End Using
+        If Not System.IO.Directory.Exists(folder) Then
+            Return
+        End If
+        _backupRecord.Files = System.IO.Directory.GetFiles(folder)
+        Array.Sort(_backupRecord.Files)
+        _backupRecord.BackupTimestamp = System.IO.Directory.GetLastWriteTime(folder)
+        lblBackupDateTime.Text = _backupRecord.BackupTimestamp.ToString(ArrayHelpers.DateTimeFormat)
+        ShowBackupFiles()
+    End Sub
+
+    ''' <summary>
     ''' Lists the record's files that exist: backup time, path, file date and size.
     ''' </summary>
     Private Sub ShowBackupFiles()

@@ -13,6 +13,22 @@ Partial Class ConnectionInfoForm
         ' InitializeComponent() 呼び出しの後で初期化を追加します
 
     End Sub
+
+    ''' <summary>
+    ''' A dialog in the given mode for the given values; after OK, DirectoryContents holds what the
+    ''' boxes show.
+    ''' </summary>
+    Public Sub New(ByVal mode As ConnectionInfoMode, ByVal contents As AppConfig.SetupState)
+        Me.New()
+        mWhatKindOfDialogNumber = mode
+        mDirectoryContents = contents
+    End Sub
+
+    Public ReadOnly Property DirectoryContents() As AppConfig.SetupState
+        Get
+            Return mDirectoryContents
+        End Get
+    End Property
     ''' <summary>
     ''' The mode decides the labels, the title and which text boxes receive the account data.
     ''' </summary>
@@ -67,6 +83,33 @@ Partial Class ConnectionInfoForm
         txtDirectoryChange.Text = mDirectoryContents.TargetPath
         txtDisplayComment.Text = Me.mDirectoryContents.DisplayComment
 
+    End Sub
+
+    ''' <summary>
+    ''' OK reads the boxes back the way OnLoad filled them.
+    ''' </summary>
+    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
+        If (mWhatKindOfDialogNumber = ConnectionInfoMode.[Single]) Then
+            mDirectoryContents.Account = txtUser.Text
+            mDirectoryContents.Password = txtPassword.Text
+        Else
+            mDirectoryContents.Account = txtPassword.Text
+        End If
+        mDirectoryContents.TargetPath = txtDirectoryChange.Text
+        mDirectoryContents.DisplayComment = txtDisplayComment.Text
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        Using dialog As New FolderBrowserDialog
+            dialog.SelectedPath = txtDirectoryChange.Text
+            If dialog.ShowDialog(Me) = DialogResult.OK Then
+                txtDirectoryChange.Text = dialog.SelectedPath
+            End If
+        End Using
+    End Sub
+
+    Private Sub btnClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClear.Click
+        txtDisplayComment.Clear()
     End Sub
 
     ''' <summary>

@@ -37,8 +37,8 @@ Partial Class FileListForm
         Dim oFileSharingExportConfig As ManagedArrayList(Of ArrayHelpers.ShareEntry)
         Dim oIoFindFileSize As ArrayHelpers.TextIndex
         oFileSharingExportConfig = SetupReserve.GetShareEntries()
-        For iCounter As Integer = 0 To oFileSharingExportConfig.GetCount() - 1
-            Dim eachConfig As ArrayHelpers.ShareEntry = oFileSharingExportConfig.ItemAt(iCounter)
+        For iCounter As Integer = 0 To oFileSharingExportConfig.Count - 1
+            Dim eachConfig As ArrayHelpers.ShareEntry = oFileSharingExportConfig.Item(iCounter)
             If (eachConfig.Kind = ArrayHelpers.EntryKind.File) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
                 If (ObjectHelper.IsMatch(eachConfig.Info, ArrayHelpers.FilePattern1)) OrElse (ObjectHelper.IsMatch(eachConfig.Info, ArrayHelpers.FilePattern2)) Then
                     Dim oListitem As New ListViewItem

@@ -34,6 +34,10 @@ End Interface
 ''' The progress dialog as its worker sees it.
 ''' </summary>
 Friend Interface IProgressReporter
+    ''' <summary>
+    ''' Ends the work with its result and closes the dialog.
+    ''' </summary>
+    Sub Finish(ByVal result As ArrayHelpers.WorkResult)
 End Interface
 
 Friend Interface IBinaryFile

@@ -38,8 +38,8 @@ Partial Class ItemListForm
 
         Dim oListitem As ListViewItem
         Dim oItemList As ManagedArrayList(Of ArrayHelpers.ListEntry) = ListHelper.GetEntries()
-        For iCounter As Integer = 0 To oItemList.GetCount() - 1
-            Dim eachItem As ArrayHelpers.ListEntry = oItemList.ItemAt(iCounter)
+        For iCounter As Integer = 0 To oItemList.Count - 1
+            Dim eachItem As ArrayHelpers.ListEntry = oItemList.Item(iCounter)
             ' A new ListViewItem is created on each pass, so rows never share an instance even
             ' though the variable is reused.
             oListitem = New ListViewItem

@@ -16,6 +16,14 @@ Friend Class ModeSelectForm
 
     End Sub
 
+    ''' <summary>
+    ''' A dialog for one conflict state; the chosen mode is the checked rdbMode.
+    ''' </summary>
+    Public Sub New(ByVal state As ArrayHelpers.gb)
+        Me.New()
+        conflictState = state
+    End Sub
+
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim resId As RENVEDORDefine.LangMessageIds
         Dim msgInfo As ArrayHelpers.RequestInfo

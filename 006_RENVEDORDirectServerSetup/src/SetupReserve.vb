@@ -23,4 +23,33 @@ Friend Class SetupReserve
         Return System.IO.File.Exists(path)
     End Function
 
+    ''' <summary>
+    ''' The entries of the server's share: the files and folders of the saved database folder, or
+    ''' of the base folder when none is saved. Info is the entry's full path; a folder has Size 0.
+    ''' </summary>
+    Public Shared Function GetShareEntries() As ManagedArrayList(Of ArrayHelpers.ShareEntry)
+        Dim entries As New ManagedArrayList(Of ArrayHelpers.ShareEntry)(False)
+        Dim entry As ArrayHelpers.ShareEntry
+        Dim folder As String = AppConfig.GetSetting(AppConfig.DatabaseFolderKey)
+        If folder = String.Empty Then
+            folder = GetBaseFolder(False)
+        End If
+        If Not System.IO.Directory.Exists(folder) Then
+            Return entries
+        End If
+        For Each info As System.IO.FileSystemInfo In New System.IO.DirectoryInfo(folder).GetFileSystemInfos()
+            entry = New ArrayHelpers.ShareEntry
+            entry.Name = info.Name
+            entry.Info = info.FullName
+            If TypeOf info Is System.IO.FileInfo Then
+                entry.Kind = ArrayHelpers.EntryKind.File
+                entry.Size = DirectCast(info, System.IO.FileInfo).Length
+            Else
+                entry.Kind = ArrayHelpers.EntryKind.Folder
+            End If
+            entries.Append(entry)
+        Next
+        Return entries
+    End Function
+
 End Class
