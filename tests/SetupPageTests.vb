@@ -65,6 +65,9 @@ Public Class SetupPageTests
                 wizard.btnNext.PerformClick()
                 If wizard.Visible Then
                     seen.Add(Page(wizard).GetType())
+                    If TypeOf Page(wizard) Is ProtocolSelectionPanel Then
+                        Assert.True(DirectCast(Page(wizard), ProtocolSelectionPanel).RadioButton1.Focused)
+                    End If
                     If TypeOf Page(wizard) Is DatabasePathPanel Then
                         Assert.Equal("/srv/db", DirectCast(Page(wizard), DatabasePathPanel).txtDataBaseDirectory.Text)
                     End If

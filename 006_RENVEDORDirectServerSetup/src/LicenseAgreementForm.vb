@@ -26,12 +26,12 @@ Partial Class LicenseAgreementForm
 
 #End Region
 
-#Region "Enum"
-
     ''' <summary>
     ''' The licence document, shipped beside the program as plain text.
     ''' </summary>
     Public Const DocumentFileName As String = "LicenseAgreement.txt"
+
+#Region "Enum"
 
     Public Enum LicenseAgreementState As Short
         Pending = 0

@@ -6,7 +6,7 @@ Partial Friend Class OptionPanel2
     ''' </summary>
     Private Sub ApplySelection()
         Dim radio As System.Windows.Forms.Control
-        Integer.TryParse(AppConfig.GetSetting(Me.Name).Replace("RadioButton", String.Empty), _selectedIndex)
+        Integer.TryParse(AppConfig.GetSetting(Me.GetType().Name).Replace("RadioButton", String.Empty), _selectedIndex)
         If _selectedIndex > 0 Then
             radio = Me.Controls("RadioButton" & _selectedIndex)
             If radio IsNot Nothing Then

@@ -1,14 +1,16 @@
 Partial Friend Class WizardForm
 
     ''' <summary>
-    ''' The pages in step order; step 0 is the install type page that OnLoad shows.
-    ''' </summary>
-    ''' <summary>
     ''' The saved port lists that NetworkSettingsForm reads through lqm().
     ''' </summary>
     Public ReadOnly objPortSettingPage As New PortSettingPage
 
-    Private Shared ReadOnly StepTypes() As Type = {GetType(InstallTypePanel), GetType(LicenseAgreementForm), GetType(OptionPanel), GetType(ProtocolSelectionPanel), GetType(DatabaseOptionsForm), GetType(DatabasePathPanel), GetType(EncryptionOptionsForm2), GetType(NetworkSettingsForm)}
+    ''' <summary>
+    ''' The pages in step order; step 0 is the install type page that OnLoad shows.
+    ''' </summary>
+    Private Shared ReadOnly StepTypes() As Type = {GetType(InstallTypePanel), GetType(LicenseAgreementForm),
+        GetType(OptionPanel), GetType(ProtocolSelectionPanel), GetType(DatabaseOptionsForm), GetType(DatabasePathPanel),
+        GetType(EncryptionOptionsForm2), GetType(NetworkSettingsForm)}
 
     ''' <summary>
     ''' Builds the controls, disables Back and seeds the string settings with the saved ones, so a
@@ -76,7 +78,7 @@ Partial Friend Class WizardForm
         End If
         Panel2.Controls.Clear()
         Panel2.Controls.Add(page)
-        page.Focus()
+        Me.ActiveControl = page
         btnBack.Enabled = _stepIndex > 0
         UpdateButtons()
     End Sub
