@@ -160,6 +160,9 @@ Public Class SetupPageTests
             page.txtPort.Text = "12"
             page.txtPort.Text = "1a"
             Assert.Equal("12", page.txtPort.Text)
+            page.txtDomain.Text = "host.example"
+            page.txtDomain.Text = "host example"
+            Assert.Equal("host.example", page.txtDomain.Text)
         End Using
         Save()
         Using wizard As New WizardForm(), page As New NetworkSettingsForm()
