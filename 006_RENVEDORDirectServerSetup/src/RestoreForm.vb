@@ -1,8 +1,8 @@
 Partial Friend Class RestoreForm
 
     ''' <summary>
-    ''' Opens BackupInfoForm for a new backup taken now; on OK the backup joins the list, which
-    ''' shows the backups by time, newest first.
+    ''' Opens BackupInfoForm for a new backup taken now; on OK the backup, as the dialog leaves it,
+    ''' joins the list, which shows the backups by time, newest first.
     ''' </summary>
     Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdd.Click
         Dim record As New AppConfig.BackupRecord
@@ -11,6 +11,7 @@ Partial Friend Class RestoreForm
             If dialog.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then
                 Return
             End If
+            record = dialog.BackupRecord
         End Using
         _backupRecords.Append(record)
         _backupRecords.SortItems(New BackupDateComparer())
