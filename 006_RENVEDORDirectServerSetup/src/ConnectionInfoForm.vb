@@ -29,6 +29,7 @@ Partial Class ConnectionInfoForm
             Return mDirectoryContents
         End Get
     End Property
+
     ''' <summary>
     ''' The mode decides the labels, the title and which text boxes receive the account data.
     ''' </summary>
