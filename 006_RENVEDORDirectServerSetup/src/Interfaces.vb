@@ -28,12 +28,20 @@ Friend Interface IWizardStep
     ''' The wizard's string settings.
     ''' </summary>
     Function Values() As DisposingDictionary(Of String, String)
+    ''' <summary>
+    ''' Enables Next as the current page allows.
+    ''' </summary>
+    Sub UpdateButtons()
 End Interface
 
 ''' <summary>
 ''' The progress dialog as its worker sees it.
 ''' </summary>
 Friend Interface IProgressReporter
+    ''' <summary>
+    ''' Ends the work with its result and closes the dialog.
+    ''' </summary>
+    Sub Finish(ByVal result As ArrayHelpers.WorkResult)
 End Interface
 
 Friend Interface IBinaryFile
