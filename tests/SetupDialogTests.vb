@@ -3,6 +3,7 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports RENVEDOR.DirectServerSetup
+Imports SetupConfig = RENVEDOR.DirectServerSetup.AppConfig
 Imports Xunit
 
 ''' <summary>The setup program's dialogs, its filtered text box and its collections.</summary>
@@ -10,22 +11,22 @@ Imports Xunit
 Public Class SetupDialogTests
     Implements IDisposable
 
-    Private ReadOnly _savedSettingsPath As String = AppConfig.SettingsFilePath
+    Private ReadOnly _savedSettingsPath As String = SetupConfig.SettingsFilePath
     Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
 
     Public Sub New()
         Directory.CreateDirectory(_folder)
-        AppConfig.SettingsFilePath = Path.Combine(_folder, "settings.txt")
+        SetupConfig.SettingsFilePath = Path.Combine(_folder, "settings.txt")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        AppConfig.SettingsFilePath = _savedSettingsPath
+        SetupConfig.SettingsFilePath = _savedSettingsPath
         Directory.Delete(_folder, True)
     End Sub
 
-    ''' <summary>Saves the folder as the database folder, which makes AppConfig.lbg() True.</summary>
+    ''' <summary>Saves the folder as the database folder, which makes SetupConfig.lbg() True.</summary>
     Private Sub SaveDatabaseFolder(ByVal folder As String)
-        File.WriteAllText(AppConfig.SettingsFilePath, AppConfig.DatabaseFolderKey & vbTab & folder)
+        File.WriteAllText(SetupConfig.SettingsFilePath, SetupConfig.DatabaseFolderKey & vbTab & folder)
     End Sub
 
     Private Function MakeFile(ByVal name As String, ByVal size As Long) As String
@@ -76,7 +77,7 @@ Public Class SetupDialogTests
             Invoke(form, "OnKeyDown", New KeyEventArgs(Keys.Escape))
             Assert.True(form.IsDisposed)
         End Using
-        File.Delete(AppConfig.SettingsFilePath)
+        File.Delete(SetupConfig.SettingsFilePath)
         Using form As New ModeSelectForm(ArrayHelpers.gb.RECEIVE_NORMAL)
             form.Show()
             Assert.Equal("R1 warn modified data", form.txtMessage.Text)
@@ -148,7 +149,7 @@ Public Class SetupDialogTests
 
     <Fact>
     Public Sub ConnectionInfoPutsTheAccountByMode()
-        Dim contents As New AppConfig.SetupState With {.Account = "bob", .Password = "pw", .TargetPath = "/tmp"}
+        Dim contents As New SetupConfig.SetupState With {.Account = "bob", .Password = "pw", .TargetPath = "/tmp"}
         Using form As New ConnectionInfoForm(ConnectionInfoForm.ConnectionInfoMode.Single, contents)
             form.Show()
             Assert.Equal({"Add directory to share", "User name", "Password", "bob", "pw"},
@@ -166,7 +167,7 @@ Public Class SetupDialogTests
 
     <Fact>
     Public Sub BackupInfoShowsTheDateAndFilesAndChangeReadsAnotherFolder()
-        Dim record As New AppConfig.BackupRecord With {.BackupTimestamp = New Date(2020, 1, 2, 3, 4, 5),
+        Dim record As New SetupConfig.BackupRecord With {.BackupTimestamp = New Date(2020, 1, 2, 3, 4, 5),
                                                        .Files = {MakeFile("a.db", 1), Path.Combine(_folder, "gone.db")}}
         Dim other As String = Directory.CreateDirectory(Path.Combine(_folder, "other")).FullName
         File.WriteAllText(Path.Combine(other, "x.db"), "x")
@@ -205,7 +206,7 @@ Public Class SetupDialogTests
             Dim digit As New KeyPressEventArgs("3"c)
             Invoke(box, "OnKeyPress", digit)
             Assert.False(digit.Handled)
-            Dim selectAll As New KeyPressEventArgs(AppConfig.SelectAllKey)
+            Dim selectAll As New KeyPressEventArgs(SetupConfig.SelectAllKey)
             Invoke(box, "OnKeyPress", selectAll)
             Assert.True(selectAll.Handled)
             Assert.Equal(2, box.SelectionLength)
@@ -297,12 +298,12 @@ Public Class SetupDialogTests
 
     <Fact>
     Public Sub CloneableListTrimsAndClones()
-        Dim list As New CloneableList(Of Item)(True)
+        Dim list As New RENVEDOR.DirectServerSetup.CloneableList(Of Item)(True)
         For n = 1 To 10
             list.Add(New Item With {.Name = n.ToString()})
         Next
         Dim first = list(0)
-        Dim copy = DirectCast(list.Clone(), CloneableList(Of Item))
+        Dim copy = DirectCast(list.Clone(), RENVEDOR.DirectServerSetup.CloneableList(Of Item))
         Assert.NotSame(first, copy(0))
         Assert.Equal("1", copy(0).Name)
         list.RemoveRangeAndDispose(0, 7)

@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports RENVEDOR.DirectServerSetup
+Imports SetupConfig = RENVEDOR.DirectServerSetup.AppConfig
 Imports Xunit
 
 ''' <summary>The setup wizard's pages, each hosted in a shown wizard or form.</summary>
@@ -12,8 +13,8 @@ Public Class SetupPageTests
     Private ReadOnly _settingsFile As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
 
     Public Sub New()
-        AppConfig.SettingsFilePath = _settingsFile
-        AppConfig.AutoStarted = False
+        SetupConfig.SettingsFilePath = _settingsFile
+        SetupConfig.AutoStarted = False
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -150,7 +151,7 @@ Public Class SetupPageTests
 
     <Fact>
     Public Sub NetworkPageSortsThePortListAndFiltersItsBoxes()
-        Save("PortList" & AppConfig.kza & vbTab & "80,b;81,a")
+        Save("PortList" & SetupConfig.kza & vbTab & "80,b;81,a")
         Using wizard As New WizardForm(), page As New NetworkSettingsForm()
             wizard.Panel2.Controls.Add(page)
             wizard.Show()
@@ -183,7 +184,7 @@ Public Class SetupPageTests
             page.btnClearClashState.PerformClick()
             Assert.Equal(String.Empty, page.txtContent.Text & page.txtPossibleSolution.Text)
         End Using
-        Assert.Equal(String.Empty, AppConfig.GetSetting(AppConfig.ClashContentKey))
+        Assert.Equal(String.Empty, SetupConfig.GetSetting(SetupConfig.ClashContentKey))
     End Sub
 
     <Fact>
