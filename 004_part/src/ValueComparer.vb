@@ -17,9 +17,6 @@ Friend Class ValueComparer
     End Function
 
     Friend Shared Function ArraysEqual(ByVal a As Integer(), ByVal b As Integer()) As Boolean
-        If a Is Nothing OrElse b Is Nothing Then
-            Return a Is b
-        End If
         If a.Length <> b.Length Then
             Return False
         End If
