@@ -63,7 +63,9 @@ Partial Friend Class AsyncFileStore
         Close()
         Try
             _fileStream = New IO.FileStream(path, mode, access, share, If(buffered, 4096, 1), options)
-            If _fileStream.CanWrite AndAlso _fileStream.Length < initialLength Then _fileStream.SetLength(initialLength)
+            If _fileStream.CanWrite AndAlso _fileStream.Length < initialLength Then
+                _fileStream.SetLength(initialLength)
+            End If
         Catch ex As Exception
             Close()
             Return ToResult(ex)
@@ -84,8 +86,12 @@ Partial Friend Class AsyncFileStore
     ''' running gives Code2 and stays pending.
     ''' </summary>
     Private Function EndPending(ByVal wait As Boolean) As OperationResult
-        If _asyncResult Is Nothing Then Return GameData.IoResult.Code0
-        If Not wait AndAlso Not _asyncResult.IsCompleted Then Return GameData.IoResult.Code2
+        If _asyncResult Is Nothing Then
+            Return GameData.IoResult.Code0
+        End If
+        If Not wait AndAlso Not _asyncResult.IsCompleted Then
+            Return GameData.IoResult.Code2
+        End If
         Dim pending As Threading.Tasks.Task = CType(_asyncResult, Threading.Tasks.Task)
         _asyncResult = Nothing
         Try
@@ -101,7 +107,9 @@ Partial Friend Class AsyncFileStore
     ''' </summary>
     Private Function BeginPending(ByVal start As Func(Of Threading.Tasks.Task)) As OperationResult
         Dim result As OperationResult = EndPending(True)
-        If result <> GameData.IoResult.Code0 Then Return result
+        If result <> GameData.IoResult.Code0 Then
+            Return result
+        End If
         Try
             _asyncResult = start()
         Catch ex As Exception
@@ -115,17 +123,23 @@ Partial Friend Class AsyncFileStore
     ''' </summary>
     Public Function SeekAsync(ByVal offset As Long, ByVal origin As IO.SeekOrigin) As OperationResult Implements IFileStreamHandle.SeekAsync
         Dim result As OperationResult = EndPending(True)
-        If result <> GameData.IoResult.Code0 Then Return result
+        If result <> GameData.IoResult.Code0 Then
+            Return result
+        End If
         Return Seek(offset, origin)
     End Function
 
     Public Function ReadAsync(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer) As OperationResult Implements IFileStreamHandle.ReadAsync
-        If _isWriteOnly Then Return GameData.IoResult.CodeMinus1
+        If _isWriteOnly Then
+            Return GameData.IoResult.CodeMinus1
+        End If
         Return BeginPending(Function() _fileStream.ReadAsync(buffer, offset, count))
     End Function
 
     Public Function WriteAsync(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer) As OperationResult Implements IFileStreamHandle.WriteAsync
-        If Not CanWrite Then Return GameData.IoResult.CodeMinus1
+        If Not CanWrite Then
+            Return GameData.IoResult.CodeMinus1
+        End If
         Return BeginPending(Function() _fileStream.WriteAsync(buffer, offset, count))
     End Function
 
@@ -138,7 +152,9 @@ Partial Friend Class AsyncFileStore
     ''' </summary>
     Public Function FlushBuffer() As Integer Implements IFileStreamHandle.FlushBuffer
         Dim result As OperationResult = EndPending(True)
-        If result <> GameData.IoResult.Code0 Then Return result
+        If result <> GameData.IoResult.Code0 Then
+            Return result
+        End If
         Try
             _fileStream.Flush(True)
         Catch ex As Exception
@@ -151,15 +167,21 @@ Partial Friend Class AsyncFileStore
     ''' With wait, waits for a pending asynchronous call first; without, gives Code2 while it runs.
     ''' </summary>
     Public Function ReadBlock(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer, ByVal wait As Boolean) As OperationResult Implements IFileStreamHandle.ReadBlock
-        If _isWriteOnly Then Return GameData.IoResult.CodeMinus1
+        If _isWriteOnly Then
+            Return GameData.IoResult.CodeMinus1
+        End If
         Dim result As OperationResult = EndPending(wait)
-        If result <> GameData.IoResult.Code0 Then Return result
+        If result <> GameData.IoResult.Code0 Then
+            Return result
+        End If
         Return Read(buffer, offset, count)
     End Function
 
     Public Function WriteBlock(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer, ByVal flush As Boolean) As OperationResult Implements IFileStreamHandle.WriteBlock
         Dim result As OperationResult = EndPending(True)
-        If result <> GameData.IoResult.Code0 Then Return result
+        If result <> GameData.IoResult.Code0 Then
+            Return result
+        End If
         Return Write(buffer, offset, count, flush)
     End Function
 
@@ -180,7 +202,9 @@ Partial Friend Class AsyncFileStore
     ''' </summary>
     Public Overrides Sub Close()
         EndPending(True)
-        If _fileStream IsNot Nothing Then _fileStream.Close()
+        If _fileStream IsNot Nothing Then
+            _fileStream.Close()
+        End If
         _fileStream = Nothing
         _isDisposed = True
     End Sub

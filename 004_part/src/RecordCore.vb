@@ -184,13 +184,25 @@ Friend Module RecordCore
         Dim values As Object() = KeyValues(row, columns)
         Select Case columns.Length
             Case 1
-                If remove Then index1.Remove(CType(values(0), TKey1)) Else index1.Add(CType(values(0), TKey1), rowId)
+                If remove Then
+                    index1.Remove(CType(values(0), TKey1))
+                Else
+                    index1.Add(CType(values(0), TKey1), rowId)
+                End If
             Case 2
                 Dim pair As GameData.DualKeyEntry(Of TKey1, TKey2) = DualKey(Of TKey1, TKey2)(values)
-                If remove Then index2.Remove(pair) Else index2.Add(pair, rowId)
+                If remove Then
+                    index2.Remove(pair)
+                Else
+                    index2.Add(pair, rowId)
+                End If
             Case 3
                 Dim triple As GameData.TripleKeyEntry(Of TKey1, TKey2, TKey3) = TripleKey(Of TKey1, TKey2, TKey3)(values)
-                If remove Then index3.Remove(triple) Else index3.Add(triple, rowId)
+                If remove Then
+                    index3.Remove(triple)
+                Else
+                    index3.Add(triple, rowId)
+                End If
         End Select
     End Sub
 

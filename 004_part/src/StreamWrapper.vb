@@ -89,7 +89,9 @@ Partial Friend Class StreamWrapper
             Dim done As Integer = 0
             Do While done < count
                 Dim n As Integer = BaseStream.Read(buffer, offset + done, count - done)
-                If n = 0 Then Return GameData.IoResult.Code1
+                If n = 0 Then
+                    Return GameData.IoResult.Code1
+                End If
                 done += n
             Loop
         Catch ex As Exception
@@ -99,10 +101,14 @@ Partial Friend Class StreamWrapper
     End Function
 
     Public Function Write(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer, ByVal flush As Boolean) As OperationResult Implements IStreamWrapper.Write
-        If Not CanWrite Then Return GameData.IoResult.CodeMinus1
+        If Not CanWrite Then
+            Return GameData.IoResult.CodeMinus1
+        End If
         Try
             BaseStream.Write(buffer, offset, count)
-            If flush OrElse _FlushEachWrite Then BaseStream.Flush()
+            If flush OrElse _FlushEachWrite Then
+                BaseStream.Flush()
+            End If
         Catch ex As Exception
             Return ToResult(ex)
         End Try
@@ -116,7 +122,9 @@ Partial Friend Class StreamWrapper
         Dim buffer(count - 1) As Byte
         Dim start As Long = source.Position
         Dim result As OperationResult = source.Read(buffer, 0, count)
-        If result < GameData.IoResult.Code0 Then Return result
+        If result < GameData.IoResult.Code0 Then
+            Return result
+        End If
         Return Write(buffer, 0, CInt(source.Position - start), False)
     End Function
 
@@ -143,7 +151,9 @@ Partial Friend Class StreamWrapper
     End Sub
 
     Public Overridable Sub Close() Implements IStreamWrapper.Close
-        If _IsOpen AndAlso BaseStream IsNot Nothing Then BaseStream.Close()
+        If _IsOpen AndAlso BaseStream IsNot Nothing Then
+            BaseStream.Close()
+        End If
         _IsOpen = False
     End Sub
 

@@ -40,8 +40,12 @@ Partial Friend Class TextFileStore
         End Try
         _filePath = path
         _isDisposed = False
-        If _fileStream.CanRead Then _streamReader = New IO.StreamReader(_fileStream)
-        If _fileStream.CanWrite Then _streamWriter = New IO.StreamWriter(_fileStream)
+        If _fileStream.CanRead Then
+            _streamReader = New IO.StreamReader(_fileStream)
+        End If
+        If _fileStream.CanWrite Then
+            _streamWriter = New IO.StreamWriter(_fileStream)
+        End If
         Return GameData.IoResult.Code0
     End Function
 
@@ -54,7 +58,9 @@ Partial Friend Class TextFileStore
         Catch ex As Exception
             Return StreamWrapper.ToResult(ex)
         End Try
-        If text Is Nothing Then Return GameData.IoResult.Code1
+        If text Is Nothing Then
+            Return GameData.IoResult.Code1
+        End If
         Return GameData.IoResult.Code0
     End Function
 
@@ -71,12 +77,18 @@ Partial Friend Class TextFileStore
     ''' Unbuffered, every line written reaches the file at once.
     ''' </summary>
     Public Sub Configure(ByVal buffered As Boolean) Implements ITextStream.Configure
-        If _streamWriter IsNot Nothing Then _streamWriter.AutoFlush = Not buffered
+        If _streamWriter IsNot Nothing Then
+            _streamWriter.AutoFlush = Not buffered
+        End If
     End Sub
 
     Public Sub Close()
-        If _streamWriter IsNot Nothing Then _streamWriter.Flush()
-        If _fileStream IsNot Nothing Then _fileStream.Close()
+        If _streamWriter IsNot Nothing Then
+            _streamWriter.Flush()
+        End If
+        If _fileStream IsNot Nothing Then
+            _fileStream.Close()
+        End If
         _streamReader = Nothing
         _streamWriter = Nothing
         _fileStream = Nothing
