@@ -435,13 +435,6 @@ Friend Class NativeMethods
     ''' Every icon handle from ExtractIconEx, SHGetFileInfo or ExtractAssociatedIcon must be passed
     ''' here once, or it leaks.
     ''' </summary>
-    ''' <summary>
-    ''' Plays the system sound of a message type (MB_ICON* value).
-    ''' </summary>
-    <DllImport("user32.dll", EntryPoint:="MessageBeep")>
-    Public Shared Function MessageBeep(ByVal type As Integer) As Boolean
-    End Function
-
     <DllImport("user32.dll", EntryPoint:="DestroyIcon")>
     <SuppressUnmanagedCodeSecurity>
     Public Shared Function DestroyIcon(ByVal iconHandle As IntPtr) As Integer
@@ -474,6 +467,13 @@ Friend Class NativeMethods
     End Function
 
 #End Region
+
+    ''' <summary>
+    ''' Plays the system sound of a message type (MB_ICON* value).
+    ''' </summary>
+    <DllImport("user32.dll", EntryPoint:="MessageBeep")>
+    Public Shared Function MessageBeep(ByVal type As Integer) As Boolean
+    End Function
 
 #Region "Shutdown"
 

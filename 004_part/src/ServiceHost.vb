@@ -8,10 +8,6 @@ Friend Class ServiceHost
     ''' </summary>
     Private _failedInit As Boolean
 
-    Public Sub New()
-        Me.ServiceName = ServiceConstants.ServiceName
-    End Sub
-
     ''' <summary>
     ''' 処理 の開始
     ''' </summary>
