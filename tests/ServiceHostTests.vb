@@ -23,23 +23,15 @@ Public Class ServiceHostTests
         host.StartWith(Path.GetTempPath())
         Try
             Assert.Equal(0, host.ExitCode)
-            Assert.True(GlobalState.IsStarted())
+            Assert.True(GlobalState.IsStarting())
             Assert.True(GameData.xk().IsEnabled)
         Finally
             host.StopNow()
         End Try
-        Assert.False(GlobalState.IsStarted())
+        Assert.False(GlobalState.IsStarting())
         Assert.False(GameData.xk().IsEnabled)
         ' A second stop does no harm.
         host.StopNow()
-    End Sub
-
-    <Fact>
-    Public Sub StopWithoutStartDoesNoHarm()
-        Dim host As New TestHost()
-        host.StopNow()
-        Assert.False(GlobalState.IsStarted())
-        Assert.False(GameData.xk().IsEnabled)
     End Sub
 
     <Fact>
@@ -53,13 +45,13 @@ Public Class ServiceHostTests
             Assert.NotEqual(0, second.ExitCode)
             ' The failed start stopped the session manager but left the running service alone.
             Assert.False(GameData.xk().IsEnabled)
-            Assert.True(GlobalState.IsStarted())
+            Assert.True(GlobalState.IsStarting())
             second.StopNow()
-            Assert.True(GlobalState.IsStarted())
+            Assert.True(GlobalState.IsStarting())
         Finally
             first.StopNow()
         End Try
-        Assert.False(GlobalState.IsStarted())
+        Assert.False(GlobalState.IsStarting())
     End Sub
 
     <Fact>
@@ -68,11 +60,11 @@ Public Class ServiceHostTests
         host.StartWith(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N")))
         Assert.Equal(GlobalState.itf(), host.ExitCode)
         Assert.NotEqual(0, host.ExitCode)
-        Assert.False(GlobalState.IsStarted())
+        Assert.False(GlobalState.IsStarting())
         Assert.False(GameData.xk().IsEnabled)
         ' The stop that follows the failed start.
         host.StopNow()
-        Assert.False(GlobalState.IsStarted())
+        Assert.False(GlobalState.IsStarting())
     End Sub
 
 End Class

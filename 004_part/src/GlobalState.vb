@@ -60,10 +60,6 @@ Friend Class GlobalState
         Return _StartedService OrElse _WaitForStartService
     End Function
 
-    Friend Shared Function IsStarted() As Boolean
-        Return _StartedService
-    End Function
-
     ''' <summary>
     ''' サービス起動の開始 (起動完了待機)
     ''' </summary>
@@ -79,7 +75,6 @@ Friend Class GlobalState
     Friend Shared Sub EndStart(ByVal started As Boolean)
         _StartedService = started
         _WaitForStartService = False
-        _SecondTick = DateTime.Now.Ticks \ TimeSpan.TicksPerSecond
     End Sub
 
     ''' <summary>
