@@ -65,6 +65,12 @@ Public Class DialogTests
                 Assert.Equal(DialogResult.OK, dialog.btnSelect2.DialogResult)
                 Assert.Same(dialog.btnSelect2, dialog.ActiveControl)
             End Using
+            ' ConfirmCancelWizard is a Question message with default button 1: image 2, No focused.
+            Using dialog As New FormSlotTwo(LangMessageIds.ConfirmCancelWizard, MsgBoxStyle.YesNo, MessageIconKind.None)
+                dialog.Show()
+                Assert.Same(Image(2), dialog.imgIcon.Image)
+                Assert.Same(dialog.btnSelect2, dialog.ActiveControl)
+            End Using
             ' NotExists is a Warning message: image 3, Yes and No, Yes focused (default button 0).
             Using dialog As New FormSlotTwo(LangMessageIds.NotExists, MsgBoxStyle.YesNo, MessageIconKind.None)
                 Dim result As DialogResult = RunModal(dialog, Sub()
@@ -76,7 +82,7 @@ Public Class DialogTests
                                                               End Sub)
                 Assert.Equal(DialogResult.No, result)
             End Using
-            Assert.Equal(New MessageKind() {MessageKind.Information, MessageKind.Warning}, _notified.ToArray())
+            Assert.Equal(New MessageKind() {MessageKind.Information, MessageKind.Question, MessageKind.Warning}, _notified.ToArray())
             ' Escape gives Cancel, not Yes or No.
             Using dialog As New EscapeMessage()
                 Assert.Equal(DialogResult.Cancel, RunModal(dialog, Sub() Return))

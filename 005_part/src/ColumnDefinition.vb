@@ -56,13 +56,4 @@ Friend Class ColumnDefinition
     End Set
   End Property
 
-  Public Property DefaultValue() As Object
-    Get
-      Return m_defaultValue
-    End Get
-    Set(ByVal value As Object)
-      m_defaultValue = value
-    End Set
-  End Property
-
 End Class

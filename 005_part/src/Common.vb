@@ -1,5 +1,6 @@
 Imports RENVEDOR.Common.RENVEDORDefine
 Imports System.IO
+Imports RENVEDOR.Common.Diagnostics.ErrorHandling
 
 #Region "구조체"
 
@@ -86,13 +87,12 @@ Friend Class FlagHelpers
   End Function
 
   ''' <summary>
-  ''' Fills entry from the file or folder at path. A missing entry returns False and leaves entry
-  ''' as it is; throwOnError lets an I/O error through instead.
+  ''' Fills entry from the file at path. A missing file returns False and leaves entry as it is;
+  ''' throwOnError lets an I/O error through instead.
   ''' </summary>
   Public Shared Function GetEntryInfo(ByVal path As String, ByRef entry As ItemEntry, ByVal kind As EntryInfoKind, ByVal throwOnError As Boolean) As Boolean
     Try
-      Dim info As FileSystemInfo = New FileInfo(path)
-      If Not info.Exists Then info = New DirectoryInfo(path)
+      Dim info As New FileInfo(path)
       If Not info.Exists Then Return False
       entry.Name = info.Name
       entry.LastWriteTime = info.LastWriteTime
