@@ -2,7 +2,7 @@ Imports System.Threading.Tasks
 Imports RENVEDOR.Common.RENVEDORDefine
 Imports Xunit
 
-''' <summary>App's comparers (part 005) and its tracked tables.</summary>
+''' <summary>App's comparers (part 005), its tracked tables and its row of values.</summary>
 Public Class ComparerTests
 
     Private Shared Function Row(ByVal id As Integer, ByVal ParamArray values As Object()) As ValueSequence
@@ -104,6 +104,19 @@ Public Class ComparerTests
             table.ResumeLevelTwo()
             Assert.True(reader.Wait(5000))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub RowKeepsIdAndFieldsAndClones()
+        Dim original As ValueSequence = Row(7, Nothing, Nothing, Nothing)
+        Assert.Equal(7, original.RowId)
+        Assert.Null(original.GetItemValue(2))
+        original(1) = "x"
+        Dim copy As ValueSequence = DirectCast(original.Clone(), ValueSequence)
+        copy(1) = "y"
+        Assert.Equal("x", original.GetItemValue(1))
+        Assert.Equal("y", copy.GetItemValue(1))
+        Assert.Equal(7, copy.RowId)
     End Sub
 
 End Class
