@@ -69,8 +69,11 @@ Public Class SetupPageTests
                     If TypeOf Page(wizard) Is ProtocolSelectionPanel Then
                         Assert.True(DirectCast(Page(wizard), ProtocolSelectionPanel).RadioButton1.Focused)
                     End If
+                    If TypeOf Page(wizard) Is DatabaseOptionsForm Then
+                        DirectCast(Page(wizard), DatabaseOptionsForm).txtDataBaseDirectory.Text = "/srv/new"
+                    End If
                     If TypeOf Page(wizard) Is DatabasePathPanel Then
-                        Assert.Equal("/srv/db", DirectCast(Page(wizard), DatabasePathPanel).txtDataBaseDirectory.Text)
+                        Assert.Equal("/srv/new", DirectCast(Page(wizard), DatabasePathPanel).txtDataBaseDirectory.Text)
                     End If
                 End If
             Loop
@@ -78,6 +81,7 @@ Public Class SetupPageTests
                           GetType(EncryptionOptionsForm2), GetType(NetworkSettingsForm)}, seen.ToArray())
             Assert.Equal(DialogResult.OK, wizard.DialogResult)
         End Using
+        Assert.Equal("/srv/new", SetupConfig.GetSetting(SetupConfig.DatabaseFolderKey))
         Assert.True(licence.IsDisposed)
         Assert.False(stream.CanRead)
     End Sub
@@ -133,6 +137,8 @@ Public Class SetupPageTests
             Assert.True(page.btnClearEncryptFile.Enabled)
             Assert.Equal("x", page.txtEncryptFile.Text)
             Assert.Equal("3" & ArrayHelpers.UnitSuffix, page.Label3.Text)
+            page.btnClearEncryptFile.PerformClick()
+            Assert.True(page.txtEncryptFile.Text = String.Empty AndAlso page.rdbInclude.Enabled AndAlso Not page.btnClearEncryptFile.Enabled)
         End Using
         Save("KeyFormat" & vbTab & "0")
         Using form = Host(New EncryptionOptionsForm2()), page = DirectCast(form.Controls(0), EncryptionOptionsForm2)

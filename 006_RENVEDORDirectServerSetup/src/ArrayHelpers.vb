@@ -141,10 +141,15 @@ Friend Class ArrayHelpers
     End Function
 
     ''' <summary>
-    ''' The saved port data. Nothing when none is saved.
+    ''' The saved port data: the saved port list (AppConfig.kza) as UTF-8 bytes. Nothing when none
+    ''' is saved.
     ''' </summary>
     Public Shared Function aha() As Byte()
-        Return Nothing
+        Dim data As String = AppConfig.GetSetting("PortList" & AppConfig.kza)
+        If data = String.Empty Then
+            Return Nothing
+        End If
+        Return System.Text.Encoding.UTF8.GetBytes(data)
     End Function
 
 End Class

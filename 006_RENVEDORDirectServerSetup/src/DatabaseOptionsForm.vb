@@ -27,4 +27,13 @@ Friend Class DatabaseOptionsForm
         rdbDoing.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Doing)
     End Sub
 
+    ''' <summary>
+    ''' The install folder typed here is the database folder that DatabasePathPanel shows.
+    ''' </summary>
+    Private Sub txtDataBaseDirectory_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDataBaseDirectory.TextChanged
+        If Me.GetSetupSettings() IsNot Nothing Then
+            Me.GetSetupSettings().Values()(AppConfig.DatabaseFolderKey) = txtDataBaseDirectory.Text
+        End If
+    End Sub
+
 End Class

@@ -77,4 +77,16 @@ Partial Class EncryptionOptionsForm2
     Private Sub rdbNotEncrypt_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdbNotEncrypt.CheckedChanged
         UpdateControlState(True)
     End Sub
+
+    ''' <summary>
+    ''' Clears the encrypt file; the key-inclusion choice is free again, as OnLoad leaves it
+    ''' when no file is set.
+    ''' </summary>
+    Private Sub btnClearEncryptFile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClearEncryptFile.Click
+        txtEncryptFile.Clear()
+        btnClearEncryptFile.Enabled = False
+        rdbNotInclude.Enabled = True
+        rdbInclude.Enabled = True
+        UpdateControlState(True)
+    End Sub
 End Class
