@@ -82,6 +82,8 @@ Public Class SetupPageTests
             Assert.Equal(DialogResult.OK, wizard.DialogResult)
         End Using
         Assert.Equal("/srv/new", SetupConfig.GetSetting(SetupConfig.DatabaseFolderKey))
+        Assert.Equal("rdbKeyword", SetupConfig.GetSetting("EncryptionOptionsForm2.Panel1"))
+        Assert.Equal("rdbNotInclude", SetupConfig.GetSetting("EncryptionOptionsForm2.GroupBox1"))
         Assert.True(licence.IsDisposed)
         Assert.False(stream.CanRead)
     End Sub

@@ -58,9 +58,9 @@ Partial Class ClashStateDialog
         Me.Controls.Add(Me.btnClearClashState)
         Me.Name = "ClashStateDialog"
         Me.Size = New System.Drawing.Size(456, 240)
-        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(True)
         Me.GroupBox1.PerformLayout()
-        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.ResumeLayout(True)
         Me.GroupBox2.PerformLayout()
         Me.ResumeLayout(False)
     End Sub

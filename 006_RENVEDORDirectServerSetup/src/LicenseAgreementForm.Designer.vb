@@ -77,7 +77,7 @@ Partial Class LicenseAgreementForm
         Me.Controls.Add(Me.Button1)
         Me.Name = "LicenseAgreementForm"
         Me.Size = New System.Drawing.Size(456, 240)
-        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(True)
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub

@@ -45,8 +45,8 @@ Partial Friend Class RestoreForm
         Me.Controls.Add(Me.btnExecuteRestore)
         Me.Name = "RestoreForm"
         Me.Size = New System.Drawing.Size(456, 272)
-        Me.GroupBox1.ResumeLayout(False)
-        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(True)
+        Me.GroupBox2.ResumeLayout(True)
         Me.ResumeLayout(False)
     End Sub
 

@@ -88,14 +88,20 @@ Partial Friend Class WizardForm
     End Sub
 
     ''' <summary>
-    ''' The page's choice is the name of its checked radio button, kept under the page's type name.
+    ''' The page's choice is the name of its checked radio button, kept under the page's type name;
+    ''' a group in a container of the page is kept under the type name, a dot and the container's
+    ''' name, so one group does not overwrite another.
     ''' </summary>
     Private Sub StoreChoice(ByVal page As Control, ByVal container As Control)
         Dim radio As RadioButton
         For Each child As Control In container.Controls
             radio = TryCast(child, RadioButton)
             If radio IsNot Nothing AndAlso radio.Checked Then
-                _stringValues(page.GetType().Name) = radio.Name
+                If container Is page Then
+                    _stringValues(page.GetType().Name) = radio.Name
+                Else
+                    _stringValues(page.GetType().Name & "." & container.Name) = radio.Name
+                End If
             End If
             StoreChoice(page, child)
         Next
