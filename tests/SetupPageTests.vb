@@ -42,7 +42,7 @@ Public Class SetupPageTests
     End Function
 
     <Fact>
-    Public Sub NextWalksThroughEveryPageAndTheLicenceNeedsAgreement()
+    Public Sub NextWalksThroughEveryPageAndFinishSavesTheChoices()
         Save("DatabaseFolder" & vbTab & "/srv/db", "KeyFormat" & vbTab & "1")
         Dim licence As LicenseAgreementForm
         Dim stream As Stream
@@ -80,6 +80,7 @@ Public Class SetupPageTests
             Assert.Equal({GetType(OptionPanel), GetType(ProtocolSelectionPanel), GetType(DatabaseOptionsForm), GetType(DatabasePathPanel),
                           GetType(EncryptionOptionsForm2), GetType(NetworkSettingsForm)}, seen.ToArray())
             Assert.Equal(DialogResult.OK, wizard.DialogResult)
+            Assert.False(wizard.Visible)
         End Using
         Assert.Equal("/srv/new", SetupConfig.GetSetting(SetupConfig.DatabaseFolderKey))
         Assert.Equal("rdbKeyword", SetupConfig.GetSetting("EncryptionOptionsForm2.Panel1"))

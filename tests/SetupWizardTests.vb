@@ -90,7 +90,7 @@ Public Class SetupWizardTests
     End Sub
 
     <Fact>
-    Public Sub NextAndBackKeepThePageAndFinishSavesTheSettings()
+    Public Sub NextAndBackKeepThePage()
         Using wizard = ShowWizard()
             Dim first = DirectCast(Page(wizard), InstallTypePanel)
             first.RadioButton4.Checked = True
@@ -101,16 +101,7 @@ Public Class SetupWizardTests
             wizard.btnBack.PerformClick()
             Assert.Same(first, Page(wizard))
             Assert.True(first.RadioButton4.Checked)
-            wizard.btnNext.PerformClick()
-            DirectCast(Page(wizard), LicenseAgreementForm).rdbAgree.Checked = True
-            For count As Integer = 1 To 10
-                If wizard.Visible Then wizard.btnNext.PerformClick()
-            Next
-            Assert.Equal(DialogResult.OK, wizard.DialogResult)
-            Assert.False(wizard.Visible)
         End Using
-        Assert.True(SetupConfig.IsConfigured())
-        Assert.Equal("RadioButton4", SetupConfig.GetSetting("InstallTypePanel"))
     End Sub
 
     <Fact>
