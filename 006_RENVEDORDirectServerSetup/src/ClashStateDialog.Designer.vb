@@ -32,7 +32,8 @@ Partial Class ClashStateDialog
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
         Me.SuspendLayout()
-        Me.txtContent.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtContent.Location = New System.Drawing.Point(6, 18)
+        Me.txtContent.Size = New System.Drawing.Size(428, 72)
         Me.txtContent.Multiline = True
         Me.txtContent.ReadOnly = True
         Me.txtContent.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
@@ -41,7 +42,8 @@ Partial Class ClashStateDialog
         Me.GroupBox1.Location = New System.Drawing.Point(8, 8)
         Me.GroupBox1.Size = New System.Drawing.Size(440, 96)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.txtPossibleSolution.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtPossibleSolution.Location = New System.Drawing.Point(6, 18)
+        Me.txtPossibleSolution.Size = New System.Drawing.Size(428, 72)
         Me.txtPossibleSolution.Multiline = True
         Me.txtPossibleSolution.ReadOnly = True
         Me.txtPossibleSolution.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
@@ -58,9 +60,9 @@ Partial Class ClashStateDialog
         Me.Controls.Add(Me.btnClearClashState)
         Me.Name = "ClashStateDialog"
         Me.Size = New System.Drawing.Size(456, 240)
-        Me.GroupBox1.ResumeLayout(True)
+        Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()
-        Me.GroupBox2.ResumeLayout(True)
+        Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox2.PerformLayout()
         Me.ResumeLayout(False)
     End Sub
