@@ -131,6 +131,28 @@ Public Class SetupPageTests
     End Sub
 
     <Fact>
+    Public Sub BrowseButtonPutsTheChosenFolderInItsBox()
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each open As Form In Application.OpenForms
+                                       Dim ok = open.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "OK")
+                                       If ok IsNot Nothing AndAlso open.Visible Then
+                                           timer.Stop()
+                                           ok.PerformClick()
+                                           Return
+                                       End If
+                                   Next
+                               End Sub
+        Using form = Host(New DatabaseOptionsForm()), page = DirectCast(form.Controls(0), DatabaseOptionsForm)
+            page.txtTempFolder.Text = Path.GetTempPath().TrimEnd(Path.DirectorySeparatorChar)
+            timer.Start()
+            page.Button2.PerformClick()
+            Assert.Equal(Path.GetTempPath().TrimEnd(Path.DirectorySeparatorChar), page.txtTempFolder.Text)
+            Assert.False(timer.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EncryptionPageFollowsTheSavedSettings()
         Save("EncryptFilePath" & vbTab & "x", "KeyFormat" & vbTab & "1", "KeyIncluded" & vbTab & "True", "ScrambleFile" & vbTab & "3", "ClearEncrypt" & vbTab & "True")
         Using form = Host(New EncryptionOptionsForm2()), page = DirectCast(form.Controls(0), EncryptionOptionsForm2)

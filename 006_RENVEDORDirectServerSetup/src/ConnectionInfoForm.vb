@@ -101,12 +101,7 @@ Partial Class ConnectionInfoForm
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
-        Using dialog As New FolderBrowserDialog
-            dialog.SelectedPath = txtDirectoryChange.Text
-            If dialog.ShowDialog(Me) = DialogResult.OK Then
-                txtDirectoryChange.Text = dialog.SelectedPath
-            End If
-        End Using
+        UiHelper.BrowseFolder(Me, txtDirectoryChange)
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClear.Click

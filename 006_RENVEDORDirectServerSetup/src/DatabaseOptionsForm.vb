@@ -36,4 +36,12 @@ Friend Class DatabaseOptionsForm
         End If
     End Sub
 
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        UiHelper.BrowseFolder(Me, txtDataBaseDirectory)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+        UiHelper.BrowseFolder(Me, txtTempFolder)
+    End Sub
+
 End Class

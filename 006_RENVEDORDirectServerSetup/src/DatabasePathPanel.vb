@@ -20,4 +20,12 @@ Partial Class DatabasePathPanel
         Me.txtDataBaseDirectory.Text = Me.GetSetupSettings().Values()(AppConfig.DatabaseFolderKey)
     End Sub
 
+    ''' <summary>
+    ''' A folder picked here becomes the database folder of the setup settings.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        UiHelper.BrowseFolder(Me, Me.txtDataBaseDirectory)
+        Me.GetSetupSettings().Values()(AppConfig.DatabaseFolderKey) = Me.txtDataBaseDirectory.Text
+    End Sub
+
 End Class

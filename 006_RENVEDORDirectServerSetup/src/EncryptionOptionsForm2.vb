@@ -74,6 +74,10 @@ Partial Class EncryptionOptionsForm2
         Button2.Enabled = encrypting
     End Sub
 
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        UiHelper.BrowseFolder(Me, txtTempFolder)
+    End Sub
+
     Private Sub rdbNotEncrypt_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdbNotEncrypt.CheckedChanged
         UpdateControlState(True)
     End Sub

@@ -1,6 +1,18 @@
 Partial Friend Class UiHelper
 
     ''' <summary>
+    ''' Lets the user pick a folder for the box, starting at the box's folder; Cancel keeps the text.
+    ''' </summary>
+    Public Shared Sub BrowseFolder(ByVal owner As IWin32Window, ByVal box As TextBox)
+        Using dialog As New FolderBrowserDialog
+            dialog.SelectedPath = box.Text
+            If dialog.ShowDialog(owner) = DialogResult.OK Then
+                box.Text = dialog.SelectedPath
+            End If
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Plays the system sound of a severity; Silent plays none. Where user32 is absent (Mono), none.
     ''' </summary>
     Public Shared Sub PlaySound(ByVal severity As ApplicationInfo.MessageSeverity)
