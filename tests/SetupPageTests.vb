@@ -42,7 +42,7 @@ Public Class SetupPageTests
     End Function
 
     <Fact>
-    Public Sub NextWalksThroughEveryPageAndTheLicenceNeedsAgreement()
+    Public Sub NextWalksThroughEveryPageAndFinishSavesTheChoices()
         Save("DatabaseFolder" & vbTab & "/srv/db", "KeyFormat" & vbTab & "1")
         Dim licence As LicenseAgreementForm
         Dim stream As Stream
@@ -69,15 +69,22 @@ Public Class SetupPageTests
                     If TypeOf Page(wizard) Is ProtocolSelectionPanel Then
                         Assert.True(DirectCast(Page(wizard), ProtocolSelectionPanel).RadioButton1.Focused)
                     End If
+                    If TypeOf Page(wizard) Is DatabaseOptionsForm Then
+                        DirectCast(Page(wizard), DatabaseOptionsForm).txtDataBaseDirectory.Text = "/srv/new"
+                    End If
                     If TypeOf Page(wizard) Is DatabasePathPanel Then
-                        Assert.Equal("/srv/db", DirectCast(Page(wizard), DatabasePathPanel).txtDataBaseDirectory.Text)
+                        Assert.Equal("/srv/new", DirectCast(Page(wizard), DatabasePathPanel).txtDataBaseDirectory.Text)
                     End If
                 End If
             Loop
             Assert.Equal({GetType(OptionPanel), GetType(ProtocolSelectionPanel), GetType(DatabaseOptionsForm), GetType(DatabasePathPanel),
                           GetType(EncryptionOptionsForm2), GetType(NetworkSettingsForm)}, seen.ToArray())
             Assert.Equal(DialogResult.OK, wizard.DialogResult)
+            Assert.False(wizard.Visible)
         End Using
+        Assert.Equal("/srv/new", SetupConfig.GetSetting(SetupConfig.DatabaseFolderKey))
+        Assert.Equal("rdbKeyword", SetupConfig.GetSetting("EncryptionOptionsForm2.Panel1"))
+        Assert.Equal("rdbNotInclude", SetupConfig.GetSetting("EncryptionOptionsForm2.GroupBox1"))
         Assert.True(licence.IsDisposed)
         Assert.False(stream.CanRead)
     End Sub
@@ -124,6 +131,28 @@ Public Class SetupPageTests
     End Sub
 
     <Fact>
+    Public Sub BrowseButtonPutsTheChosenFolderInItsBox()
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each open As Form In Application.OpenForms
+                                       Dim ok = open.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "OK")
+                                       If ok IsNot Nothing AndAlso open.Visible Then
+                                           timer.Stop()
+                                           ok.PerformClick()
+                                           Return
+                                       End If
+                                   Next
+                               End Sub
+        Using form = Host(New DatabaseOptionsForm()), page = DirectCast(form.Controls(0), DatabaseOptionsForm)
+            page.txtTempFolder.Text = Path.GetTempPath().TrimEnd(Path.DirectorySeparatorChar)
+            timer.Start()
+            page.Button2.PerformClick()
+            Assert.Equal(Path.GetTempPath().TrimEnd(Path.DirectorySeparatorChar), page.txtTempFolder.Text)
+            Assert.False(timer.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EncryptionPageFollowsTheSavedSettings()
         Save("EncryptFilePath" & vbTab & "x", "KeyFormat" & vbTab & "1", "KeyIncluded" & vbTab & "True", "ScrambleFile" & vbTab & "3", "ClearEncrypt" & vbTab & "True")
         Using form = Host(New EncryptionOptionsForm2()), page = DirectCast(form.Controls(0), EncryptionOptionsForm2)
@@ -133,6 +162,8 @@ Public Class SetupPageTests
             Assert.True(page.btnClearEncryptFile.Enabled)
             Assert.Equal("x", page.txtEncryptFile.Text)
             Assert.Equal("3" & ArrayHelpers.UnitSuffix, page.Label3.Text)
+            page.btnClearEncryptFile.PerformClick()
+            Assert.True(page.txtEncryptFile.Text = String.Empty AndAlso page.rdbInclude.Enabled AndAlso Not page.btnClearEncryptFile.Enabled)
         End Using
         Save("KeyFormat" & vbTab & "0")
         Using form = Host(New EncryptionOptionsForm2()), page = DirectCast(form.Controls(0), EncryptionOptionsForm2)

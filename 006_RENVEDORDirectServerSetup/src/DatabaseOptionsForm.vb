@@ -27,4 +27,21 @@ Friend Class DatabaseOptionsForm
         rdbDoing.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Doing)
     End Sub
 
+    ''' <summary>
+    ''' The install folder typed here is the database folder that DatabasePathPanel shows.
+    ''' </summary>
+    Private Sub txtDataBaseDirectory_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDataBaseDirectory.TextChanged
+        If Me.GetSetupSettings() IsNot Nothing Then
+            Me.GetSetupSettings().Values()(AppConfig.DatabaseFolderKey) = txtDataBaseDirectory.Text
+        End If
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        UiHelper.BrowseFolder(Me, txtDataBaseDirectory)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+        UiHelper.BrowseFolder(Me, txtTempFolder)
+    End Sub
+
 End Class
