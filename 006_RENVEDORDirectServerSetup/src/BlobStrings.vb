@@ -1,5 +1,5 @@
 ''' <summary>
-''' Hidden strings. The program hides these texts from a reader; none is decoded here, and each
+''' Stand-in for hidden strings. The program hides these texts from a reader; none is decoded here, and each
 ''' accessor returns String.Empty.
 ''' </summary>
 Friend Class BlobStrings
