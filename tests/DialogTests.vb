@@ -34,18 +34,6 @@ Public Class DialogTests
         End Sub
     End Class
 
-    ''' <summary>ShowDialog, running action once the form is shown; a timer closes it after 10 s at most.</summary>
-    Private Shared Function RunModal(ByVal form As Form, ByVal action As Action) As DialogResult
-        Using timer As New Timer With {.Interval = 10000}
-            AddHandler timer.Tick, Sub() form.Close()
-            AddHandler form.Shown, Sub()
-                                       timer.Start()
-                                       action()
-                                   End Sub
-            Return form.ShowDialog()
-        End Using
-    End Function
-
     Private Shared Function Image(ByVal n As Short) As Object
         Return SessionCacheRegistry.GetItem(RowKey.Image, n, TableKey.Default, -1, 0)
     End Function
@@ -73,19 +61,19 @@ Public Class DialogTests
             End Using
             ' NotExists is a Warning message: image 3, Yes and No, Yes focused (default button 0).
             Using dialog As New FormSlotTwo(LangMessageIds.NotExists, MsgBoxStyle.YesNo, MessageIconKind.None)
-                Dim result As DialogResult = RunModal(dialog, Sub()
-                                                                  Assert.Same(Image(3), dialog.imgIcon.Image)
-                                                                  Assert.Equal("Yes", dialog.btnSelect1.Text)
-                                                                  Assert.Equal("No", dialog.btnSelect2.Text)
-                                                                  Assert.Same(dialog.btnSelect1, dialog.ActiveControl)
-                                                                  dialog.btnSelect2.PerformClick()
-                                                              End Sub)
-                Assert.Equal(DialogResult.No, result)
+                Dim seen As Object() = Nothing
+                Using ActOn(Of FormSlotTwo)(Sub(d)
+                                                seen = {d.imgIcon.Image, d.btnSelect1.Text, d.btnSelect2.Text, d.ActiveControl}
+                                                d.btnSelect2.PerformClick()
+                                            End Sub)
+                    Assert.Equal(DialogResult.No, dialog.ShowDialog())
+                End Using
+                Assert.Equal(New Object() {Image(3), "Yes", "No", dialog.btnSelect1}, seen)
             End Using
             Assert.Equal(New MessageKind() {MessageKind.Information, MessageKind.Question, MessageKind.Warning}, _notified.ToArray())
             ' Escape gives Cancel, not Yes or No.
-            Using dialog As New EscapeMessage()
-                Assert.Equal(DialogResult.Cancel, RunModal(dialog, Sub() Return))
+            Using dialog As New EscapeMessage(), timer = ActOn(Of Form)(Nothing)
+                Assert.Equal(DialogResult.Cancel, dialog.ShowDialog())
             End Using
         Finally
             RemoveHandler AppMain.MessageNotified, AddressOf OnNotified
@@ -117,13 +105,14 @@ Public Class DialogTests
             For i As Integer = 0 To 4
                 Using dialog As New FormSlotThree(path, newDate)
                     Dim button As Button = {dialog.btnSelect1, dialog.btnSelect2, dialog.btnSelect3, dialog.btnSelect4, dialog.btnSelect5}(i)
-                    Dim result As DialogResult = RunModal(dialog, Sub() button.PerformClick())
+                    Using ActOn(Of FormSlotThree)(Sub(d) button.PerformClick())
+                        Assert.Equal(If(i = 4, DialogResult.Cancel, DialogResult.OK), dialog.ShowDialog())
+                    End Using
                     Assert.Equal(choices(i), dialog.UserSelect)
-                    Assert.Equal(If(i = 4, DialogResult.Cancel, DialogResult.OK), result)
                 End Using
             Next
-            Using dialog As New EscapeCompare()
-                Assert.Equal(DialogResult.Cancel, RunModal(dialog, Sub() Return))
+            Using dialog As New EscapeCompare(), timer = ActOn(Of Form)(Nothing)
+                Assert.Equal(DialogResult.Cancel, dialog.ShowDialog())
                 Assert.Equal(ComparingUserSelect.NO_SELECT, dialog.UserSelect)
             End Using
 

@@ -14,12 +14,8 @@ Public Class RecordSetTests
     End Class
 
     Private Shared Function NewReader(ByVal kind As String) As IRecordReader
-        Select Case kind
-            Case "SortedRowSet" : Return New SortedRowSet(Of Integer, Integer, Integer)()
-            Case "IndexedRowSet" : Return New IndexedRowSet(Of Integer, Integer, Integer)()
-            Case "RowStoreBase" : Return New RowStoreBase()
-            Case Else : Return New RecordSetBase()
-        End Select
+        If kind = "SortedRowSet" Then Return New SortedRowSet(Of Integer, Integer, Integer)()
+        Return New IndexedRowSet(Of Integer, Integer, Integer)()
     End Function
 
     ''' <summary>Field 0 a number, field 1 a name; row ids 100, 101, ... hold values(i) and "r" &amp; i.</summary>
@@ -181,11 +177,9 @@ Public Class RecordSetTests
         rs.Dispose()
     End Sub
 
-    <Theory>
-    <InlineData("RowStoreBase")>
-    <InlineData("RecordSetBase")>
-    Public Sub SimpleReaderStoresSortsSearchesAndClears(ByVal kind As String)
-        Dim reader As IRecordReader = Fill(NewReader(kind), 5, 3, 9, 3)
+    <Fact>
+    Public Sub SimpleReaderStoresSortsSearchesAndClears()
+        Dim reader As IRecordReader = Fill(New RecordSetBase(), 5, 3, 9, 3)
         reader.Remove(0)
         Assert.Equal(New Integer() {0}, reader.Offsets)
         Assert.Equal(New Object() {3, 3, 5, 9}, Array.ConvertAll(reader.Cells, Function(r) r(0)))

@@ -9,28 +9,15 @@ Imports Xunit
 ''' <summary>The setup program's dialogs, its filtered text box and its collections.</summary>
 <Collection("Setup")>
 Public Class SetupDialogTests
-    Implements IDisposable
-
-    Private ReadOnly _savedSettingsPath As String = SetupConfig.SettingsFilePath
-    Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-
-    Public Sub New()
-        Directory.CreateDirectory(_folder)
-        SetupConfig.SettingsFilePath = Path.Combine(_folder, "settings.txt")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        SetupConfig.SettingsFilePath = _savedSettingsPath
-        Directory.Delete(_folder, True)
-    End Sub
+    Inherits SetupSettingsTest
 
     ''' <summary>Saves the folder as the database folder, which makes SetupConfig.lbg() True.</summary>
-    Private Sub SaveDatabaseFolder(ByVal folder As String)
-        File.WriteAllText(SetupConfig.SettingsFilePath, SetupConfig.DatabaseFolderKey & vbTab & folder)
+    Private Sub SaveDatabaseFolder(ByVal databaseFolder As String)
+        Save(SetupConfig.DatabaseFolderKey & vbTab & databaseFolder)
     End Sub
 
     Private Function MakeFile(ByVal name As String, ByVal size As Long) As String
-        Dim filePath As String = Path.Combine(_folder, name)
+        Dim filePath As String = Path.Combine(Folder, name)
         Using stream As New FileStream(filePath, FileMode.Create)
             stream.SetLength(size)
         End Using
@@ -41,31 +28,9 @@ Public Class SetupDialogTests
         target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
     End Sub
 
-    ''' <summary>Acts on the next shown form of type T from a timer; a modal form still open five
-    ''' seconds later is closed, so no test hangs. Disposing the timer ends both.</summary>
-    Private Shared Function ActOn(Of T As Form)(ByVal act As Action(Of T)) As Timer
-        Dim started As Date = Date.Now
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   For Each form As Form In Application.OpenForms
-                                       If (Date.Now - started).TotalSeconds > 5 AndAlso form.Modal Then
-                                           timer.Stop()
-                                           form.Close()
-                                           Return
-                                       ElseIf act IsNot Nothing AndAlso TypeOf form Is T AndAlso form.Visible Then
-                                           act(DirectCast(form, T))
-                                           act = Nothing
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-        Return timer
-    End Function
-
     <Fact>
     Public Sub ModeSelectOffersTheChoicesOfTheConflict()
-        SaveDatabaseFolder(_folder)
+        SaveDatabaseFolder(Folder)
         Using form As New ModeSelectForm(ArrayHelpers.gb.DB_CRASH)
             form.Show()
             Assert.Equal("Select mode", form.Text)
@@ -119,10 +84,10 @@ Public Class SetupDialogTests
 
     <Fact>
     Public Sub FileListShowsMatchingEntriesAndItemListShowsAll()
-        SaveDatabaseFolder(_folder)
+        SaveDatabaseFolder(Folder)
         MakeFile("a.db", 2500000)
         MakeFile("b.txt", 10)
-        Directory.CreateDirectory(Path.Combine(_folder, "c.dat"))
+        Directory.CreateDirectory(Path.Combine(Folder, "c.dat"))
         Using form As New FileListForm()
             form.Show()
             Dim rows As New Dictionary(Of String, String())
@@ -140,7 +105,7 @@ Public Class SetupDialogTests
             Assert.Equal(4, form.ListView1.Items.Count)
             Assert.True(form.ListView1.Items(0).Selected)
         End Using
-        SaveDatabaseFolder(Path.Combine(_folder, "c.dat"))
+        SaveDatabaseFolder(Path.Combine(Folder, "c.dat"))
         Using form As New FileListForm()
             form.Show()
             Assert.Equal(0, form.ListView1.SelectedItems.Count)
@@ -168,8 +133,8 @@ Public Class SetupDialogTests
     <Fact>
     Public Sub BackupInfoShowsTheDateAndFilesAndChangeReadsAnotherFolder()
         Dim record As New SetupConfig.BackupRecord With {.BackupTimestamp = New Date(2020, 1, 2, 3, 4, 5),
-                                                       .Files = {MakeFile("a.db", 1), Path.Combine(_folder, "gone.db")}}
-        Dim other As String = Directory.CreateDirectory(Path.Combine(_folder, "other")).FullName
+                                                       .Files = {MakeFile("a.db", 1), Path.Combine(Folder, "gone.db")}}
+        Dim other As String = Directory.CreateDirectory(Path.Combine(Folder, "other")).FullName
         File.WriteAllText(Path.Combine(other, "x.db"), "x")
         File.WriteAllText(Path.Combine(other, "y.db"), "y")
         Using form As New BackupInfoForm(record)
@@ -185,7 +150,7 @@ Public Class SetupDialogTests
                                                End Sub)
                 form.btnChange.PerformClick()
             End Using
-            Assert.Equal(_folder, shownPath)
+            Assert.Equal(Folder, shownPath)
             Assert.Equal(2, form.ListView1.Items.Count)
             Assert.Equal(Path.Combine(other, "y.db"), form.BackupRecord.Files(1))
         End Using

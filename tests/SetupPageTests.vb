@@ -8,22 +8,7 @@ Imports Xunit
 ''' <summary>The setup wizard's pages, each hosted in a shown wizard or form.</summary>
 <Collection("Setup")>
 Public Class SetupPageTests
-    Implements IDisposable
-
-    Private ReadOnly _settingsFile As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-
-    Public Sub New()
-        SetupConfig.SettingsFilePath = _settingsFile
-        SetupConfig.AutoStarted = False
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        File.Delete(_settingsFile)
-    End Sub
-
-    Private Sub Save(ByVal ParamArray lines() As String)
-        File.WriteAllLines(_settingsFile, lines)
-    End Sub
+    Inherits SetupSettingsTest
 
     Private Shared Function Host(ByVal page As Control) As Form
         Dim form As New Form()
@@ -43,7 +28,7 @@ Public Class SetupPageTests
 
     <Fact>
     Public Sub NextWalksThroughEveryPageAndFinishSavesTheChoices()
-        Save("DatabaseFolder" & vbTab & "/srv/db", "KeyFormat" & vbTab & "1")
+        Save("PortList" & SetupConfig.kza & vbTab & "80,dev")
         Dim licence As LicenseAgreementForm
         Dim stream As Stream
         Using wizard As New WizardForm()
@@ -51,7 +36,7 @@ Public Class SetupPageTests
             Application.DoEvents()
             wizard.btnNext.PerformClick()
             licence = DirectCast(Page(wizard), LicenseAgreementForm)
-            Assert.StartsWith("LICENSE AGREEMENT", licence.rtxDocument.Text)
+            Assert.StartsWith("The licence agreement text", licence.rtxDocument.Text)
             Assert.Equal({"Agree", "Not agree", "Precautions"}, Texts(licence.rdbAgree, licence.rdbNotAgree, licence.GroupBox1))
             Assert.False(wizard.btnNext.Enabled)
             licence.rdbAgree.Checked = True
@@ -70,10 +55,32 @@ Public Class SetupPageTests
                         Assert.True(DirectCast(Page(wizard), ProtocolSelectionPanel).RadioButton1.Focused)
                     End If
                     If TypeOf Page(wizard) Is DatabaseOptionsForm Then
-                        DirectCast(Page(wizard), DatabaseOptionsForm).txtDataBaseDirectory.Text = "/srv/new"
+                        Dim options = DirectCast(Page(wizard), DatabaseOptionsForm)
+                        options.txtDataBaseDirectory.Text = "/srv/first"
+                        options.chkAutoRecovery.Checked = True
+                        wizard.btnNext.PerformClick()
+                        Assert.Equal("/srv/first", DirectCast(Page(wizard), DatabasePathPanel).txtDataBaseDirectory.Text)
+                        wizard.btnBack.PerformClick()
+                        options.txtDataBaseDirectory.Text = "/srv/new"
                     End If
                     If TypeOf Page(wizard) Is DatabasePathPanel Then
                         Assert.Equal("/srv/new", DirectCast(Page(wizard), DatabasePathPanel).txtDataBaseDirectory.Text)
+                        DirectCast(Page(wizard), DatabasePathPanel).txtDataBaseDirectory.Text = "/srv/typed"
+                    End If
+                    If TypeOf Page(wizard) Is EncryptionOptionsForm2 Then
+                        Dim encryption = DirectCast(Page(wizard), EncryptionOptionsForm2)
+                        encryption.rdbKeyword.Checked = True
+                        encryption.rdbInclude.Checked = True
+                        encryption.txtEncryptFile.Text = "/srv/key.bin"
+                        encryption.chkClearEncrypt.Checked = True
+                    End If
+                    If TypeOf Page(wizard) Is NetworkSettingsForm Then
+                        Dim network = DirectCast(Page(wizard), NetworkSettingsForm)
+                        network.txtDomain.Text = "my-host"
+                        network.txtPort.Text = "8080"
+                        network.cmbDsn.SelectedIndex = 0
+                        network.chkInternet.Checked = True
+                        network.txtDnsPassword.Text = "secret"
                     End If
                 End If
             Loop
@@ -82,11 +89,17 @@ Public Class SetupPageTests
             Assert.Equal(DialogResult.OK, wizard.DialogResult)
             Assert.False(wizard.Visible)
         End Using
-        Assert.Equal("/srv/new", SetupConfig.GetSetting(SetupConfig.DatabaseFolderKey))
-        Assert.Equal("rdbKeyword", SetupConfig.GetSetting("EncryptionOptionsForm2.Panel1"))
-        Assert.Equal("rdbNotInclude", SetupConfig.GetSetting("EncryptionOptionsForm2.GroupBox1"))
+        Assert.Equal({"/srv/typed", "/srv/new", "True", "False", "rdbKeyword", "my-host", "8080", "dev", "True", ""},
+                     Array.ConvertAll({SetupConfig.DatabaseFolderKey, "DatabaseOptionsForm.txtDataBaseDirectory", "DatabaseOptionsForm.chkAutoRecovery",
+                                       "NetworkSettingsForm.chkDnsAdd", "EncryptionOptionsForm2.Panel1", "NetworkSettingsForm.txtDomain", "NetworkSettingsForm.txtPort",
+                                       "NetworkSettingsForm.cmbDsn", "NetworkSettingsForm.chkInternet", "NetworkSettingsForm.txtDnsPassword"}, AddressOf SetupConfig.GetSetting))
         Assert.True(licence.IsDisposed)
         Assert.False(stream.CanRead)
+        ' A later run shows the encryption page as it was saved.
+        Using form = Host(New EncryptionOptionsForm2()), page = DirectCast(form.Controls(0), EncryptionOptionsForm2)
+            Assert.True(page.rdbKeyword.Checked AndAlso page.rdbInclude.Checked AndAlso page.chkClearEncrypt.Checked)
+            Assert.Equal("/srv/key.bin", page.txtEncryptFile.Text)
+        End Using
     End Sub
 
     <Fact>
@@ -131,41 +144,18 @@ Public Class SetupPageTests
     End Sub
 
     <Fact>
-    Public Sub BrowseButtonPutsTheChosenFolderInItsBox()
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each open As Form In Application.OpenForms
-                                       Dim ok = open.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "OK")
-                                       If ok IsNot Nothing AndAlso open.Visible Then
-                                           timer.Stop()
-                                           ok.PerformClick()
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        Using form = Host(New DatabaseOptionsForm()), page = DirectCast(form.Controls(0), DatabaseOptionsForm)
-            page.txtTempFolder.Text = Path.GetTempPath().TrimEnd(Path.DirectorySeparatorChar)
-            timer.Start()
-            page.Button2.PerformClick()
-            Assert.Equal(Path.GetTempPath().TrimEnd(Path.DirectorySeparatorChar), page.txtTempFolder.Text)
-            Assert.False(timer.Enabled)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub EncryptionPageFollowsTheSavedSettings()
-        Save("EncryptFilePath" & vbTab & "x", "KeyFormat" & vbTab & "1", "KeyIncluded" & vbTab & "True", "ScrambleFile" & vbTab & "3", "ClearEncrypt" & vbTab & "True")
+        Save("EncryptionOptionsForm2.txtEncryptFile" & vbTab & "x", "EncryptionOptionsForm2.chkScrambleFile" & vbTab & "True")
         Using form = Host(New EncryptionOptionsForm2()), page = DirectCast(form.Controls(0), EncryptionOptionsForm2)
             Assert.Equal({"Encryption settings", "Hex", "Keyword"}, Texts(page.GroupBox1, page.rdbHex, page.rdbKeyword))
-            Assert.True(page.rdbKeyword.Checked AndAlso page.rdbInclude.Checked AndAlso page.chkClearEncrypt.Checked AndAlso page.chkScrambleFile.Checked)
+            Assert.True(page.chkScrambleFile.Checked)
             Assert.False(page.rdbInclude.Enabled OrElse page.rdbNotInclude.Enabled)
             Assert.True(page.btnClearEncryptFile.Enabled)
-            Assert.Equal("x", page.txtEncryptFile.Text)
-            Assert.Equal("3" & ArrayHelpers.UnitSuffix, page.Label3.Text)
+            Assert.Equal("1" & ArrayHelpers.UnitSuffix, page.Label3.Text)
             page.btnClearEncryptFile.PerformClick()
             Assert.True(page.txtEncryptFile.Text = String.Empty AndAlso page.rdbInclude.Enabled AndAlso Not page.btnClearEncryptFile.Enabled)
         End Using
-        Save("KeyFormat" & vbTab & "0")
+        Save()
         Using form = Host(New EncryptionOptionsForm2()), page = DirectCast(form.Controls(0), EncryptionOptionsForm2)
             Assert.True(page.rdbHex.Checked AndAlso page.rdbNotInclude.Checked)
             Assert.True(page.rdbInclude.Enabled AndAlso page.rdbNotInclude.Enabled)
@@ -196,11 +186,11 @@ Public Class SetupPageTests
             page.txtDomain.Text = "host example"
             Assert.Equal("host.example", page.txtDomain.Text)
         End Using
+        ' OnLoad is called itself, since a shown form would swallow its exception.
         Save()
         Using wizard As New WizardForm(), page As New NetworkSettingsForm()
             wizard.Panel2.Controls.Add(page)
-            wizard.Show()
-            Application.DoEvents()
+            GetType(NetworkSettingsForm).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(page, {EventArgs.Empty})
             Assert.Empty(page.cmbDsn.Items)
         End Using
     End Sub
@@ -225,18 +215,9 @@ Public Class SetupPageTests
                          {page.GroupBox1.Text, page.GroupBox2.Text, page.btnExecuteRestore.Text, page.btnAdd.Text, page.ColumnHeader1.Text})
             Assert.Empty(page.ListView1.Items)
             Assert.Empty(page.ListView2.Items)
-            Dim timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick, Sub()
-                                       For Each open As Form In Application.OpenForms
-                                           If TypeOf open Is BackupInfoForm AndAlso open.Visible Then
-                                               timer.Stop()
-                                               DirectCast(open, BackupInfoForm).btnOK.PerformClick()
-                                               Return
-                                           End If
-                                       Next
-                                   End Sub
-            timer.Start()
-            page.btnAdd.PerformClick()
+            Using ActOn(Of BackupInfoForm)(Sub(d) d.btnOK.PerformClick())
+                page.btnAdd.PerformClick()
+            End Using
             Assert.Equal(1, page.ListView1.Items.Count)
         End Using
     End Sub

@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports RENVEDOR.Common.RENVEDORDefine
@@ -9,44 +8,13 @@ Imports Xunit
 ''' <summary>The setup wizard: header, install type page, navigation, closing and the message dialog.</summary>
 <Collection("Setup")>
 Public Class SetupWizardTests
-    Implements IDisposable
-
-    Private ReadOnly _settingsFile As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-
-    Public Sub New()
-        SetupConfig.SettingsFilePath = _settingsFile
-        SetupConfig.AutoStarted = False
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        SetupConfig.AutoStarted = False
-        File.Delete(_settingsFile)
-    End Sub
+    Inherits SetupSettingsTest
 
     Private Shared Function ShowWizard() As WizardForm
         Dim wizard As New WizardForm()
         wizard.Show()
         Application.DoEvents()
         Return wizard
-    End Function
-
-    ''' <summary>Answers the next message dialog from a timer and records what it showed.</summary>
-    Private Shared Function Answer(ByVal act As Action(Of MessageDialogForm)) As List(Of MessageDialogForm)
-        Dim seen As New List(Of MessageDialogForm)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   For Each form As Form In Application.OpenForms
-                                       Dim dialog = TryCast(form, MessageDialogForm)
-                                       If dialog IsNot Nothing AndAlso dialog.Visible Then
-                                           timer.Stop()
-                                           seen.Add(dialog)
-                                           act(dialog)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-        Return seen
     End Function
 
     Private Shared Function Page(ByVal wizard As WizardForm) As Control
@@ -78,7 +46,7 @@ Public Class SetupWizardTests
             Assert.False(panel.RadioButton8.Checked)
             Assert.Equal("Export new database", panel.RadioButton3.Text)
         End Using
-        File.WriteAllText(_settingsFile, String.Empty)
+        Save()
         Using wizard = ShowWizard()
             Dim panel = DirectCast(Page(wizard), InstallTypePanel)
             Assert.True(panel.RadioButton8.Checked)
@@ -112,21 +80,31 @@ Public Class SetupWizardTests
         End Using
         Using wizard = ShowWizard()
             wizard.btnNext.PerformClick()
-            Dim asked = Answer(Sub(d) d.btnSelect2.PerformClick())
-            wizard.btnCancel.PerformClick()
-            Assert.Equal(1, asked.Count)
-            Assert.Equal("Cancel the setup wizard?", asked(0)._messageTextBox.Text)
+            Dim asked As String = Nothing
+            Using ActOn(Of MessageDialogForm)(Sub(d)
+                                                  asked = d._messageTextBox.Text
+                                                  d.btnSelect2.PerformClick()
+                                              End Sub)
+                wizard.btnCancel.PerformClick()
+            End Using
+            Assert.Equal("Cancel the setup wizard?", asked)
             Assert.True(wizard.Visible)
-            Answer(Sub(d) d.btnSelect1.PerformClick())
-            wizard.Close()
+            Using ActOn(Of MessageDialogForm)(Sub(d) d.btnSelect1.PerformClick())
+                wizard.Close()
+            End Using
             Assert.True(wizard.IsDisposed)
             Assert.Equal(DialogResult.Cancel, wizard.DialogResult)
         End Using
         SetupConfig.AutoStarted = True
         Using wizard = ShowWizard()
-            Dim asked = Answer(Sub(d) d.btnSelect1.PerformClick())
-            wizard.Close()
-            Assert.Equal("Exit the setup of " & SetupConfig.ProductName & "?", asked(0)._messageTextBox.Text)
+            Dim asked As String = Nothing
+            Using ActOn(Of MessageDialogForm)(Sub(d)
+                                                  asked = d._messageTextBox.Text
+                                                  d.btnSelect1.PerformClick()
+                                              End Sub)
+                wizard.Close()
+            End Using
+            Assert.Equal("Exit the setup of " & SetupConfig.ProductName & "?", asked)
             Assert.True(wizard.IsDisposed)
         End Using
     End Sub
@@ -134,21 +112,24 @@ Public Class SetupWizardTests
     <Fact>
     Public Sub MessageDialogShowsButtonsAndReturnsTheirResult()
         Dim texts As String() = Nothing
-        Answer(Sub(d)
-                   texts = {d.btnSelect1.Text, d.btnSelect2.Text, d.Text}
-                   d.btnSelect1.PerformClick()
-               End Sub)
-        Assert.Equal(DialogResult.Yes, MessageBoxHelper.ShowMessage(LangMessageIds.ConfirmCancelWizard, MsgBoxStyle.YesNo, Nothing, Nothing))
+        Using ActOn(Of MessageDialogForm)(Sub(d)
+                                              texts = {d.btnSelect1.Text, d.btnSelect2.Text, d.Text}
+                                              d.btnSelect1.PerformClick()
+                                          End Sub)
+            Assert.Equal(DialogResult.Yes, MessageBoxHelper.ShowMessage(LangMessageIds.ConfirmCancelWizard, MsgBoxStyle.YesNo, Nothing, Nothing))
+        End Using
         Assert.Equal({"Yes", "No", "Check"}, texts)
         Dim escape = GetType(Form).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Answer(Sub(d) escape.Invoke(d, {New KeyEventArgs(Keys.Escape)}))
-        Assert.Equal(DialogResult.Cancel, MessageBoxHelper.ShowMessage(LangMessageIds.ConfirmCancelWizard, MsgBoxStyle.YesNo, Nothing, Nothing))
+        Using ActOn(Of MessageDialogForm)(Sub(d) escape.Invoke(d, {New KeyEventArgs(Keys.Escape)}))
+            Assert.Equal(DialogResult.Cancel, MessageBoxHelper.ShowMessage(LangMessageIds.ConfirmCancelWizard, MsgBoxStyle.YesNo, Nothing, Nothing))
+        End Using
         Dim shown As Boolean() = Nothing
-        Answer(Sub(d)
-                   shown = {d.btnSelect1.Visible, d.btnSelect2.Visible}
-                   d.btnSelect2.PerformClick()
-               End Sub)
-        Assert.Equal(DialogResult.OK, MessageBoxHelper.ShowMessage(LangMessageIds.NotExists, MsgBoxStyle.OkOnly, Nothing, Nothing))
+        Using ActOn(Of MessageDialogForm)(Sub(d)
+                                              shown = {d.btnSelect1.Visible, d.btnSelect2.Visible}
+                                              d.btnSelect2.PerformClick()
+                                          End Sub)
+            Assert.Equal(DialogResult.OK, MessageBoxHelper.ShowMessage(LangMessageIds.NotExists, MsgBoxStyle.OkOnly, Nothing, Nothing))
+        End Using
         Assert.Equal({False, True}, shown)
     End Sub
 

@@ -79,11 +79,7 @@ Friend Class FlagHelpers
   End Function
 
   Public Shared Function ToFullPath(ByVal path As String) As String
-    Try
-      Return System.IO.Path.GetFullPath(path)
-    Catch ex As Exception
-      Return path
-    End Try
+    Return System.IO.Path.GetFullPath(path)
   End Function
 
   ''' <summary>

@@ -142,7 +142,7 @@ Partial Class FormSlotTwo
             ' either text shows in both dialogs.
             btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 16) & _
                               StringTable.TextAt1902Len10()
-            Me.ActiveControl = btnSelect2
+            btnSelect2.Focus()
         ElseIf uiButton = MsgBoxStyle.YesNo Then
             '' yes/no
 
@@ -160,9 +160,9 @@ Partial Class FormSlotTwo
             ' デフォルトボタンを選択
             If message.DefaultButton = 0 Then
                 ' DefaultButton 0 focuses Yes, and any other value focuses No.
-                Me.ActiveControl = btnSelect1
+                btnSelect1.Focus()
             Else
-                Me.ActiveControl = btnSelect2
+                btnSelect2.Focus()
             End If
 
         End If

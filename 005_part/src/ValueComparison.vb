@@ -46,17 +46,12 @@ Friend Class ValueComparison
   End Function
 
   ''' <summary>
-  ''' The template with {0}, {1}, ... filled from args; a template that does not format is returned
-  ''' as it is.
+  ''' The template with {0}, {1}, ... filled from args.
   ''' </summary>
   Public Shared Function FormatText(ByVal template As String, ByVal args As String()) As String
     If template Is Nothing Then Return String.Empty
     If args Is Nothing Then Return template
-    Try
-      Return String.Format(template, CType(args, Object()))
-    Catch ex As FormatException
-      Return template
-    End Try
+    Return String.Format(template, CType(args, Object()))
   End Function
 
 End Class

@@ -8,8 +8,8 @@ Imports System.IO
 Friend Class AppConfig
 
     Public Const ProductName As String = "RENVEDOR DirectServer"
-    Public Const DatabaseFolderKey As String = "DatabaseFolder"
-    Public Const KeyIncludedKey As String = "KeyIncluded"
+    Public Const DatabaseFolderKey As String = "DatabasePathPanel.txtDataBaseDirectory"
+    Public Const KeyIncludedKey As String = "EncryptionOptionsForm2.GroupBox1"
     Public Const ClashContentKey As String = "ClashContent"
     Public Const ClashSolutionKey As String = "ClashSolution"
     Public Const SelectAllKey As Char = ChrW(1)
@@ -52,7 +52,7 @@ Friend Class AppConfig
     End Function
 
     Public Shared Function IsKeyIncluded() As Boolean
-        Return GetSetting(KeyIncludedKey) = Boolean.TrueString
+        Return GetSetting(KeyIncludedKey) = "rdbInclude"
     End Function
 
     ''' <summary>

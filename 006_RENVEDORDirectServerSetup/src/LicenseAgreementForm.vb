@@ -80,9 +80,7 @@ Partial Class LicenseAgreementForm
         Else
             mContentsType = LicenseAgreementState.Declined
         End If
-        If Me.GetSetupSettings() IsNot Nothing Then
-            Me.GetSetupSettings().UpdateButtons()
-        End If
+        Me.GetSetupSettings().UpdateButtons()
     End Sub
 
     ''' <summary>

@@ -31,8 +31,6 @@ Friend Class MessageBoxHelper
         Select Case type
             Case ArrayHelpers.InputValidator.Digits
                 isAllowed = Char.IsDigit(c)
-            Case ArrayHelpers.InputValidator.Alphanumeric
-                isAllowed = Char.IsLetterOrDigit(c)
             Case ArrayHelpers.InputValidator.HostName
                 isAllowed = Char.IsLetterOrDigit(c) OrElse HostNameChars.IndexOf(c) >= 0
             Case Else

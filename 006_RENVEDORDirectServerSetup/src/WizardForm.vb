@@ -90,18 +90,26 @@ Partial Friend Class WizardForm
     ''' <summary>
     ''' The page's choice is the name of its checked radio button, kept under the page's type name;
     ''' a group in a container of the page is kept under the type name, a dot and the container's
-    ''' name, so one group does not overwrite another.
+    ''' name, so one group does not overwrite another. Each check box's state and each text or
+    ''' combo box's text is kept under the type name, a dot and the control's name; a masked box
+    ''' (a password) is not kept.
     ''' </summary>
     Private Sub StoreChoice(ByVal page As Control, ByVal container As Control)
         Dim radio As RadioButton
+        Dim key As String
         For Each child As Control In container.Controls
             radio = TryCast(child, RadioButton)
+            key = page.GetType().Name & "." & child.Name
             If radio IsNot Nothing AndAlso radio.Checked Then
                 If container Is page Then
                     _stringValues(page.GetType().Name) = radio.Name
                 Else
                     _stringValues(page.GetType().Name & "." & container.Name) = radio.Name
                 End If
+            ElseIf TypeOf child Is CheckBox Then
+                _stringValues(key) = CStr(DirectCast(child, CheckBox).Checked)
+            ElseIf TypeOf child Is ComboBox OrElse (TypeOf child Is TextBox AndAlso Not DirectCast(child, TextBox).UseSystemPasswordChar) Then
+                _stringValues(key) = child.Text
             End If
             StoreChoice(page, child)
         Next
