@@ -41,4 +41,10 @@ Public Class CommonTests
         Assert.False(String.IsNullOrEmpty(RENVEDORDefine.MESSAGE_OSOLD_JPN))
     End Sub
 
+    <Fact>
+    Public Sub EachTextIdHasItsOwnText()
+        Assert.Equal("End date time", RENVEDOR.DirectServerSetup.Localizer.GetResource(LangResourceIds.EndDateTime))
+        Assert.Equal("The", RENVEDOR.DirectServerSetup.Localizer.GetResource(LangResourceIds.The))
+    End Sub
+
 End Class

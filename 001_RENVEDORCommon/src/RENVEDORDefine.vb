@@ -1607,7 +1607,7 @@ Public Class RENVEDORDefine
         ErrorOnly
         Deleting
         StartDateTime
-        EndDateTime = 301
+        EndDateTime
         The = 301
         Task
         Maintenance2

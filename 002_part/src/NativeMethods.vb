@@ -54,7 +54,7 @@ Friend Class NativeMethods
     Public Shared ReadOnly ErrorLockViolation As Integer = 33
     Public Shared ReadOnly ErrorFileCorrupt As Integer = 1392
     Public Shared ReadOnly ErrorDiskCorrupt As Integer = 1393
-    Public Shared ReadOnly ErrorNoSystemResources As Integer = 1358
+    Public Shared ReadOnly ErrorNoSystemResources As Integer = 1450
     Public Shared ReadOnly ErrorArenaTrashed As Integer = 7
     Public Shared ReadOnly ErrorInvalidBlock As Integer = 9
     Public Shared ReadOnly ErrorUnrecognizedVolume As Integer = 1005
@@ -96,7 +96,7 @@ Friend Class NativeMethods
     ''' </summary>
     Public Shared ReadOnly SignBitMask As Integer = Integer.MinValue
     Public Shared ReadOnly ExtendedFlagBit As Integer = &H20000000
-    Public Shared ReadOnly ModeCreateNew As Integer = 2
+    Public Shared ReadOnly ModeCreateNew As Integer = 1
     ''' <summary>
     ''' Move methods for SetFilePointerEx: offset from the start, from the current position, or from
     ''' the end.
@@ -172,7 +172,7 @@ Friend Class NativeMethods
     ''' <summary>
     ''' Returns False when no entry is left; the caller still owns the handle until FindClose.
     ''' </summary>
-    <DllImport("kernel32.dll", EntryPoint:="FindNextFile", CharSet:=CharSet.Auto)>
+    <DllImport("kernel32.dll", EntryPoint:="FindNextFile", CharSet:=CharSet.Auto, SetLastError:=True)>
     <SuppressUnmanagedCodeSecurity>
     Public Shared Function FindNextFile(ByVal findHandle As IntPtr, ByRef findFileData As FindData) As Boolean
     End Function
