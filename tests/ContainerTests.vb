@@ -93,6 +93,33 @@ Public Class ContainerTests
         AssertDeepCopy(b, DirectCast(list.Clone(), CloneableList(Of Res))(0))
     End Sub
 
+    <Fact>
+    Public Sub OwningContainersRemoveEmptySlotsAndOwnNoSharedValue()
+        Dim buffer As New BufferList(Of Res)(2, True, False)
+        buffer.RemoveAt(0)
+        Assert.Equal(1, buffer.Count)
+        Dim map As New ArrayMap(Of Integer, Res)(True)
+        map.Add(1, Nothing)
+        Assert.True(map.Remove(1))
+        Dim list As New CloneableList(Of Res)(True)
+        list.Add(Nothing)
+        list.RemoveAtAndDispose(0)
+        Dim dictionary As New DisposableDictionary(Of Integer, Res)(True)
+        dictionary.Add(1, Nothing)
+        Assert.True(dictionary.Remove(1))
+        Assert.Equal(0, map.Size() + list.Count + dictionary.Count)
+
+        ' A shallow copy shares the values, which only the original disposes.
+        Dim value As New RecordSetTests.Owned()
+        Dim ownedBuffer As New BufferList(Of RecordSetTests.Owned)(True)
+        ownedBuffer.Add(value)
+        Dim ownedMap As New ArrayMap(Of Integer, RecordSetTests.Owned)(True)
+        ownedMap.Add(1, value)
+        DirectCast(ownedBuffer.Clone(), IResettable).Reset()
+        DirectCast(ownedMap.Clone(), IResettable).Reset()
+        Assert.False(value.Disposed)
+    End Sub
+
     <Theory>
     <InlineData(True)>
     <InlineData(False)>

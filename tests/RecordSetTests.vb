@@ -145,6 +145,15 @@ Public Class RecordSetTests
         Assert.Null(rs.GetIndexPairs(False))
         rs.Seek(0, True)
         Assert.False(third.Disposed)
+
+        ' Skip without dispose drops a flagged row and leaves its value alone.
+        Dim kept As New ValueSequence(101, 2)
+        kept(1) = New Owned()
+        rs.Store(kept, False, False, False)
+        rs.Move(101, 1)
+        rs.Skip(0, 1, False)
+        Assert.Equal(0, rs.Length)
+        Assert.False(DirectCast(kept(1), Owned).Disposed)
     End Sub
 
     <Theory>

@@ -98,7 +98,7 @@ Partial Friend Class RowStoreBase
     End Sub
 
     Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
-        RecordCore.RemoveRows(_rowStore, start, count, True, Nothing, Nothing)
+        RecordCore.RemoveRows(_rowStore, start, count, dispose, Nothing, Nothing)
     End Sub
 
     Public Overridable Sub Commit() Implements IRecordReader.Commit

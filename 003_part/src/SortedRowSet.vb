@@ -272,7 +272,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
-        OnRowChanged(start, count, False, True)
+        OnRowChanged(start, count, False, dispose)
     End Sub
 
     Public Overridable Sub Commit() Implements IRecordReader.Commit

@@ -136,7 +136,7 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
             Throw New ArgumentException()
         End If
         Dim arraySize As Integer = _keyArray.Length
-        If _ownerValueObjects Then
+        If _ownerValueObjects AndAlso Not _keyArray(index).value Is Nothing Then
             ' Disposal comes before the shift, while index still names the removed value.
             DirectCast(_keyArray(index).value, IDisposable).Dispose()
         End If
@@ -249,12 +249,13 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
                        _isPreallocated, _ownerValueObjects)
             End If
             ' The copied array holds the same value references, so the values themselves are
-            ' shared with this map.
+            ' shared with this map, which alone owns them.
             Return New ArrayMap(Of TKey, TValue)( _
                    DirectCast(_keyArray.Clone, GameData.KeyValueEntry(Of TKey, TValue)()), _
-                   _count, _isPreallocated, _ownerValueObjects)
+                   _count, _isPreallocated, False)
         End If
-        ' The deep copy is trimmed to _count entries and becomes fixed-size and non-owning.
+        ' The deep copy is trimmed to _count entries and becomes fixed-size; it owns its clones as
+        ' this map owns its values.
         Dim new_list(_count - 1) As GameData.KeyValueEntry(Of TKey, TValue)
         k = 0
         Do While k <= _count - 1
@@ -265,7 +266,7 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
             End If
             k += 1
         Loop
-        Return New ArrayMap(Of TKey, TValue)(new_list, False)
+        Return New ArrayMap(Of TKey, TValue)(new_list, _ownerValueObjects)
     End Function
 
     Public ReadOnly Property GetKey(ByVal index As Integer) As TKey

@@ -111,7 +111,7 @@ Friend Class BufferList(Of T)
         End If
         Dim arraySize As Integer = _array.Length
         ' Disposal comes before the shift, while index still names the removed item.
-        If _ownerValueObjects Then
+        If _ownerValueObjects AndAlso Not _array(index) Is Nothing Then
             DirectCast(_array(index), IDisposable).Dispose()
         End If
         If _count <= 1 Then
@@ -270,7 +270,8 @@ Friend Class BufferList(Of T)
             If _array Is Nothing Then
                 Return New BufferList(Of T)(_array, _count, _reservedSize, _isPreallocated, _ownerValueObjects)
             End If
-            Return New BufferList(Of T)(DirectCast(_array.Clone, T()), _count, _reservedSize, _isPreallocated, _ownerValueObjects)
+            ' The items are shared with this list, which alone owns them.
+            Return New BufferList(Of T)(DirectCast(_array.Clone, T()), _count, _reservedSize, _isPreallocated, False)
         End If
 
         Dim k As Integer
@@ -284,8 +285,8 @@ Friend Class BufferList(Of T)
             End If
             k += 1
         Loop
-        ' The clone never owns its items.
-        Return New BufferList(Of T)(newArray, False)
+        ' The clone owns its cloned items as this list owns its own.
+        Return New BufferList(Of T)(newArray, _ownerValueObjects)
     End Function
 #End Region
 

@@ -42,7 +42,7 @@ Friend Class CloneableList(Of T)
     End Sub
 
     Public Sub RemoveAtAndDispose(ByVal index As Integer)
-        If _ownerValueObjects Then
+        If _ownerValueObjects AndAlso Not MyBase.Item(index) Is Nothing Then
             ' Disposed before RemoveAt, while index still refers to this item.
             DirectCast(MyBase.Item(index), IDisposable).Dispose()
         End If
@@ -73,7 +73,8 @@ Friend Class CloneableList(Of T)
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
         Dim isCloneable As Boolean
-        ' The copy never owns its items, so resetting it disposes nothing.
+        ' A shallow copy never owns its items, so resetting it disposes nothing; a deep copy owns
+        ' its cloned items as this list owns its own.
         Dim cloneValue As New CloneableList(Of T)(False)
         Dim value As T
         Dim i As Integer
@@ -94,6 +95,7 @@ Friend Class CloneableList(Of T)
             ' Shallow copy: item references are shared with this list.
             cloneValue.AddRange(Me.ToArray)
         Else
+            cloneValue._ownerValueObjects = _ownerValueObjects
             Dim k As Integer
             k = 0
             Do While k <= Count - 1

@@ -6434,7 +6434,7 @@ Partial Friend Class GameData
         Value2048 = 2048
         Value4096 = 4096
         Value8192 = 8192
-        Value16834 = 16834
+        Value16384 = 16384
         Value32768 = 32768
         ''' <summary>
         ''' Value32769 to Value32774 equal 32768 + 1 to 32768 + 6, so they share bits with

@@ -39,8 +39,8 @@ Friend Class DisposableDictionary(Of TKey, TValue)
     Public Function Clone() As Object Implements ICloneable.Clone
         Dim isCloneable As Boolean = False
         Dim flag As Boolean = False
-        ' The copy never owns its values, so resetting it leaves shared or cloned items
-        ' undisposed.
+        ' A shallow copy never owns its values, so resetting it leaves shared items undisposed; a
+        ' deep copy owns its cloned values as this dictionary owns its own.
         Dim cloneClone As New DisposableDictionary(Of TKey, TValue)(False)
         Dim kvpair As KeyValuePair(Of TKey, TValue)
         For Each kvpair In Me
@@ -58,6 +58,7 @@ Friend Class DisposableDictionary(Of TKey, TValue)
                 cloneClone.Add(kvpair.Key, kvpair.Value)
             End If
         Next
+        cloneClone._disposeValues = _disposeValues AndAlso isCloneable
         Return cloneClone
     End Function
 
@@ -82,7 +83,7 @@ Friend Class DisposableDictionary(Of TKey, TValue)
     Public Shadows Function Remove(ByVal key As TKey) As Boolean Implements IKeyedCollection(Of TKey, TValue).Remove
         If _disposeValues Then
             Dim value As TValue = Nothing
-            If Me.TryGetValue(key, value) Then
+            If Me.TryGetValue(key, value) AndAlso value IsNot Nothing Then
                 DirectCast(value, IDisposable).Dispose()
             End If
         End If

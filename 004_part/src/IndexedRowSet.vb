@@ -290,7 +290,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal deferred As Boolean) Implements IRecordReader.Skip
-        OnRowChanged(index, total, False, True)
+        OnRowChanged(index, total, False, deferred)
     End Sub
 
     ''' <summary>

@@ -99,7 +99,7 @@ Partial Friend Class RecordSetBase
     End Sub
 
     Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
-        RecordCore.RemoveRows(_rows, start, count, True, Nothing, Nothing)
+        RecordCore.RemoveRows(_rows, start, count, dispose, Nothing, Nothing)
     End Sub
 
     Public Overridable Sub Commit() Implements IRecordReader.Commit
