@@ -213,6 +213,10 @@ Public Class SetupDialogTests
         Assert.False(b.Disposed)
         list.SetItemAtIndex(a, 12)
         Assert.Equal(13, list.Count)
+        ' An unset slot of a fixed-size list holds Nothing and is removed without a Dispose.
+        Dim fixedList As New ManagedArrayList(Of Item)(2, True, False)
+        fixedList.RemoveAtIndex(0)
+        Assert.Equal(1, fixedList.Count)
     End Sub
 
     <Fact>
@@ -255,6 +259,9 @@ Public Class SetupDialogTests
         Assert.True(items(1).Disposed)
         Assert.Equal({"z", "a", "q"}, store.Select(Function(p) p.Key))
         Assert.Equal({items(0), items(2), items(3)}, store.AllValues)
+        store.Append("n", Nothing)
+        store.RemoveAtIndex(3)
+        Assert.Equal({"z", "a", "q"}, store.AllKeys)
         Dim copy = DirectCast(store.Clone(), OrderedArrayDictionary(Of String, Item))
         Assert.NotSame(items(0), copy("z"))
         copy.ClearAndDispose()

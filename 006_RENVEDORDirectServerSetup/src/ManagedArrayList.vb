@@ -112,7 +112,7 @@ Friend Class ManagedArrayList(Of T)
         Else
             Dim capacity As Integer = Me._items.Length
 
-            If Me._disposeItems Then
+            If Me._disposeItems AndAlso Me._items(index) IsNot Nothing Then
                 DirectCast(Me._items(index), IDisposable).Dispose()
             End If
 

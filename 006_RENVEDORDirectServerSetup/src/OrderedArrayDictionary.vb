@@ -92,7 +92,7 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
         Else
             Dim capacity As Integer = Me._entries.Length
 
-            If Me._disposeValues Then
+            If Me._disposeValues AndAlso Me._entries(idx).Value IsNot Nothing Then
                 DirectCast(Me._entries(idx).Value, IDisposable).Dispose()
             End If
 
