@@ -63,7 +63,7 @@ Friend Class Define2
         FolderClose = 3
         FolderOpen = 4
         Floppy = 6
-        RemovableDisk = 6
+        RemovableDisk = 7
         LocalDisk = 8
         NetworkDisk = 9
         CDRom = 11
