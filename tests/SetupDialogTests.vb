@@ -217,6 +217,15 @@ Public Class SetupDialogTests
         Dim fixedList As New ManagedArrayList(Of Item)(2, True, False)
         fixedList.RemoveAtIndex(0)
         Assert.Equal(1, fixedList.Count)
+        ' A shallow copy shares the items, which only the original disposes.
+        Dim value As New RecordSetTests.Owned()
+        Dim owning As New ManagedArrayList(Of RecordSetTests.Owned)(True)
+        owning.Append(value)
+        DirectCast(owning.Clone(), ManagedArrayList(Of RecordSetTests.Owned)).RemoveAtIndex(0)
+        Dim owningStore As New OrderedArrayDictionary(Of String, RecordSetTests.Owned)(True)
+        owningStore.Append("v", value)
+        DirectCast(owningStore.Clone(), OrderedArrayDictionary(Of String, RecordSetTests.Owned)).ClearAndDispose()
+        Assert.False(value.Disposed)
     End Sub
 
     <Fact>
@@ -230,6 +239,8 @@ Public Class SetupDialogTests
         Assert.NotSame(a, copy("a"))
         Assert.True(owner.RemoveAndDispose("a"))
         Assert.True(a.Disposed)
+        owner.AddEntry("n", Nothing)
+        Assert.True(owner.RemoveAndDispose("n"))
         Assert.False(owner.HasKey("a"))
         copy.ClearAndDispose()
         Assert.False(b.Disposed)
@@ -281,6 +292,8 @@ Public Class SetupDialogTests
         list.RemoveRangeAndDispose(0, 7)
         Assert.True(first.Disposed)
         Assert.Equal(3, list.Capacity)
+        list.Add(Nothing)
+        list.RemoveAtAndDispose(3)
         Dim capacity = copy.Capacity
         copy.RemoveRangeAndDispose(0, 5)
         Assert.Equal(capacity, copy.Capacity)

@@ -27,7 +27,7 @@ Friend Class CloneableList(Of T)
     End Sub
 
     Public Sub RemoveAtAndDispose(ByVal index As Integer)
-        If Me._disposeItems Then
+        If Me._disposeItems AndAlso MyBase.Item(index) IsNot Nothing Then
             ' An index out of range makes Item throw before any item is disposed.
             DirectCast(MyBase.Item(index), IDisposable).Dispose()
         End If
@@ -56,8 +56,9 @@ Friend Class CloneableList(Of T)
     End Sub
 
     ''' <summary>
-    ''' Only the first non-Nothing item decides whether to clone. The copy never disposes, and
-    ''' Nothing items keep their positions.
+    ''' Only the first non-Nothing item decides whether to clone. A shallow copy never disposes; a
+    ''' deep copy disposes its clones as this list disposes its items. Nothing items keep their
+    ''' positions.
     ''' </summary>
     Public Function Clone() As Object Implements ICloneable.Clone
         Dim has_clone_intf As Boolean
@@ -84,6 +85,7 @@ Friend Class CloneableList(Of T)
         End If
 
         Dim o2 As T
+        lst._disposeItems = Me._disposeItems
         For idx = 0 To MyBase.Count - 1
 
             o2 = MyBase.Item(idx)

@@ -33,7 +33,7 @@ Friend Class DisposingDictionary(Of TKey, TValue)
             Dim value As TValue = Nothing
             ' A missing key disposes nothing, and Remove then returns False. A present value is
             ' disposed before its entry is removed.
-            If MyBase.TryGetValue(key, value) Then
+            If MyBase.TryGetValue(key, value) AndAlso value IsNot Nothing Then
                 DirectCast(value, IDisposable).Dispose()
             End If
         End If
@@ -42,8 +42,8 @@ Friend Class DisposingDictionary(Of TKey, TValue)
 
     ''' <summary>
     ''' Only the first non-Nothing value is tested for ICloneable. If it passes, every later
-    ''' non-Nothing value is cast and cloned too. The copy is built with False, so it never disposes
-    ''' its values.
+    ''' non-Nothing value is cast and cloned too. A shallow copy never disposes its values; a deep
+    ''' copy disposes its clones as this dictionary disposes its values.
     ''' </summary>
     Public Function Clone() As Object Implements IKeyedStore(Of TKey, TValue).Clone
         Dim source As DisposingDictionary(Of TKey, TValue) = Me
@@ -64,6 +64,7 @@ Friend Class DisposingDictionary(Of TKey, TValue)
                 copy.AddEntry(pair.Key, DirectCast(DirectCast(pair.Value, ICloneable).Clone(), TValue))
             End If
         Next
+        copy.DisposeValues = Me.DisposeValues AndAlso hasCloneable
         Return copy
     End Function
 

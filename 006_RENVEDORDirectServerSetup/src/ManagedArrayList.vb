@@ -267,7 +267,8 @@ Friend Class ManagedArrayList(Of T)
                 Return New ManagedArrayList(Of T)(Me._items, Me._count, Me._blockSize, Me._growable, Me._disposeItems)
 
             Else
-                Return New ManagedArrayList(Of T)(DirectCast(Me._items.Clone(), T()), Me._count, Me._blockSize, Me._growable, Me._disposeItems)
+                ' Both lists hold the same items, which only this one disposes.
+                Return New ManagedArrayList(Of T)(DirectCast(Me._items.Clone(), T()), Me._count, Me._blockSize, Me._growable, False)
 
             End If
 
@@ -278,7 +279,7 @@ Friend Class ManagedArrayList(Of T)
                     tmps(idx) = DirectCast(DirectCast(Me._items(idx), ICloneable).Clone(), T)
                 End If
             Next
-            Return New ManagedArrayList(Of T)(tmps, False)
+            Return New ManagedArrayList(Of T)(tmps, Me._disposeItems)
         End If
     End Function
 

@@ -206,9 +206,9 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
             If (Me._entries Is Nothing) Then
                 Return New OrderedArrayDictionary(Of TKey, TValue)(_entries, Me._count, Me._growable, Me._disposeValues)
             Else
-                ' Array.Clone copies slots only, so both stores share the same values and both
-                ' keep the dispose flag. Disposing through one also disposes the other's values.
-                Return New OrderedArrayDictionary(Of TKey, TValue)(DirectCast(Me._entries.Clone, ArrayHelpers.KeyValueSlot(Of TKey, TValue)()), Me._count, Me._growable, Me._disposeValues)
+                ' Array.Clone copies slots only, so both stores share the same values, which only
+                ' this one disposes.
+                Return New OrderedArrayDictionary(Of TKey, TValue)(DirectCast(Me._entries.Clone, ArrayHelpers.KeyValueSlot(Of TKey, TValue)()), Me._count, Me._growable, False)
             End If
         Else
             Dim copies(Me._count - 1) As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
@@ -218,9 +218,9 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
                     copies(idx).Value = DirectCast(DirectCast(Me._entries(idx).Value, ICloneable).Clone(), TValue)
                 End If
             Next
-            ' The deep copy is fixed-size and never disposes its values. A Nothing value stays
-            ' Nothing.
-            Return New OrderedArrayDictionary(Of TKey, TValue)(copies, False)
+            ' The deep copy is fixed-size and disposes its clones as this store disposes its values.
+            ' A Nothing value stays Nothing.
+            Return New OrderedArrayDictionary(Of TKey, TValue)(copies, Me._disposeValues)
         End If
     End Function
 
