@@ -1,6 +1,3 @@
-''' <summary>
-''' Declares no members; as Friend it is visible only inside this assembly.
-''' </summary>
 Friend Class ConnectionFactory
 
 End Class
