@@ -9,9 +9,6 @@ Friend Class LogSettings
         Debug = 0
         Info = 1
         Warning = 2
-        ''' <summary>
-        ''' Brackets are needed because Error is a Visual Basic keyword.
-        ''' </summary>
         [Error] = 3
     End Enum
 

@@ -12,9 +12,6 @@ Friend Class ReportSettings
     Public Enum ReportColumn As Integer
         Id = 0
         Name = 1
-        ''' <summary>
-        ''' Brackets are needed because Date is a Visual Basic keyword.
-        ''' </summary>
         [Date] = 2
         Amount = 3
         Status = 4
