@@ -74,9 +74,6 @@ Friend Class AppConfig
 
     Public Structure ItemSetting
         Public ItemId As RENVEDOR.Common.RENVEDORDefine.ItemIds
-        ''' <summary>
-        ''' Quantity is signed 16-bit, at most 32767.
-        ''' </summary>
         Public Quantity As Short
     End Structure
 

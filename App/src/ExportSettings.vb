@@ -33,9 +33,6 @@ Friend Class ExportSettings
         Public Indent As Short
         Public Align As Short
         Public Margin As Short
-        ''' <summary>
-        ''' Visible and Locked are Bytes, not Boolean, so they can hold any value from 0 to 255.
-        ''' </summary>
         Public Visible As Byte
         Public Locked As Byte
     End Structure

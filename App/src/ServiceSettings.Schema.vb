@@ -20,9 +20,6 @@ Partial Friend Class ServiceSettings
         Unknown = 6
     End Enum
 
-    ''' <summary>
-    ''' Major and Minor are signed 16-bit, at most 32767; Flags is a Byte, 0 to 255.
-    ''' </summary>
     Public Structure ServiceEntry
         Public Major As Short
         Public Minor As Short

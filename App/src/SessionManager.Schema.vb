@@ -30,9 +30,6 @@ Partial Friend Class SessionManager
     End Enum
 
     Public Structure SessionRecord
-        ''' <summary>
-        ''' Port and Timeout are signed 16-bit and hold at most 32767; Attempts is a Byte, 0 to 255.
-        ''' </summary>
         Public Port As Short
         Public Timeout As Short
         Public Attempts As Byte
