@@ -77,11 +77,6 @@ Friend Class AppConfig
         Public Quantity As Short
     End Structure
 
-    ''' <summary>
-    ''' Connection is a reference, so copying this structure copies only the reference and every
-    ''' copy shares one DB2Connection. Until set, IsValid is False and Timestamp is
-    ''' DateTime.MinValue.
-    ''' </summary>
     Public Structure ConnectionInfo
         Public IsValid As Boolean
         Public Timestamp As DateTime

@@ -1,9 +1,5 @@
 Imports IBM.Data.DB2
 
-''' <summary>
-''' isOpen, retryCount and transaction belong to each handler, while the id list, connection pool
-''' and gate are Shared across all handlers.
-''' </summary>
 Friend Class Db2SessionHandler
     Inherits DbHandlerBase
 

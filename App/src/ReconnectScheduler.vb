@@ -5,9 +5,6 @@ Friend Class ReconnectScheduler
     Private attemptCount As Integer
     Private state As ReconnectState
 
-    ''' <summary>
-    ''' Creating the state here means state is never Nothing after construction.
-    ''' </summary>
     Public Sub New()
         state = New ReconnectState()
     End Sub

@@ -1,6 +1,3 @@
-''' <summary>
-''' Table entries, schema and gate are Shared, so all instances use the same ones.
-''' </summary>
 Partial Friend Class SessionManager
     Inherits StateBase
     Implements ISessionTable
@@ -15,9 +12,6 @@ Partial Friend Class SessionManager
     Public Shared DefaultIndexes As Integer() = {0}
     Private Shared gate As New SyncHolder()
 
-    ''' <summary>
-    ''' Members have explicit values, so inserting a member does not renumber the existing ones.
-    ''' </summary>
     Public Enum SessionLevel As Integer
         Idle = 0
         Connecting = 1
