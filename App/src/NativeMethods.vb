@@ -90,10 +90,6 @@ Friend Class NativeMethods
     ''' ignored.
     ''' </summary>
     Public Shared ReadOnly AttributeNormal As Integer = &H80
-    ''' <summary>
-    ''' Same bits as &amp;H80000000, the top bit of a 32-bit value. Read as an Integer it is
-    ''' negative, so test it with And, not with a greater-than comparison.
-    ''' </summary>
     Public Shared ReadOnly SignBitMask As Integer = Integer.MinValue
     Public Shared ReadOnly ExtendedFlagBit As Integer = &H20000000
     Public Shared ReadOnly ModeCreateNew As Integer = 1
@@ -129,9 +125,6 @@ Friend Class NativeMethods
     Public Shared ReadOnly SegmentCount As Integer = 2
     Public Shared ReadOnly ProtectedTextA As String = StringResources.DecodeText092()
     Public Shared ReadOnly ProtectedTextB As String = StringResources.DecodeText093()
-    ''' <summary>
-    ''' Top bit of an unsigned 32-bit value; as UInteger it stays positive, unlike SignBitMask.
-    ''' </summary>
     Public Shared ReadOnly HighBitMask As UInteger = &H80000000UI
     Public Shared ReadOnly TwoValue As UInteger = 2UI
     Public Shared ReadOnly OneValue As UInteger = 1UI
@@ -555,9 +548,6 @@ Friend Class NativeMethods
 
 #Region "Enums"
 
-    ''' <summary>
-    ''' AllUsage 31 is all five flags combined: 1 + 2 + 4 + 8 + 16.
-    ''' </summary>
     Public Enum ResourceUsage As Integer
         Connectable = 1
         Container = 2
