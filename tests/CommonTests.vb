@@ -12,10 +12,10 @@ Public Class CommonTests
         RENVEDORCommon.Load()
         Try
             Dim price As ItemRecord = RENVEDORCommon.GetItemRecord(ItemIds.Price)
-            Assert.Equal(DataTypes.Unsigned24, price.DataType)
+            Assert.Equal(DataTypes.String, price.DataType)
             Assert.Equal(20, price.Size)
             Assert.Equal(NoCharacterTypes.Owner, price.NoCharacterType)
-            Assert.Equal(DataTypes.StringArg, RENVEDORCommon.GetItemRecord(ItemIds.MadeBy).DataType)
+            Assert.Equal(DataTypes.StringX, RENVEDORCommon.GetItemRecord(ItemIds.MadeBy).DataType)
             Assert.Equal(3000, RENVEDORCommon.GetItemRecord(ItemIds.ChangeableAbilities).Size)
             ' A stored Short resolves through the alias.
             Assert.Equal(price, RENVEDORCommon.GetItemRecord(CType(10S, ItemIds)))

@@ -79,20 +79,6 @@ Public Class RENVEDORDefine
         [Object] = 24
         ''' <summary>イメージデータ</summary>
         Image = 25
-
-        Bit = Int16
-        Integer16 = [Boolean]
-        Integer32 = Int32
-        Integer24 = Int64
-        Text = NStringX
-        StringArg = StringX
-        Unsigned16 = DateSmall
-        Unsigned32 = NString
-        Unsigned24 = [String]
-        Integer8 = [TimeSpan]
-        Integer64 = [DateTime]
-        FixedString = StringFix
-        Binary = Bytes
     End Enum
 
 #End Region
