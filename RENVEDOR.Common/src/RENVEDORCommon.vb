@@ -1256,7 +1256,6 @@ Public Class RENVEDORCommon
             ' yet added throw KeyNotFoundException.
             records = New Dictionary(Of ItemIds, ItemRecord)
             ' All Int16 entries in this table pass size 0. Scale is 0 for every entry in the table.
-            ' Scale is a Byte, so any value passed must stay within 0 to 255.
             AddUnbreakable(ItemIds.Unbreakable, DataTypes.Int16, 0, 0, NoCharacterTypes.None)
             AddUseSocket(ItemIds.UseSocket, DataTypes.Int16, 0, 0, NoCharacterTypes.None)
             AddCharacter(ItemIds.Character, DataTypes.Int16, 0, 0, NoCharacterTypes.None)
@@ -1350,8 +1349,7 @@ Public Class RENVEDORCommon
             AddDex(ItemIds.Dex, DataTypes.Int32, 0, 0, NoCharacterTypes.None)
             AddWis(ItemIds.Wis, DataTypes.Boolean, 0, 0, NoCharacterTypes.None)
             AddInt(ItemIds.Int, DataTypes.Boolean, 0, 0, NoCharacterTypes.None)
-            ' The largest size in the table. Size is an Int32, so the value fits with room to
-            ' spare.
+            ' The largest size in the table.
             AddSpecial(ItemIds.Special, DataTypes.StringX, 32672, 0, NoCharacterTypes.None)
             AddUpgradeCost(ItemIds.UpgradeCost, DataTypes.Boolean, 0, 0, NoCharacterTypes.None)
             AddModifierId(ItemIds.ModifierId, DataTypes.Int32, 0, 0, NoCharacterTypes.None)

@@ -30,10 +30,6 @@ Public Class RENVEDORDefine
         ''' <summary>最大長ブロック</summary>
         BytesMax = 5
 
-        ''' <summary>
-        ''' Only Decimal has no summary in this list. Its value, 6, follows the block types and
-        ''' comes before Double.
-        ''' </summary>
         [Decimal] = 6
         ''' <summary>８バイト浮動少数点数値</summary>
         [Double] = 7
@@ -808,19 +804,8 @@ Public Class RENVEDORDefine
 
 #Region "文字列ID"
 
-    ''' <summary>
-    ''' Members without an explicit value count up by one from the member above. Each "= n" restarts
-    ''' that count, so adding or removing a member shifts every value below it up to the next
-    ''' explicit one. A shifted value can then land on one already in use, and VB accepts duplicate
-    ''' enum values without error. Add new members at the end, or give them an explicit value.
-    ''' </summary>
     Public Enum LangMessageIds As Short
         NoneMassage = -1
-        ''' <summary>
-        ''' This member gets its value only by counting on from NoneMassage: -1 + 1 = 0. If
-        ''' NoneMassage were given another value, None and every implicit member down to NotSelect
-        ''' would move with it.
-        ''' </summary>
         None
         NotExists
         Input
@@ -1274,19 +1259,11 @@ Public Class RENVEDORDefine
 
 #Region "リソースID"
 
-    ''' <summary>
-    ''' Same counting rule as LangMessageIds: an implicit member is the value above it plus one.
-    ''' Inserting a member shifts all values below it, up to the next explicit one.
-    ''' </summary>
     Public Enum LangResourceIds As Short
         Resource = -1
         ResourceOther1 = -2
         ResourceOther2 = -3
 
-        ''' <summary>
-        ''' This explicit 0 restarts the count after the negative members. Without it, None would
-        ''' count on from ResourceOther2 (-3 + 1 = -2) and collide with ResourceOther1.
-        ''' </summary>
         None = 0
         Local
         Internet
@@ -2013,10 +1990,6 @@ Public Class RENVEDORDefine
 
 #End Region
 
-    ''' <summary>
-    ''' These fields are ReadOnly, not Const, so they cannot be used where a constant expression is
-    ''' required, such as an attribute argument or an optional parameter default.
-    ''' </summary>
     Public Shared ReadOnly MESSAGE_OSOLD_JPN As String = my.message.MESSAGE_OSOLD
 
     Public Shared ReadOnly MESSAGE_NOTPROGRAMINSTALL_JPN As String = my.message.MESSAGE_NOTPROGRAMINSTALL
