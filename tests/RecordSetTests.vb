@@ -20,8 +20,8 @@ Public Class RecordSetTests
 
     ''' <summary>Field 0 a number, field 1 a name; row ids 100, 101, ... hold values(i) and "r" &amp; i.</summary>
     Private Shared Function Fill(ByVal reader As IRecordReader, ByVal ParamArray values As Integer()) As IRecordReader
-        reader.Write(1, DataTypes.Int32, 0, False)
-        reader.Write(New ColumnDefinition() With {.Id = 2, .DataType = DataTypes.String}, False)
+        reader.AddField(1, DataTypes.Int32, 0, False)
+        reader.AddField(New ColumnDefinition() With {.Id = 2, .DataType = DataTypes.String}, False)
         For i As Integer = 0 To values.Length - 1
             Dim row As New ValueSequence(100 + i, reader.FieldCount)
             row(0) = values(i)
@@ -32,7 +32,7 @@ Public Class RecordSetTests
     End Function
 
     Private Shared Function Ids(ByVal reader As IRecordReader) As Integer()
-        Return Array.ConvertAll(reader.Cells, Function(r) r.RowId)
+        Return Array.ConvertAll(reader.Rows, Function(r) r.RowId)
     End Function
 
     <Theory>
@@ -45,14 +45,14 @@ Public Class RecordSetTests
         Assert.Equal(5, rs.Length)
         Assert.Equal(2, rs.FieldCount)
         Assert.Equal(9, rs.GetRow(2)(0))
-        Assert.Equal(DataTypes.String, rs.GetFieldValueByKey(2, 0).DataType)
+        Assert.Equal(DataTypes.String, rs.FieldByKey(2, 0).DataType)
         Assert.Equal(1, rs.FindKeyIndex(2, 0))
         Assert.Equal(-1, rs.FindKeyIndex(9, 9))
 
-        rs.Seek(1, True)
-        rs.Skip(0, 1, True)
+        rs.RemoveAt(1, True)
+        rs.RemoveRange(0, 1, True)
         Assert.Equal(2, rs.Find(104))
-        rs.Remove(0)
+        rs.SortBy(0)
         Assert.Equal(New Integer() {103, 104, 102}, Ids(rs))
         Dim late As New ValueSequence(105, 2)
         late(0) = 4
@@ -63,7 +63,7 @@ Public Class RecordSetTests
         Assert.Equal(-1, rs.Find(100))
 
         ' Binary search on the sort column: found at i gives -i-1, else the insertion point.
-        rs.Seek(3, True)
+        rs.RemoveAt(3, True)
         Assert.Equal(-2, rs.IndexOf(CObj(7)))
         Assert.Equal(2, rs.IndexOf(CObj(8)))
         Assert.Equal(-1, rs.IndexOf(rs.GetRow(0)))
@@ -143,15 +143,15 @@ Public Class RecordSetTests
         rs.Move(100, 1)
         rs.Sort()
         Assert.Null(rs.GetIndexPairs(False))
-        rs.Seek(0, True)
+        rs.RemoveAt(0, True)
         Assert.False(third.Disposed)
 
-        ' Skip without dispose drops a flagged row and leaves its value alone.
+        ' RemoveRange without dispose drops a flagged row and leaves its value alone.
         Dim kept As New ValueSequence(101, 2)
         kept(1) = New Owned()
         rs.Store(kept, False, False, False)
         rs.Move(101, 1)
-        rs.Skip(0, 1, False)
+        rs.RemoveRange(0, 1, False)
         Assert.Equal(0, rs.Length)
         Assert.False(DirectCast(kept(1), Owned).Disposed)
     End Sub
@@ -163,11 +163,11 @@ Public Class RecordSetTests
         Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 2, 1), IRecordSet)
         Dim owned As New Owned()
         rs.Assign(0)
-        rs.Remove(0)
+        rs.SortBy(0)
         rs.Label = "label"
         rs.GetRow(0)(1) = owned
         rs.Move(101, 1)
-        rs.Commit()
+        rs.ClearRows()
         Assert.True(owned.Disposed)
         Assert.Equal(0, rs.Length)
         Assert.Equal(2, rs.FieldCount)
@@ -175,10 +175,10 @@ Public Class RecordSetTests
         Assert.Equal("label", rs.Label)
 
         rs.Store(New ValueSequence(7, 2), False, False, False)
-        rs.Restore(True)
+        rs.Reset(True)
         Assert.Equal(0, rs.Length)
         Assert.Equal(0, rs.FieldCount)
-        Assert.Null(rs.Offsets)
+        Assert.Null(rs.SortColumns)
         Assert.Null(rs.Indexes)
         Assert.Null(rs.Label)
         Assert.Equal(-1, rs.Find(7))
@@ -189,17 +189,17 @@ Public Class RecordSetTests
     <Fact>
     Public Sub SimpleReaderStoresSortsSearchesAndClears()
         Dim reader As IRecordReader = Fill(New RecordSetBase(), 5, 3, 9, 3)
-        reader.Remove(0)
-        Assert.Equal(New Integer() {0}, reader.Offsets)
-        Assert.Equal(New Object() {3, 3, 5, 9}, Array.ConvertAll(reader.Cells, Function(r) r(0)))
+        reader.SortBy(0)
+        Assert.Equal(New Integer() {0}, reader.SortColumns)
+        Assert.Equal(New Object() {3, 3, 5, 9}, Array.ConvertAll(reader.Rows, Function(r) r(0)))
         Assert.Equal(102, reader.Search(9, 0).RowId)
         Assert.Equal(-1, reader.Match(4, 0, False))
-        reader.Seek(0, True)
+        reader.RemoveAt(0, True)
         Assert.Equal(3, reader.Length)
-        reader.Commit()
+        reader.ClearRows()
         Assert.Equal(0, reader.Length)
         Assert.Equal(2, reader.FieldCount)
-        reader.Restore(True)
+        reader.Reset(True)
         Assert.Equal(0, reader.FieldCount)
         reader.Dispose()
     End Sub

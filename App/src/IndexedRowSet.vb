@@ -60,13 +60,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property ItemAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+    Public ReadOnly Property ItemAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.FieldAt
         Get
             Return _records(index)
         End Get
     End Property
 
-    Public ReadOnly Property ItemByKey(ByVal key As Short, ByVal subKey As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+    Public ReadOnly Property ItemByKey(ByVal key As Short, ByVal subKey As Short) As ColumnDefinition Implements IRecordReader.FieldByKey
         Get
             Dim pair As GameData.SizePair
             pair.Key = key
@@ -106,7 +106,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public ReadOnly Property Positions() As Integer() Implements IRecordReader.Offsets
+    Public ReadOnly Property Positions() As Integer() Implements IRecordReader.SortColumns
         Get
             Return _sortColumns
         End Get
@@ -172,17 +172,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Remove(ByVal column As Integer) Implements IRecordReader.Remove
+    Public Sub Remove(ByVal column As Integer) Implements IRecordReader.SortBy
         Me.Remove(New Integer() {column})
     End Sub
 
-    Public Sub Assign(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.Write
+    Public Sub Assign(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.AddField
         ' With clearKey the key flag is dropped first, so no change-log entry is written for this
         ' column.
         RecordCore.AddField(_records, _recordIndexMap, _changeLog, column, clearKey)
     End Sub
 
-    Public Sub Assign(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordReader.Write
+    Public Sub Assign(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordReader.AddField
         RecordCore.AddField(_records, _recordIndexMap, _changeLog, RecordCore.NewField(id, dataType, size, isKey), False)
     End Sub
 
@@ -285,11 +285,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnRefresh()
     End Sub
 
-    Public Sub Mark(ByVal index As Integer, ByVal deferred As Boolean) Implements IRecordReader.Seek
+    Public Sub Mark(ByVal index As Integer, ByVal deferred As Boolean) Implements IRecordReader.RemoveAt
         OnRowChanged(index, 1, False, deferred)
     End Sub
 
-    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal deferred As Boolean) Implements IRecordReader.Skip
+    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal deferred As Boolean) Implements IRecordReader.RemoveRange
         OnRowChanged(index, total, False, deferred)
     End Sub
 
@@ -297,7 +297,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' Unlike Reset, this keeps column definitions, the filter and the index dictionaries, which
     ''' are emptied but not dropped.
     ''' </summary>
-    Public Overridable Sub Empty() Implements IRecordReader.Commit
+    Public Overridable Sub Empty() Implements IRecordReader.ClearRows
         Dim locked As Boolean
         If _trackingEnabled Then
             locked = _changeTracker.TryLock()
@@ -337,7 +337,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' With full False the index dictionaries and filter map are emptied but kept for reuse. With
     ''' full True they are dropped.
     ''' </summary>
-    Public Overridable Sub Reset(ByVal full As Boolean) Implements IRecordReader.Restore
+    Public Overridable Sub Reset(ByVal full As Boolean) Implements IRecordReader.Reset
         Dim locked As Boolean
         If _trackingEnabled Then
             locked = _changeTracker.TryLock()
@@ -413,7 +413,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Me.Clear(Nothing)
     End Sub
 
-    Public ReadOnly Property Blocks() As ValueSequence() Implements IRecordReader.Cells
+    Public ReadOnly Property Blocks() As ValueSequence() Implements IRecordReader.Rows
         Get
             Return _rows.ToArray()
         End Get

@@ -22,13 +22,13 @@ Partial Friend Class RecordSetBase
         GC.SuppressFinalize(Me)
     End Sub
 
-    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.FieldAt
         Get
             Return _records(index)
         End Get
     End Property
 
-    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.FieldByKey
         Get
             Return _records(_recordIndexMap.GetValue(RecordCore.FieldKey(fieldId, keyId)))
         End Get
@@ -58,13 +58,13 @@ Partial Friend Class RecordSetBase
         End Get
     End Property
 
-    Public ReadOnly Property Offsets As Integer() Implements IRecordReader.Offsets
+    Public ReadOnly Property Offsets As Integer() Implements IRecordReader.SortColumns
         Get
             Return _sortColumns
         End Get
     End Property
 
-    Public ReadOnly Property Cells As ValueSequence() Implements IRecordReader.Cells
+    Public ReadOnly Property Cells As ValueSequence() Implements IRecordReader.Rows
         Get
             Return _rows.ToArray()
         End Get
@@ -82,11 +82,11 @@ Partial Friend Class RecordSetBase
     ''' <summary>
     ''' A reader keeps no history of tracked fields, so the list built here is dropped.
     ''' </summary>
-    Public Sub Write(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.Write
+    Public Sub Write(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.AddField
         RecordCore.AddField(_records, _recordIndexMap, Nothing, value, resetTracking)
     End Sub
 
-    Public Sub Write(ByVal fieldId As Short, ByVal dataType As RENVEDOR.Common.RENVEDORDefine.DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
+    Public Sub Write(ByVal fieldId As Short, ByVal dataType As RENVEDOR.Common.RENVEDORDefine.DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.AddField
         Write(RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
     End Sub
 
@@ -94,19 +94,19 @@ Partial Friend Class RecordSetBase
         _rows.Add(row)
     End Sub
 
-    Public Sub Seek(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
+    Public Sub Seek(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveAt
         RecordCore.RemoveRows(_rows, index, 1, dispose, Nothing, Nothing)
     End Sub
 
-    Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
+    Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveRange
         RecordCore.RemoveRows(_rows, start, count, dispose, Nothing, Nothing)
     End Sub
 
-    Public Overridable Sub Commit() Implements IRecordReader.Commit
+    Public Overridable Sub Commit() Implements IRecordReader.ClearRows
         Skip(0, _rows.Count, True)
     End Sub
 
-    Public Overridable Sub Restore(ByVal clearAll As Boolean) Implements IRecordReader.Restore
+    Public Overridable Sub Restore(ByVal clearAll As Boolean) Implements IRecordReader.Reset
         Commit()
         _sortColumns = Nothing
         _rowComparer = Nothing
@@ -115,7 +115,7 @@ Partial Friend Class RecordSetBase
         _label = Nothing
     End Sub
 
-    Public Sub Remove(ByVal index As Integer) Implements IRecordReader.Remove
+    Public Sub Remove(ByVal index As Integer) Implements IRecordReader.SortBy
         RecordCore.SetSort(_rows, _records, New Integer() {index}, _sortColumns, _rowComparer)
     End Sub
 

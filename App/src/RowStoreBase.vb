@@ -21,13 +21,13 @@ Partial Friend Class RowStoreBase
         GC.SuppressFinalize(Me)
     End Sub
 
-    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+    Public ReadOnly Property FieldAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.FieldAt
         Get
             Return _valueList(index)
         End Get
     End Property
 
-    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+    Public ReadOnly Property FieldByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.FieldByKey
         Get
             Return _valueList(_keyIndexMap.GetValue(RecordCore.FieldKey(fieldId, keyId)))
         End Get
@@ -57,13 +57,13 @@ Partial Friend Class RowStoreBase
         End Get
     End Property
 
-    Public ReadOnly Property Offsets As Integer() Implements IRecordReader.Offsets
+    Public ReadOnly Property SortColumns As Integer() Implements IRecordReader.SortColumns
         Get
             Return _sortOrderColumns
         End Get
     End Property
 
-    Public ReadOnly Property Cells As ValueSequence() Implements IRecordReader.Cells
+    Public ReadOnly Property Rows As ValueSequence() Implements IRecordReader.Rows
         Get
             Return _rowStore.ToArray()
         End Get
@@ -81,32 +81,32 @@ Partial Friend Class RowStoreBase
     ''' <summary>
     ''' A reader keeps no history of tracked fields, so the list built here is dropped.
     ''' </summary>
-    Public Sub Write(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.Write
+    Public Sub AddField(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.AddField
         RecordCore.AddField(_valueList, _keyIndexMap, Nothing, value, resetTracking)
     End Sub
 
-    Public Sub Write(ByVal fieldId As Short, ByVal dataType As RENVEDOR.Common.RENVEDORDefine.DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
-        Write(RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
+    Public Sub AddField(ByVal fieldId As Short, ByVal dataType As RENVEDOR.Common.RENVEDORDefine.DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.AddField
+        AddField(RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
     End Sub
 
     Public Sub Store(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
         _rowStore.Add(row)
     End Sub
 
-    Public Sub Seek(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
+    Public Sub RemoveAt(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveAt
         RecordCore.RemoveRows(_rowStore, index, 1, dispose, Nothing, Nothing)
     End Sub
 
-    Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
+    Public Sub RemoveRange(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveRange
         RecordCore.RemoveRows(_rowStore, start, count, dispose, Nothing, Nothing)
     End Sub
 
-    Public Overridable Sub Commit() Implements IRecordReader.Commit
-        Skip(0, _rowStore.Count, True)
+    Public Overridable Sub ClearRows() Implements IRecordReader.ClearRows
+        RemoveRange(0, _rowStore.Count, True)
     End Sub
 
-    Public Overridable Sub Restore(ByVal clearAll As Boolean) Implements IRecordReader.Restore
-        Commit()
+    Public Overridable Sub Reset(ByVal clearAll As Boolean) Implements IRecordReader.Reset
+        ClearRows()
         _sortOrderColumns = Nothing
         _rowComparer = Nothing
         _valueList.Reset()
@@ -114,8 +114,8 @@ Partial Friend Class RowStoreBase
         _label = Nothing
     End Sub
 
-    Public Sub Remove(ByVal index As Integer) Implements IRecordReader.Remove
-        RecordCore.SetSort(_rowStore, _valueList, New Integer() {index}, _sortOrderColumns, _rowComparer)
+    Public Sub SortBy(ByVal column As Integer) Implements IRecordReader.SortBy
+        RecordCore.SetSort(_rowStore, _valueList, New Integer() {column}, _sortOrderColumns, _rowComparer)
     End Sub
 
     Public Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
@@ -167,7 +167,7 @@ Partial Friend Class RowStoreBase
 
     Protected Overridable Sub DisposeCore(ByVal disposing As Boolean)
         If Not _isDisposed Then
-            Restore(True)
+            Reset(True)
             _valueList = Nothing
             _keyIndexMap = Nothing
             _rowStore = Nothing

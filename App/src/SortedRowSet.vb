@@ -50,13 +50,13 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+    Public ReadOnly Property FieldAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.FieldAt
         Get
             Return _rowValues.Item(index)
         End Get
     End Property
 
-    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+    Public ReadOnly Property FieldByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.FieldByKey
         Get
             Dim key As GameData.SizePair
             key.Key = fieldId
@@ -96,7 +96,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public ReadOnly Property Offsets As Integer() Implements IRecordReader.Offsets
+    Public ReadOnly Property SortColumns As Integer() Implements IRecordReader.SortColumns
         Get
             Return _sortColumns
         End Get
@@ -153,16 +153,16 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Remove(ByVal index As Integer) Implements IRecordReader.Remove
-        SetOrignalSort(New Integer() {index})
+    Public Sub SortBy(ByVal column As Integer) Implements IRecordReader.SortBy
+        SetOrignalSort(New Integer() {column})
     End Sub
 
-    Public Sub Write(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.Write
+    Public Sub AddField(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.AddField
         ' Clearing the flag first means the value is stored and keyed but gets no history entry.
         RecordCore.AddField(_rowValues, _keyIndex, _rowHistory, value, resetTracking)
     End Sub
 
-    Public Sub Write(ByVal fieldId As Short, ByVal dataType As DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
+    Public Sub AddField(ByVal fieldId As Short, ByVal dataType As DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.AddField
         RecordCore.AddField(_rowValues, _keyIndex, _rowHistory, RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
     End Sub
 
@@ -267,15 +267,15 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnReset()
     End Sub
 
-    Public Sub Seek(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
+    Public Sub RemoveAt(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveAt
         OnRowChanged(index, 1, False, dispose)
     End Sub
 
-    Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
+    Public Sub RemoveRange(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveRange
         OnRowChanged(start, count, False, dispose)
     End Sub
 
-    Public Overridable Sub Commit() Implements IRecordReader.Commit
+    Public Overridable Sub ClearRows() Implements IRecordReader.ClearRows
         Dim lockTaken As Boolean
         If _isTracked Then
             lockTaken = _lockManager.TryLock()
@@ -313,7 +313,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnClearing()
     End Sub
 
-    Public Overridable Sub Restore(ByVal clearAll As Boolean) Implements IRecordReader.Restore
+    Public Overridable Sub Reset(ByVal clearAll As Boolean) Implements IRecordReader.Reset
         Dim lockTaken As Boolean
         If _isTracked Then
             lockTaken = _lockManager.TryLock()
@@ -362,7 +362,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                 End If
             End If
             ' _clearStores is set only by the parameterless constructor. An instance built with
-            ' New(skipInit) keeps its field catalog across Restore.
+            ' New(skipInit) keeps its field catalog across Reset.
             If _clearStores Then
                 _snapshotCount = 0
                 _rowValues.Reset()
@@ -391,7 +391,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Rewind(Nothing)
     End Sub
 
-    Public ReadOnly Property Cells As ValueSequence() Implements IRecordReader.Cells
+    Public ReadOnly Property Rows As ValueSequence() Implements IRecordReader.Rows
         Get
             Return _rows.ToArray()
         End Get
@@ -526,9 +526,9 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Protected Overridable Sub DisposeCore(ByVal disposing As Boolean)
         If Not _isDisposed Then
-            ' Restore runs first because it needs the stores and the lock manager still in place.
+            ' Reset runs first because it needs the stores and the lock manager still in place.
             ' The _isDisposed flag makes any later call skip cleanup.
-            Restore(True)
+            Reset(True)
             _rowValues = Nothing
             _keyIndex = Nothing
             _rowHistory = Nothing
