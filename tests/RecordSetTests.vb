@@ -40,7 +40,7 @@ Public Class RecordSetTests
     <InlineData("IndexedRowSet")>
     Public Sub StoreFindAfterRemovalsAndSort(ByVal kind As String)
         Dim rs As IRecordSet = DirectCast(NewReader(kind), IRecordSet)
-        rs.Assign(0)
+        rs.SetKeyColumns(0)
         Fill(rs, 5, 3, 9, 1, 7)
         Assert.Equal(5, rs.Length)
         Assert.Equal(2, rs.FieldCount)
@@ -80,16 +80,16 @@ Public Class RecordSetTests
     <InlineData("IndexedRowSet")>
     Public Sub EditCancelKeepsAndCommitReplacesAndReleasesTheHold(ByVal kind As String)
         Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 1, 2), IRecordSet)
-        rs.IsLocked = True
-        Dim edit As ValueSequence = rs.ReadAt(1, True)
+        rs.IsLockEnabled = True
+        Dim edit As ValueSequence = rs.BeginEdit(1, True)
         edit(1) = "changed"
         Assert.Equal("r1", rs.GetRow(1)(1))
-        Assert.Same(edit, rs.Last)
-        Assert.Equal(101, rs.Compare(True, False))
+        Assert.Same(edit, rs.EditedRow)
+        Assert.Equal(101, rs.EndEdit(True, False))
         Assert.Equal("r1", rs.GetRow(1)(1))
 
-        rs.ReadAt(1, True)(1) = "x"
-        Assert.Equal(101, rs.Compare(False, False))
+        rs.BeginEdit(1, True)(1) = "x"
+        Assert.Equal(101, rs.EndEdit(False, False))
         Assert.Equal("x", rs.GetRow(1)(1))
         ' The edit's exclusive hold is left, so another thread can store.
         Assert.True(Task.Run(Sub() rs.Store(New ValueSequence(102, 2), False, False, False)).Wait(5000))
@@ -101,15 +101,15 @@ Public Class RecordSetTests
     <InlineData("IndexedRowSet")>
     Public Sub HoldsBlockOtherWritersUntilEnded(ByVal kind As String)
         Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 1), IRecordSet)
-        rs.IsLocked = True
-        rs.Compact()
-        rs.Refresh()
+        rs.IsLockEnabled = True
+        rs.BeginUpdate()
+        rs.BeginSharedAccess()
         rs.Store(New ValueSequence(101, 2), False, False, False)
         Dim other As Task = Task.Run(Sub() rs.Store(New ValueSequence(102, 2), False, False, False))
         Assert.False(other.Wait(300))
-        rs.Flush()
+        rs.EndSharedAccess()
         Assert.False(other.Wait(300))
-        rs.Prune()
+        rs.EndUpdate()
         Assert.True(other.Wait(5000))
         Assert.Equal(3, rs.Length)
     End Sub
@@ -121,28 +121,28 @@ Public Class RecordSetTests
         Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 1), IRecordSet)
         Dim first As New Owned(), second As New Owned(), third As New Owned()
         rs.GetRow(0)(1) = first
-        rs.Move(100, New Integer() {1})
-        rs.Move(100, 1)
-        Assert.Equal(New Integer() {1}, rs.GetIndexPairs(False)(100))
-        rs.Swap(100, 1)
+        rs.Flag(100, New Integer() {1})
+        rs.Flag(100, 1)
+        Assert.Equal(New Integer() {1}, rs.FlaggedColumns(False)(100))
+        rs.Unflag(100, 1)
         Assert.True(first.Disposed)
-        Assert.Null(rs.GetIndexPairs(False))
+        Assert.Null(rs.FlaggedColumns(False))
 
         ' Committing an edit disposes the flagged value it replaced; a column flagged during the
         ' edit is flagged after it.
         rs.GetRow(0)(1) = second
-        rs.Move(100, 1)
-        rs.ReadAt(0, True)(1) = third
-        rs.Move(100, 0)
-        rs.Compare(False, False)
+        rs.Flag(100, 1)
+        rs.BeginEdit(0, True)(1) = third
+        rs.Flag(100, 0)
+        rs.EndEdit(False, False)
         Assert.True(second.Disposed)
         Assert.False(third.Disposed)
-        Assert.Equal(New Integer() {0}, rs.GetIndexPairs(True)(100))
+        Assert.Equal(New Integer() {0}, rs.FlaggedColumns(True)(100))
 
-        ' Sort hands ownership back: nothing is disposed.
-        rs.Move(100, 1)
-        rs.Sort()
-        Assert.Null(rs.GetIndexPairs(False))
+        ' ReleaseOwnership hands ownership back: nothing is disposed.
+        rs.Flag(100, 1)
+        rs.ReleaseOwnership()
+        Assert.Null(rs.FlaggedColumns(False))
         rs.RemoveAt(0, True)
         Assert.False(third.Disposed)
 
@@ -150,7 +150,7 @@ Public Class RecordSetTests
         Dim kept As New ValueSequence(101, 2)
         kept(1) = New Owned()
         rs.Store(kept, False, False, False)
-        rs.Move(101, 1)
+        rs.Flag(101, 1)
         rs.RemoveRange(0, 1, False)
         Assert.Equal(0, rs.Length)
         Assert.False(DirectCast(kept(1), Owned).Disposed)
@@ -162,11 +162,11 @@ Public Class RecordSetTests
     Public Sub CommitClearsRowsAndRestoreEmptiesEverything(ByVal kind As String)
         Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 2, 1), IRecordSet)
         Dim owned As New Owned()
-        rs.Assign(0)
+        rs.SetKeyColumns(0)
         rs.SortBy(0)
         rs.Label = "label"
         rs.GetRow(0)(1) = owned
-        rs.Move(101, 1)
+        rs.Flag(101, 1)
         rs.ClearRows()
         Assert.True(owned.Disposed)
         Assert.Equal(0, rs.Length)
@@ -179,7 +179,7 @@ Public Class RecordSetTests
         Assert.Equal(0, rs.Length)
         Assert.Equal(0, rs.FieldCount)
         Assert.Null(rs.SortColumns)
-        Assert.Null(rs.Indexes)
+        Assert.Null(rs.KeyColumns)
         Assert.Null(rs.Label)
         Assert.Equal(-1, rs.Find(7))
         rs.Dispose()

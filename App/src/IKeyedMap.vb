@@ -4,9 +4,9 @@
 Friend Interface IKeyedMap(Of TKey, TValue)
     Inherits IKeyedCollection(Of TKey, TValue)
 
-    Property IsLocked() As Boolean
-    Sub Compact()
-    Sub Prune()
-    Sub Refresh()
-    Sub Flush()
+    Property IsLockEnabled() As Boolean
+    Sub BeginUpdate()
+    Sub EndUpdate()
+    Sub BeginSharedAccess()
+    Sub EndSharedAccess()
 End Interface

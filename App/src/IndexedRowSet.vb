@@ -112,7 +112,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public Property Kind() As GameData.SortOrder Implements IRecordSet.Layout
+    Public Property Kind() As GameData.SortOrder Implements IRecordSet.SortMode
         Get
             Return _sortOrder
         End Get
@@ -121,7 +121,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property Indices() As Integer() Implements IRecordSet.Indexes
+    Public ReadOnly Property Indices() As Integer() Implements IRecordSet.KeyColumns
         Get
             Return _indexColumns
         End Get
@@ -149,11 +149,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
 
 #Region " Method "
 
-    Public Sub SetBits(ByVal column As Integer) Implements IRecordSet.Assign
+    Public Sub SetBits(ByVal column As Integer) Implements IRecordSet.SetKeyColumns
         Me.SetBits(New Integer() {column})
     End Sub
 
-    Public Sub SetBits(ByVal columns As Integer()) Implements IRecordSet.Assign
+    Public Sub SetBits(ByVal columns As Integer()) Implements IRecordSet.SetKeyColumns
         ' The dictionaries are rebuilt only when the column set changes. Dictionaries of other
         ' widths are kept, and a length outside 1 to 3 records the columns without creating any
         ' dictionary.
@@ -419,7 +419,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public Function GetBlock(ByVal index As Integer, ByVal preferClone As Boolean) As ValueSequence Implements IRecordSet.ReadAt
+    Public Function GetBlock(ByVal index As Integer, ByVal preferClone As Boolean) As ValueSequence Implements IRecordSet.BeginEdit
         If _trackingEnabled Then
             ' No Leave matches this Enter inside the method, so the exclusive hold lasts past the
             ' return.
@@ -456,7 +456,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub Flush() Implements IRecordSet.Compact
+    Public Sub Flush() Implements IRecordSet.BeginUpdate
         ' This Enter of Update is matched by the Leave in Close, so calls must come in pairs.
         If _trackingEnabled Then
             _changeTracker.Enter(GameData.AccountStatus.Update)
@@ -482,7 +482,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnIndexesRebuilt()
     End Sub
 
-    Public Sub Close() Implements IRecordSet.Prune
+    Public Sub Close() Implements IRecordSet.EndUpdate
         If _filterMap IsNot Nothing Then
             _filterMap.Reset()
             _filterMap = Nothing
@@ -498,7 +498,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         _allowRemove = allowRemove
     End Sub
 
-    Public ReadOnly Property Split(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
+    Public ReadOnly Property Split(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.FlaggedColumns
         Get
             ' Without safe or tracking, this returns the live map, which may be Nothing. Otherwise it
             ' returns a clone taken under shared access.
@@ -540,24 +540,24 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         GC.SuppressFinalize(Me)
     End Sub
 
-    Public Sub Trim() Implements IRecordSet.Truncate
+    Public Sub Trim() Implements IRecordSet.MarkFieldCount
         _rowCountMark = _records.Count()
     End Sub
 
-    Public Sub Commit() Implements IRecordSet.Refresh
+    Public Sub Commit() Implements IRecordSet.BeginSharedAccess
         ' BeginAccess here is matched by EndAccess in Rewind, so the two must be called in pairs.
         If _trackingEnabled Then
             _changeTracker.BeginAccess(GameData.AccountStatus.Shared)
         End If
     End Sub
 
-    Public Sub Rewind() Implements IRecordSet.Flush
+    Public Sub Rewind() Implements IRecordSet.EndSharedAccess
         If _trackingEnabled Then
             _changeTracker.EndAccess(GameData.AccountStatus.Shared)
         End If
     End Sub
 
-    Public Property IsOpen() As Boolean Implements IRecordSet.IsLocked
+    Public Property IsOpen() As Boolean Implements IRecordSet.IsLockEnabled
         Get
             Return _isOpen
         End Get
@@ -571,7 +571,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub Replace(ByVal key As Integer, ByVal values As Integer()) Implements IRecordSet.Move
+    Public Sub Replace(ByVal key As Integer, ByVal values As Integer()) Implements IRecordSet.Flag
         If _lookupMap Is Nothing Then
             _lookupMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
@@ -596,7 +596,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Replace(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Move
+    Public Sub Replace(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Flag
         Dim existing As Integer()
         ' While a fetched row is current and key resolves to its index, values are collected in
         ' _pendingKeys instead of _lookupMap, without duplicates.
@@ -626,7 +626,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Reverse() Implements IRecordSet.Sort
+    Public Sub Reverse() Implements IRecordSet.ReleaseOwnership
         ' This also discards the change-log entries written for key columns by Assign.
         If _lookupMap IsNot Nothing Then
             _lookupMap.Reset()
@@ -650,13 +650,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End With
     End Function
 
-    Public ReadOnly Property Current() As ValueSequence Implements IRecordSet.First
+    Public ReadOnly Property Current() As ValueSequence Implements IRecordSet.StoredRow
         Get
             Return _rows(_currentIndex)
         End Get
     End Property
 
-    Public ReadOnly Property Last() As ValueSequence Implements IRecordSet.Last
+    Public ReadOnly Property Last() As ValueSequence Implements IRecordSet.EditedRow
         Get
             Return _currentRow
         End Get
@@ -788,7 +788,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return RecordCore.Slice(_rows, indexes)
     End Function
 
-    Public Function Compare(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer Implements IRecordSet.Compare
+    Public Function Compare(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer Implements IRecordSet.EndEdit
         _originalRow = _rows(_currentIndex)
         Dim newId As Integer = _originalRow.RowId
         If Not cancel Then
@@ -814,7 +814,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return newId
     End Function
 
-    Public Sub Swap(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Swap
+    Public Sub Swap(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Unflag
         RecordCore.Unflag(_rows, Find(key), _lookupMap, key, value)
     End Sub
 

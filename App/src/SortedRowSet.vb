@@ -102,7 +102,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public Property Layout As GameData.SortOrder Implements IRecordSet.Layout
+    Public Property SortMode As GameData.SortOrder Implements IRecordSet.SortMode
         Get
             Return _sortMode
         End Get
@@ -111,7 +111,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property Indexes As Integer() Implements IRecordSet.Indexes
+    Public ReadOnly Property KeyColumns As Integer() Implements IRecordSet.KeyColumns
         Get
             Return _filterColumns
         End Get
@@ -128,23 +128,23 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Public Sub New(ByVal skipInit As Boolean)
     End Sub
 
-    Public Sub Assign(ByVal index As Integer) Implements IRecordSet.Assign
-        Assign(New Integer() {index})
+    Public Sub SetKeyColumns(ByVal column As Integer) Implements IRecordSet.SetKeyColumns
+        SetKeyColumns(New Integer() {column})
     End Sub
 
-    Public Sub Assign(ByVal indexes As Integer()) Implements IRecordSet.Assign
+    Public Sub SetKeyColumns(ByVal columns As Integer()) Implements IRecordSet.SetKeyColumns
         ' The index tables are rebuilt only when the column set differs from the current one, so
         ' assigning the same columns again keeps the existing entries.
-        If _filterColumns Is Nothing OrElse Not ValueComparer.ArraysEqual(_filterColumns, indexes) Then
-            _filterColumns = indexes
+        If _filterColumns Is Nothing OrElse Not ValueComparer.ArraysEqual(_filterColumns, columns) Then
+            _filterColumns = columns
             ' A table is created only for one, two or three columns. Other lengths still replace
             ' the filter columns but build no table. The tables for the other lengths keep
             ' whatever they held before.
-            If indexes.Length = 1 Then
+            If columns.Length = 1 Then
                 _singleIndex = New DisposableDictionary(Of TKey1, Integer)(False)
-            ElseIf indexes.Length = 2 Then
+            ElseIf columns.Length = 2 Then
                 _pairIndex = New DisposableDictionary(Of GameData.DualKeyEntry(Of TKey1, TKey2), Integer)(False)
-            ElseIf indexes.Length = 3 Then
+            ElseIf columns.Length = 3 Then
                 _tripleIndex = New DisposableDictionary(Of GameData.TripleKeyEntry(Of TKey1, TKey2, TKey3), Integer)(False)
             End If
             If _indexState Is Nothing Then
@@ -397,10 +397,10 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public Function ReadAt(ByVal index As Integer, ByVal editing As Boolean) As ValueSequence Implements IRecordSet.ReadAt
+    Public Function BeginEdit(ByVal index As Integer, ByVal editing As Boolean) As ValueSequence Implements IRecordSet.BeginEdit
         If _isTracked Then
-            ' BeginChange for Edit is ended only in Compare, so every ReadAt must be followed by a
-            ' Compare call.
+            ' The Exclusive hold taken here is ended only in EndEdit, so every BeginEdit must be
+            ' followed by an EndEdit call.
             _lockManager.Enter(GameData.AccountStatus.Exclusive)
         End If
         _isEditing = editing
@@ -409,7 +409,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Else
             _editIndex = index
         End If
-        ' Edits go to a clone, and the stored row is unchanged until Compare commits it.
+        ' Edits go to a clone, and the stored row is unchanged until EndEdit commits it.
         _editRow = DirectCast(_rows(_editIndex).Clone(), ValueSequence)
         Return _editRow
     End Function
@@ -418,7 +418,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         _editIndex = index
     End Sub
 
-    Public Function Compare(ByVal cancel As Boolean, ByVal flag As Boolean) As Integer Implements IRecordSet.Compare
+    Public Function EndEdit(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer Implements IRecordSet.EndEdit
         _originalRow = _rows(_editIndex)
         Dim originalId As Integer = _originalRow.RowId
         Dim newId As Integer = originalId
@@ -429,10 +429,10 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             newId = GetEditedKey()
             If _editMode = GameData.RowMode.None Then
                 RecordCore.DisposeReplaced(_editRow, _originalRow, _rowHistory, _rowIndexMap)
-                ' Columns queued by Move while this row was being edited are now recorded under
+                ' Columns queued by Flag while this row was being edited are now recorded under
                 ' the edited row's id.
                 If _pendingRowKeys IsNot Nothing Then
-                    Move(_editRow.RowId, _pendingRowKeys)
+                    Flag(_editRow.RowId, _pendingRowKeys)
                 End If
             End If
         End If
@@ -465,9 +465,9 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub BeginIndexing() Implements IRecordSet.Compact
+    Public Sub BeginIndexing() Implements IRecordSet.BeginUpdate
         If _isTracked Then
-            ' This BeginChange for Index is ended in Prune.
+            ' This Update hold is ended in EndIndexing.
             _lockManager.Enter(GameData.AccountStatus.Update)
         End If
         If _indexState IsNot Nothing Then
@@ -490,7 +490,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnIndexRebuilt()
     End Sub
 
-    Public Sub Prune() Implements IRecordSet.Prune
+    Public Sub EndIndexing() Implements IRecordSet.EndUpdate
         If _pendingIndex IsNot Nothing Then
             _pendingIndex.Reset()
             _pendingIndex = Nothing
@@ -506,7 +506,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         _cascadeUpdate = cascadeUpdate
     End Sub
 
-    Public ReadOnly Property GetIndexPairs(ByVal withLock As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
+    Public ReadOnly Property FlaggedColumns(ByVal withLock As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.FlaggedColumns
         Get
             ' Without the lock flag, or when locking is off, the live map is returned. Otherwise
             ' the caller gets the result of Clone taken under a read lock, or Nothing when there
@@ -547,25 +547,26 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         GC.SuppressFinalize(Me)
     End Sub
 
-    Public Sub Truncate() Implements IRecordSet.Truncate
+    Public Sub MarkFieldCount() Implements IRecordSet.MarkFieldCount
         ' The snapshot count is set to the number of field entries stored so far.
         _snapshotCount = _rowValues.Count
     End Sub
 
-    Public Sub Refresh() Implements IRecordSet.Refresh
-        ' Refresh and Flush must be called in pairs. They do nothing when locking is off.
+    Public Sub BeginSharedAccess() Implements IRecordSet.BeginSharedAccess
+        ' BeginSharedAccess and EndSharedAccess must be called in pairs. They do nothing when
+        ' locking is off.
         If _isTracked Then
             _lockManager.BeginAccess(GameData.AccountStatus.[Shared])
         End If
     End Sub
 
-    Public Sub Flush() Implements IRecordSet.Flush
+    Public Sub EndSharedAccess() Implements IRecordSet.EndSharedAccess
         If _isTracked Then
             _lockManager.EndAccess(GameData.AccountStatus.[Shared])
         End If
     End Sub
 
-    Public Property IsLocked As Boolean Implements IRecordSet.IsLocked
+    Public Property IsLockEnabled As Boolean Implements IRecordSet.IsLockEnabled
         Get
             Return _isLockEnabled
         End Get
@@ -580,7 +581,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub Move(ByVal rowId As Integer, ByVal columns As Integer()) Implements IRecordSet.Move
+    Public Sub Flag(ByVal rowId As Integer, ByVal columns As Integer()) Implements IRecordSet.Flag
         If _rowIndexMap Is Nothing Then
             _rowIndexMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
@@ -606,14 +607,14 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Swap(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Swap
+    Public Sub Unflag(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Unflag
         RecordCore.Unflag(_rows, Find(rowId), _rowIndexMap, rowId, column)
     End Sub
 
-    Public Sub Move(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Move
+    Public Sub Flag(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Flag
         Dim current As Integer()
         ' While this row is being edited, columns are queued in _pendingRowKeys and not in the
-        ' map. Compare moves them under the edited row's id.
+        ' map. EndEdit moves them under the edited row's id.
         If _editRow IsNot Nothing AndAlso _editIndex = Find(rowId) Then
             If _pendingRowKeys Is Nothing Then
                 _pendingRowKeys = New Integer() {column}
@@ -640,7 +641,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Sort() Implements IRecordSet.Sort
+    Public Sub ReleaseOwnership() Implements IRecordSet.ReleaseOwnership
         ' The map and history are dropped without disposing any stored values.
         If _rowIndexMap IsNot Nothing Then
             _rowIndexMap.Reset()
@@ -663,15 +664,15 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End With
     End Function
 
-    Public ReadOnly Property First As ValueSequence Implements IRecordSet.First
+    Public ReadOnly Property StoredRow As ValueSequence Implements IRecordSet.StoredRow
         Get
-            ' First and Last are meaningful only between ReadAt and Compare. First is the stored
-            ' row and Last is the edited clone.
+            ' StoredRow and EditedRow are meaningful only between BeginEdit and EndEdit. StoredRow is
+            ' the stored row and EditedRow is the edited clone.
             Return _rows(_editIndex)
         End Get
     End Property
 
-    Public ReadOnly Property Last As ValueSequence Implements IRecordSet.Last
+    Public ReadOnly Property EditedRow As ValueSequence Implements IRecordSet.EditedRow
         Get
             Return _editRow
         End Get
