@@ -2,10 +2,10 @@ Partial Friend Class RowStoreBase
     Implements IRecordReader
 
     ''' <summary>
-    ''' The value list, key index and row collection are created with each instance, so the empty
+    ''' The field list, key index and row collection are created with each instance, so the empty
     ''' constructor leaves a usable store.
     ''' </summary>
-    Protected _valueList As BufferList(Of ColumnDefinition) = New BufferList(Of ColumnDefinition)(False)
+    Protected _fields As BufferList(Of ColumnDefinition) = New BufferList(Of ColumnDefinition)(False)
     Protected _keyIndexMap As ArrayMap(Of GameData.SizePair, Integer) = New ArrayMap(Of GameData.SizePair, Integer)(False)
     Protected _rowStore As CloneableList(Of ValueSequence) = New CloneableList(Of ValueSequence)(False)
     Protected _sortOrderColumns As Integer()
@@ -23,13 +23,13 @@ Partial Friend Class RowStoreBase
 
     Public ReadOnly Property FieldAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.FieldAt
         Get
-            Return _valueList(index)
+            Return _fields(index)
         End Get
     End Property
 
     Public ReadOnly Property FieldByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.FieldByKey
         Get
-            Return _valueList(_keyIndexMap.GetValue(RecordCore.FieldKey(fieldId, keyId)))
+            Return _fields(_keyIndexMap.GetValue(RecordCore.FieldKey(fieldId, keyId)))
         End Get
     End Property
 
@@ -41,7 +41,7 @@ Partial Friend Class RowStoreBase
 
     Public ReadOnly Property FieldCount As Integer Implements IRecordReader.FieldCount
         Get
-            Return _valueList.Count
+            Return _fields.Count
         End Get
     End Property
 
@@ -82,7 +82,7 @@ Partial Friend Class RowStoreBase
     ''' A reader keeps no history of tracked fields, so the list built here is dropped.
     ''' </summary>
     Public Sub AddField(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.AddField
-        RecordCore.AddField(_valueList, _keyIndexMap, Nothing, value, resetTracking)
+        RecordCore.AddField(_fields, _keyIndexMap, Nothing, value, resetTracking)
     End Sub
 
     Public Sub AddField(ByVal fieldId As Short, ByVal dataType As RENVEDOR.Common.RENVEDORDefine.DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.AddField
@@ -109,13 +109,13 @@ Partial Friend Class RowStoreBase
         ClearRows()
         _sortOrderColumns = Nothing
         _rowComparer = Nothing
-        _valueList.Reset()
+        _fields.Reset()
         _keyIndexMap.Reset()
         _label = Nothing
     End Sub
 
     Public Sub SortBy(ByVal column As Integer) Implements IRecordReader.SortBy
-        RecordCore.SetSort(_rowStore, _valueList, New Integer() {column}, _sortOrderColumns, _rowComparer)
+        RecordCore.SetSort(_rowStore, _fields, New Integer() {column}, _sortOrderColumns, _rowComparer)
     End Sub
 
     Public Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
@@ -168,7 +168,7 @@ Partial Friend Class RowStoreBase
     Protected Overridable Sub DisposeCore(ByVal disposing As Boolean)
         If Not _isDisposed Then
             Reset(True)
-            _valueList = Nothing
+            _fields = Nothing
             _keyIndexMap = Nothing
             _rowStore = Nothing
         End If

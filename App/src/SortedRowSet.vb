@@ -6,12 +6,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected _orderState As GameData.RowStatus
     Protected _isLoaded As Boolean
     Protected _clearStores As Boolean
-    Protected _isTracked As Boolean
+    Protected _isLockingOn As Boolean
     Protected _stateFlags As Short
     Protected _rowCounter As Integer
-    Protected _rowValues As BufferList(Of ColumnDefinition)
+    Protected _fields As BufferList(Of ColumnDefinition)
     Protected _keyIndex As ArrayMap(Of GameData.SizePair, Integer)
-    Protected _rowHistory As BufferList(Of GameData.SkillEntry)
+    Protected _trackedFields As BufferList(Of GameData.SkillEntry)
     Protected _rows As CloneableList(Of ValueSequence)
     Protected _sortMode As GameData.SortOrder
     Protected _filterColumns As Integer()
@@ -33,11 +33,11 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected _suspendCount As Integer
     Protected _cascadeDelete As Boolean
     Protected _cascadeUpdate As Boolean
-    Protected _rowIndexMap As DisposableDictionary(Of Integer, Integer())
+    Protected _flaggedColumns As DisposableDictionary(Of Integer, Integer())
     Protected _snapshotCount As Integer
     Protected _lockManager As SessionCache
     Private _isLockEnabled As Boolean
-    Protected _pendingRowKeys As Integer()
+    Protected _queuedFlags As Integer()
     Private _isDisposed As Boolean = False
     Private _label As String
 
@@ -52,7 +52,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Public ReadOnly Property FieldAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.FieldAt
         Get
-            Return _rowValues.Item(index)
+            Return _fields.Item(index)
         End Get
     End Property
 
@@ -61,7 +61,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             Dim key As GameData.SizePair
             key.Key = fieldId
             key.SubKey = keyId
-            Return _rowValues.Item(_keyIndex.GetValue(key))
+            Return _fields.Item(_keyIndex.GetValue(key))
         End Get
     End Property
 
@@ -80,7 +80,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Public ReadOnly Property FieldCount As Integer Implements IRecordReader.FieldCount
         Get
-            Return _rowValues.Count
+            Return _fields.Count
         End Get
     End Property
 
@@ -119,7 +119,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Public Sub New()
         _clearStores = True
-        _rowValues = New BufferList(Of ColumnDefinition)(False)
+        _fields = New BufferList(Of ColumnDefinition)(False)
         _keyIndex = New ArrayMap(Of GameData.SizePair, Integer)(False)
         _rows = New CloneableList(Of ValueSequence)(False)
         _indexState = New IndexState()
@@ -154,21 +154,21 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub SortBy(ByVal column As Integer) Implements IRecordReader.SortBy
-        SetOrignalSort(New Integer() {column})
+        ApplySort(New Integer() {column})
     End Sub
 
     Public Sub AddField(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.AddField
-        ' Clearing the flag first means the value is stored and keyed but gets no history entry.
-        RecordCore.AddField(_rowValues, _keyIndex, _rowHistory, value, resetTracking)
+        ' Clearing the flag first means the value is stored and keyed but gets no tracked-field entry.
+        RecordCore.AddField(_fields, _keyIndex, _trackedFields, value, resetTracking)
     End Sub
 
     Public Sub AddField(ByVal fieldId As Short, ByVal dataType As DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.AddField
-        RecordCore.AddField(_rowValues, _keyIndex, _rowHistory, RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
+        RecordCore.AddField(_fields, _keyIndex, _trackedFields, RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
     End Sub
 
     Public Sub Store(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
         Dim lockTaken As Boolean
-        If _isTracked Then
+        If _isLockingOn Then
             ' The write lock is taken only when locking has been enabled. Both the Catch block and
             ' the normal path release it, and the error is rethrown wrapped with the same message.
             lockTaken = _lockManager.TryLock()
@@ -176,11 +176,11 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Dim position, rowId As Integer
         Try
             position = _rows.Count
-            ' The row id is read before the hook runs, so the RowMap entry uses the id the row had
+            ' The row id is read before the hook runs, so the KeyMap entry uses the id the row had
             ' on entry.
             rowId = row.RowId
             If _filterColumns IsNot Nothing Then
-                OnRowChanged(row, rowId)
+                AddKeys(row, rowId)
             End If
             If _indexState IsNot Nothing Then
                 With _indexState
@@ -194,24 +194,24 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             End If
             _rows.Add(row)
             If _indexState IsNot Nothing Then
-                OnRowChanged(row, notify, validate, position, replace)
+                OnRowStored(row, notify, validate, position, replace)
             End If
         Catch ex As Exception
-            If _isTracked Then
+            If _isLockingOn Then
                 _lockManager.Unlock(lockTaken)
             End If
             Throw New Exception(ex.Message, ex)
         End Try
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.Unlock(lockTaken)
         End If
     End Sub
 
-    Protected Overridable Sub OnRowChanged(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal replace As Boolean)
+    Protected Overridable Sub OnRowStored(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal replace As Boolean)
     End Sub
 
-    Protected Overridable Function OnRowChanged(ByVal row As ValueSequence, ByVal position As Integer, ByVal flag As Boolean) As Integer
-        Return position
+    Protected Overridable Function GetKeyedRowId(ByVal row As ValueSequence, ByVal rowId As Integer, ByVal flag As Boolean) As Integer
+        Return rowId
     End Function
 
     Public Function IndexOf(ByVal row As ValueSequence) As Integer Implements IRecordSet.IndexOf
@@ -229,7 +229,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Dim index As Integer
         ' The probe is sized to the field count and fills only the first sort column, so
         ' _sortColumns must be set and the comparer must order on that column.
-        Dim probe As New ValueSequence(0, _rowValues.Count)
+        Dim probe As New ValueSequence(0, _fields.Count)
         probe.Item(_sortColumns(0)) = value
         index = _rows.BinarySearch(probe, _comparer)
         If index >= 0 Then
@@ -238,7 +238,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Return Not index
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal count As Integer)
+    Protected Overridable Sub OnRowInserted(ByVal position As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal count As Integer)
     End Sub
 
     Public Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
@@ -261,34 +261,34 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Return _rows(index)
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As ValueSequence)
+    Protected Overridable Sub OnRowRemoving(ByVal position As Integer, ByVal row As ValueSequence)
     End Sub
 
     Protected Overridable Sub OnReset()
     End Sub
 
     Public Sub RemoveAt(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveAt
-        OnRowChanged(index, 1, False, dispose)
+        RemoveRows(index, 1, False, dispose)
     End Sub
 
     Public Sub RemoveRange(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveRange
-        OnRowChanged(start, count, False, dispose)
+        RemoveRows(start, count, False, dispose)
     End Sub
 
     Public Overridable Sub ClearRows() Implements IRecordReader.ClearRows
         Dim lockTaken As Boolean
-        If _isTracked Then
+        If _isLockingOn Then
             lockTaken = _lockManager.TryLock()
         End If
         Try
             ' Only the rows, the row counter and the index entries are cleared. The field catalog,
             ' filter columns and sort settings stay, and the index tables are emptied but kept.
             OnClearing()
-            OnRowChanged(0, _rows.Count, True, True)
+            RemoveRows(0, _rows.Count, True, True)
             _rowCounter = 0
-            If _rowIndexMap IsNot Nothing Then
-                _rowIndexMap.Reset()
-                _rowIndexMap = Nothing
+            If _flaggedColumns IsNot Nothing Then
+                _flaggedColumns.Reset()
+                _flaggedColumns = Nothing
             End If
             If _singleIndex IsNot Nothing Then
                 _singleIndex.Reset()
@@ -300,12 +300,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                 _tripleIndex.Reset()
             End If
         Catch ex As Exception
-            If _isTracked Then
+            If _isLockingOn Then
                 _lockManager.Unlock(lockTaken)
             End If
             Throw New Exception(ex.Message, ex)
         End Try
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.Unlock(lockTaken)
         End If
     End Sub
@@ -315,12 +315,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Public Overridable Sub Reset(ByVal clearAll As Boolean) Implements IRecordReader.Reset
         Dim lockTaken As Boolean
-        If _isTracked Then
+        If _isLockingOn Then
             lockTaken = _lockManager.TryLock()
         End If
         Try
             OnResetting()
-            OnRowChanged(0, _rows.Count, True, True)
+            RemoveRows(0, _rows.Count, True, True)
             _stateFlags = 0
             _rowCounter = 0
             _orderState = GameData.RowStatus.None
@@ -332,9 +332,9 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             End If
             _sortColumns = Nothing
             _comparer = Nothing
-            If _rowIndexMap IsNot Nothing Then
-                _rowIndexMap.Reset()
-                _rowIndexMap = Nothing
+            If _flaggedColumns IsNot Nothing Then
+                _flaggedColumns.Reset()
+                _flaggedColumns = Nothing
             End If
             If _pendingIndex IsNot Nothing Then
                 _pendingIndex.Reset()
@@ -365,21 +365,21 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             ' New(skipInit) keeps its field catalog across Reset.
             If _clearStores Then
                 _snapshotCount = 0
-                _rowValues.Reset()
+                _fields.Reset()
                 _keyIndex.Reset()
-                If _rowHistory IsNot Nothing Then
-                    _rowHistory.Reset()
-                    _rowHistory = Nothing
+                If _trackedFields IsNot Nothing Then
+                    _trackedFields.Reset()
+                    _trackedFields = Nothing
                 End If
             End If
             _label = Nothing
         Catch ex As Exception
-            If _isTracked Then
+            If _isLockingOn Then
                 _lockManager.Unlock(lockTaken)
             End If
             Throw New Exception(ex.Message, ex)
         End Try
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.Unlock(lockTaken)
         End If
     End Sub
@@ -398,7 +398,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     End Property
 
     Public Function BeginEdit(ByVal index As Integer, ByVal editing As Boolean) As ValueSequence Implements IRecordSet.BeginEdit
-        If _isTracked Then
+        If _isLockingOn Then
             ' The Exclusive hold taken here is ended only in EndEdit, so every BeginEdit must be
             ' followed by an EndEdit call.
             _lockManager.Enter(GameData.AccountStatus.Exclusive)
@@ -428,11 +428,11 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             _rows(_editIndex) = _editRow
             newId = GetEditedKey()
             If _editMode = GameData.RowMode.None Then
-                RecordCore.DisposeReplaced(_editRow, _originalRow, _rowHistory, _rowIndexMap)
+                RecordCore.DisposeReplaced(_editRow, _originalRow, _trackedFields, _flaggedColumns)
                 ' Columns queued by Flag while this row was being edited are now recorded under
                 ' the edited row's id.
-                If _pendingRowKeys IsNot Nothing Then
-                    Flag(_editRow.RowId, _pendingRowKeys)
+                If _queuedFlags IsNot Nothing Then
+                    Flag(_editRow.RowId, _queuedFlags)
                 End If
             End If
         End If
@@ -442,8 +442,8 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         _editSnapshotIndex = -1
         _editRow = Nothing
         _originalRow = Nothing
-        _pendingRowKeys = Nothing
-        If _isTracked Then
+        _queuedFlags = Nothing
+        If _isLockingOn Then
             _lockManager.Leave(GameData.AccountStatus.Exclusive)
         End If
         If originalId <> newId Then
@@ -466,7 +466,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     End Property
 
     Public Sub BeginIndexing() Implements IRecordSet.BeginUpdate
-        If _isTracked Then
+        If _isLockingOn Then
             ' This Update hold is ended in EndIndexing.
             _lockManager.Enter(GameData.AccountStatus.Update)
         End If
@@ -496,7 +496,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             _pendingIndex = Nothing
         End If
         _hasPendingIndex = False
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.Leave(GameData.AccountStatus.Update)
         End If
     End Sub
@@ -511,13 +511,13 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             ' Without the lock flag, or when locking is off, the live map is returned. Otherwise
             ' the caller gets the result of Clone taken under a read lock, or Nothing when there
             ' is no map.
-            If Not withLock OrElse Not _isTracked Then
-                Return _rowIndexMap
+            If Not withLock OrElse Not _isLockingOn Then
+                Return _flaggedColumns
             End If
             Dim copy As DisposableDictionary(Of Integer, Integer()) = Nothing
             _lockManager.BeginAccess(GameData.AccountStatus.[Shared])
-            If _rowIndexMap IsNot Nothing Then
-                copy = DirectCast(_rowIndexMap.Clone(), DisposableDictionary(Of Integer, Integer()))
+            If _flaggedColumns IsNot Nothing Then
+                copy = DirectCast(_flaggedColumns.Clone(), DisposableDictionary(Of Integer, Integer()))
             End If
             _lockManager.EndAccess(GameData.AccountStatus.[Shared])
             Return copy
@@ -529,9 +529,9 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             ' Reset runs first because it needs the stores and the lock manager still in place.
             ' The _isDisposed flag makes any later call skip cleanup.
             Reset(True)
-            _rowValues = Nothing
+            _fields = Nothing
             _keyIndex = Nothing
-            _rowHistory = Nothing
+            _trackedFields = Nothing
             _rows = Nothing
             _indexState = Nothing
             If _lockManager IsNot Nothing Then
@@ -549,19 +549,19 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Public Sub MarkFieldCount() Implements IRecordSet.MarkFieldCount
         ' The snapshot count is set to the number of field entries stored so far.
-        _snapshotCount = _rowValues.Count
+        _snapshotCount = _fields.Count
     End Sub
 
     Public Sub BeginSharedAccess() Implements IRecordSet.BeginSharedAccess
         ' BeginSharedAccess and EndSharedAccess must be called in pairs. They do nothing when
         ' locking is off.
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.BeginAccess(GameData.AccountStatus.[Shared])
         End If
     End Sub
 
     Public Sub EndSharedAccess() Implements IRecordSet.EndSharedAccess
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.EndAccess(GameData.AccountStatus.[Shared])
         End If
     End Sub
@@ -572,25 +572,25 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Get
         Set(ByVal value As Boolean)
             _isLockEnabled = value
-            ' Setting the flag to True turns tracking on and creates the lock manager once.
-            ' Setting it to False clears only the flag, and tracking stays on.
-            If value AndAlso Not _isTracked Then
-                _isTracked = True
+            ' Setting the flag to True turns locking on and creates the lock manager once.
+            ' Setting it to False clears only the flag, and locking stays on.
+            If value AndAlso Not _isLockingOn Then
+                _isLockingOn = True
                 _lockManager = New SessionCache()
             End If
         End Set
     End Property
 
     Public Sub Flag(ByVal rowId As Integer, ByVal columns As Integer()) Implements IRecordSet.Flag
-        If _rowIndexMap Is Nothing Then
-            _rowIndexMap = New DisposableDictionary(Of Integer, Integer())(False)
+        If _flaggedColumns Is Nothing Then
+            _flaggedColumns = New DisposableDictionary(Of Integer, Integer())(False)
         End If
         Dim changed As Boolean
-        If Not _rowIndexMap.ContainsKey(rowId) Then
+        If Not _flaggedColumns.ContainsKey(rowId) Then
             ' A new row id stores the array as passed, without removing duplicates.
-            _rowIndexMap.Add(rowId, columns)
+            _flaggedColumns.Add(rowId, columns)
         Else
-            Dim current As Integer() = _rowIndexMap.Item(rowId)
+            Dim current As Integer() = _flaggedColumns.Item(rowId)
             Dim i As Integer
             For i = 0 To columns.Length - 1
                 ' Only columns not already listed are appended. For example, current {2, 5} with
@@ -602,54 +602,54 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                 End If
             Next
             If changed Then
-                _rowIndexMap.Item(rowId) = current
+                _flaggedColumns.Item(rowId) = current
             End If
         End If
     End Sub
 
     Public Sub Unflag(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Unflag
-        RecordCore.Unflag(_rows, Find(rowId), _rowIndexMap, rowId, column)
+        RecordCore.Unflag(_rows, Find(rowId), _flaggedColumns, rowId, column)
     End Sub
 
     Public Sub Flag(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Flag
         Dim current As Integer()
-        ' While this row is being edited, columns are queued in _pendingRowKeys and not in the
+        ' While this row is being edited, columns are queued in _queuedFlags and not in the
         ' map. EndEdit moves them under the edited row's id.
         If _editRow IsNot Nothing AndAlso _editIndex = Find(rowId) Then
-            If _pendingRowKeys Is Nothing Then
-                _pendingRowKeys = New Integer() {column}
+            If _queuedFlags Is Nothing Then
+                _queuedFlags = New Integer() {column}
                 Return
             End If
-            If Not ValueComparer.Contains(column, _pendingRowKeys) Then
-                ReDim Preserve _pendingRowKeys(_pendingRowKeys.Length)
-                _pendingRowKeys(_pendingRowKeys.Length - 1) = column
+            If Not ValueComparer.Contains(column, _queuedFlags) Then
+                ReDim Preserve _queuedFlags(_queuedFlags.Length)
+                _queuedFlags(_queuedFlags.Length - 1) = column
             End If
             Return
         End If
-        If _rowIndexMap Is Nothing Then
-            _rowIndexMap = New DisposableDictionary(Of Integer, Integer())(False)
+        If _flaggedColumns Is Nothing Then
+            _flaggedColumns = New DisposableDictionary(Of Integer, Integer())(False)
         End If
-        If Not _rowIndexMap.ContainsKey(rowId) Then
-            _rowIndexMap.Add(rowId, New Integer() {column})
+        If Not _flaggedColumns.ContainsKey(rowId) Then
+            _flaggedColumns.Add(rowId, New Integer() {column})
         Else
-            current = _rowIndexMap.Item(rowId)
+            current = _flaggedColumns.Item(rowId)
             If Not ValueComparer.Contains(column, current) Then
                 ReDim Preserve current(current.Length)
                 current(current.Length - 1) = column
-                _rowIndexMap.Item(rowId) = current
+                _flaggedColumns.Item(rowId) = current
             End If
         End If
     End Sub
 
     Public Sub ReleaseOwnership() Implements IRecordSet.ReleaseOwnership
-        ' The map and history are dropped without disposing any stored values.
-        If _rowIndexMap IsNot Nothing Then
-            _rowIndexMap.Reset()
-            _rowIndexMap = Nothing
+        ' The map and tracked-field list are dropped without disposing any stored values.
+        If _flaggedColumns IsNot Nothing Then
+            _flaggedColumns.Reset()
+            _flaggedColumns = Nothing
         End If
-        If _rowHistory IsNot Nothing Then
-            _rowHistory.Reset()
-            _rowHistory = Nothing
+        If _trackedFields IsNot Nothing Then
+            _trackedFields.Reset()
+            _trackedFields = Nothing
         End If
     End Sub
 
@@ -681,33 +681,33 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     ''' <summary>
     ''' Sorts the rows on the columns and rebuilds the row positions.
     ''' </summary>
-    Private Sub SetOrignalSort(ByVal columns As Integer())
-        RecordCore.SetSort(_rows, _rowValues, columns, _sortColumns, _comparer)
+    Private Sub ApplySort(ByVal columns As Integer())
+        RecordCore.SetSort(_rows, _fields, columns, _sortColumns, _comparer)
         If _indexState IsNot Nothing Then
             RebuildIndex()
         End If
     End Sub
 
     ''' <summary>
-    ''' Key hook: the row's key values map to its id (which an override of the Function may change).
+    ''' Adds the row's key values, mapped to its id (which an override of GetKeyedRowId may change).
     ''' </summary>
-    Private Sub OnRowChanged(ByVal row As ValueSequence, ByVal rowId As Integer)
-        RecordCore.SetKey(_filterColumns, row, OnRowChanged(row, rowId, False), False, _singleIndex, _pairIndex, _tripleIndex)
+    Private Sub AddKeys(ByVal row As ValueSequence, ByVal rowId As Integer)
+        RecordCore.SetKey(_filterColumns, row, GetKeyedRowId(row, rowId, False), False, _singleIndex, _pairIndex, _tripleIndex)
     End Sub
 
     ''' <summary>
     ''' Removes count rows from start, with their key entries and flags; positions are rebuilt, or
     ''' reset when clearing.
     ''' </summary>
-    Private Sub OnRowChanged(ByVal start As Integer, ByVal count As Integer, ByVal clearing As Boolean, ByVal dispose As Boolean)
+    Private Sub RemoveRows(ByVal start As Integer, ByVal count As Integer, ByVal clearing As Boolean, ByVal dispose As Boolean)
         Dim i As Integer
         For i = start To start + count - 1
             If _filterColumns IsNot Nothing Then
                 RecordCore.SetKey(_filterColumns, _rows(i), _rows(i).RowId, True, _singleIndex, _pairIndex, _tripleIndex)
             End If
-            OnRowChanged(i, _rows(i))
+            OnRowRemoving(i, _rows(i))
         Next
-        RecordCore.RemoveRows(_rows, start, count, dispose, _rowIndexMap, _rowHistory)
+        RecordCore.RemoveRows(_rows, start, count, dispose, _flaggedColumns, _trackedFields)
         If _indexState IsNot Nothing Then
             If clearing Then
                 _indexState.Reset()
@@ -758,20 +758,20 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     ''' </summary>
     Public Sub Insert(ByVal index As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean) Implements IRecordSet.Insert
         Dim lockTaken As Boolean
-        If _isTracked Then
+        If _isLockingOn Then
             lockTaken = _lockManager.TryLock()
         End If
         Try
             If _filterColumns IsNot Nothing Then
-                OnRowChanged(row, row.RowId)
+                AddKeys(row, row.RowId)
             End If
             _rows.Insert(index, row)
             If _indexState IsNot Nothing Then
                 RebuildIndex()
             End If
-            OnRowChanged(index, row, notify, validate, 1)
+            OnRowInserted(index, row, notify, validate, 1)
         Finally
-            If _isTracked Then
+            If _isLockingOn Then
                 _lockManager.Unlock(lockTaken)
             End If
         End Try
