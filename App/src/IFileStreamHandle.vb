@@ -23,10 +23,6 @@ Friend Interface IFileStreamHandle
     Function FlushBuffer() As Integer
     Function WriteBlock(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer, ByVal flush As Boolean) As OperationResult
     Function FlushAsync() As OperationResult
-    ''' <summary>
-    ''' offset and count are Integer while Position and Length are Long, so a single read moves at
-    ''' most Int32.MaxValue bytes.
-    ''' </summary>
     Function ReadBlock(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer, ByVal wait As Boolean) As OperationResult
     Function SetLock(ByVal locked As Boolean) As OperationResult
     Function SetLength(ByVal length As Long) As OperationResult

@@ -1,6 +1,3 @@
-''' <summary>
-''' Clone from ICloneable returns Object, so callers must cast the copy.
-''' </summary>
 Friend Interface IKeyedCollection(Of TKey, TValue)
     Inherits IEnumerable(Of KeyValuePair(Of TKey, TValue)), IResettable, ICloneable
 

@@ -23,20 +23,12 @@ Friend Interface IRecordReader
     Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence
     Function Match(ByVal value As Object, ByVal column As Integer, ByVal exact As Boolean) As Integer
     Function Resolve(ByVal value As Object, ByVal column As Integer) As Reference
-    ''' <summary>
-    ''' The multi-column Match takes values and columns as two separate arrays, and the signature
-    ''' does not tie their lengths together.
-    ''' </summary>
     Function Match(ByVal values As Object(), ByVal columns As Integer()) As Integer
     Function Collect(ByVal value As Object, ByVal column As Integer) As ValueSequence()
     Function Rank(ByVal value As Object, ByVal column As Integer) As Integer()
     Sub SortBy(ByVal column As Integer)
     ReadOnly Property Rows() As ValueSequence()
     Property Label() As String
-    ''' <summary>
-    ''' offset is Long but count is Integer, so count stays within Int32 even when the stream is
-    ''' longer.
-    ''' </summary>
     Function BeginRead(ByVal stream As IStreamWrapper, ByVal offset As Long, ByVal context As RequestContext, ByVal count As Integer, ByVal validate As Boolean, ByVal keepOpen As Boolean, ByVal async As Boolean) As OperationResult
     Function BeginReadRange(ByVal stream As IStreamWrapper, ByVal offset As Long, ByVal start As Long, ByVal length As Long, ByVal context As RequestContext, ByVal count As Integer, ByVal validate As Boolean) As OperationResult
 End Interface

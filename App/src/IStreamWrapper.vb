@@ -10,10 +10,6 @@ Friend Interface IStreamWrapper
     Function Seek(ByVal offset As Long, ByVal origin As SeekOrigin) As OperationResult
     Function Read(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer) As OperationResult
     Function Write(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer, ByVal flush As Boolean) As OperationResult
-    ''' <summary>
-    ''' count is Integer, so one copy moves at most Int32.MaxValue bytes even though the source's
-    ''' Length is Long.
-    ''' </summary>
     Function Write(ByVal source As IStreamWrapper, ByVal count As Integer) As OperationResult
     Function Lock(ByVal locked As Boolean) As OperationResult
     Sub Configure(ByVal buffered As Boolean, ByVal writeThrough As Boolean)

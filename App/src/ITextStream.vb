@@ -3,9 +3,6 @@ Friend Interface ITextStream
     ReadOnly Property Length() As Long
     ReadOnly Property IsOpen() As Boolean
     Function ReadText(ByRef text As String) As OperationResult
-    ''' <summary>
-    ''' text is passed ByRef, so the caller's string may be replaced.
-    ''' </summary>
     Function WriteText(ByRef text As String) As OperationResult
     Sub Configure(ByVal buffered As Boolean)
 End Interface

@@ -1,6 +1,5 @@
 ''' <summary>
-''' Types that 003's interfaces name and that no part declares. None of their members is read
-''' anywhere, so each is in its plainest form.
+''' Types that the request and record interfaces name. Nothing reads their members.
 ''' </summary>
 Friend Class RequestContext
 End Class
