@@ -60,13 +60,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property ItemAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+    Public ReadOnly Property ItemAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.FieldAt
         Get
             Return _records(index)
         End Get
     End Property
 
-    Public ReadOnly Property ItemByKey(ByVal key As Short, ByVal subKey As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+    Public ReadOnly Property ItemByKey(ByVal key As Short, ByVal subKey As Short) As ColumnDefinition Implements IRecordReader.FieldByKey
         Get
             Dim pair As GameData.SizePair
             pair.Key = key
@@ -106,13 +106,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public ReadOnly Property Positions() As Integer() Implements IRecordReader.Offsets
+    Public ReadOnly Property Positions() As Integer() Implements IRecordReader.SortColumns
         Get
             Return _sortColumns
         End Get
     End Property
 
-    Public Property Kind() As GameData.SortOrder Implements IRecordSet.Layout
+    Public Property Kind() As GameData.SortOrder Implements IRecordSet.SortMode
         Get
             Return _sortOrder
         End Get
@@ -121,7 +121,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property Indices() As Integer() Implements IRecordSet.Indexes
+    Public ReadOnly Property Indices() As Integer() Implements IRecordSet.KeyColumns
         Get
             Return _indexColumns
         End Get
@@ -149,11 +149,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
 
 #Region " Method "
 
-    Public Sub SetBits(ByVal column As Integer) Implements IRecordSet.Assign
+    Public Sub SetBits(ByVal column As Integer) Implements IRecordSet.SetKeyColumns
         Me.SetBits(New Integer() {column})
     End Sub
 
-    Public Sub SetBits(ByVal columns As Integer()) Implements IRecordSet.Assign
+    Public Sub SetBits(ByVal columns As Integer()) Implements IRecordSet.SetKeyColumns
         ' The dictionaries are rebuilt only when the column set changes. Dictionaries of other
         ' widths are kept, and a length outside 1 to 3 records the columns without creating any
         ' dictionary.
@@ -172,17 +172,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Remove(ByVal column As Integer) Implements IRecordReader.Remove
+    Public Sub Remove(ByVal column As Integer) Implements IRecordReader.SortBy
         Me.Remove(New Integer() {column})
     End Sub
 
-    Public Sub Assign(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.Write
+    Public Sub Assign(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.AddField
         ' With clearKey the key flag is dropped first, so no change-log entry is written for this
         ' column.
         RecordCore.AddField(_records, _recordIndexMap, _changeLog, column, clearKey)
     End Sub
 
-    Public Sub Assign(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordReader.Write
+    Public Sub Assign(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordReader.AddField
         RecordCore.AddField(_records, _recordIndexMap, _changeLog, RecordCore.NewField(id, dataType, size, isKey), False)
     End Sub
 
@@ -285,11 +285,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnRefresh()
     End Sub
 
-    Public Sub Mark(ByVal index As Integer, ByVal deferred As Boolean) Implements IRecordReader.Seek
+    Public Sub Mark(ByVal index As Integer, ByVal deferred As Boolean) Implements IRecordReader.RemoveAt
         OnRowChanged(index, 1, False, deferred)
     End Sub
 
-    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal deferred As Boolean) Implements IRecordReader.Skip
+    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal deferred As Boolean) Implements IRecordReader.RemoveRange
         OnRowChanged(index, total, False, deferred)
     End Sub
 
@@ -297,7 +297,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' Unlike Reset, this keeps column definitions, the filter and the index dictionaries, which
     ''' are emptied but not dropped.
     ''' </summary>
-    Public Overridable Sub Empty() Implements IRecordReader.Commit
+    Public Overridable Sub Empty() Implements IRecordReader.ClearRows
         Dim locked As Boolean
         If _trackingEnabled Then
             locked = _changeTracker.TryLock()
@@ -337,7 +337,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' With full False the index dictionaries and filter map are emptied but kept for reuse. With
     ''' full True they are dropped.
     ''' </summary>
-    Public Overridable Sub Reset(ByVal full As Boolean) Implements IRecordReader.Restore
+    Public Overridable Sub Reset(ByVal full As Boolean) Implements IRecordReader.Reset
         Dim locked As Boolean
         If _trackingEnabled Then
             locked = _changeTracker.TryLock()
@@ -413,13 +413,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Me.Clear(Nothing)
     End Sub
 
-    Public ReadOnly Property Blocks() As ValueSequence() Implements IRecordReader.Cells
+    Public ReadOnly Property Blocks() As ValueSequence() Implements IRecordReader.Rows
         Get
             Return _rows.ToArray()
         End Get
     End Property
 
-    Public Function GetBlock(ByVal index As Integer, ByVal preferClone As Boolean) As ValueSequence Implements IRecordSet.ReadAt
+    Public Function GetBlock(ByVal index As Integer, ByVal preferClone As Boolean) As ValueSequence Implements IRecordSet.BeginEdit
         If _trackingEnabled Then
             ' No Leave matches this Enter inside the method, so the exclusive hold lasts past the
             ' return.
@@ -456,7 +456,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub Flush() Implements IRecordSet.Compact
+    Public Sub Flush() Implements IRecordSet.BeginUpdate
         ' This Enter of Update is matched by the Leave in Close, so calls must come in pairs.
         If _trackingEnabled Then
             _changeTracker.Enter(GameData.AccountStatus.Update)
@@ -482,7 +482,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnIndexesRebuilt()
     End Sub
 
-    Public Sub Close() Implements IRecordSet.Prune
+    Public Sub Close() Implements IRecordSet.EndUpdate
         If _filterMap IsNot Nothing Then
             _filterMap.Reset()
             _filterMap = Nothing
@@ -498,7 +498,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         _allowRemove = allowRemove
     End Sub
 
-    Public ReadOnly Property Split(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
+    Public ReadOnly Property Split(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.FlaggedColumns
         Get
             ' Without safe or tracking, this returns the live map, which may be Nothing. Otherwise it
             ' returns a clone taken under shared access.
@@ -540,24 +540,24 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         GC.SuppressFinalize(Me)
     End Sub
 
-    Public Sub Trim() Implements IRecordSet.Truncate
+    Public Sub Trim() Implements IRecordSet.MarkFieldCount
         _rowCountMark = _records.Count()
     End Sub
 
-    Public Sub Commit() Implements IRecordSet.Refresh
+    Public Sub Commit() Implements IRecordSet.BeginSharedAccess
         ' BeginAccess here is matched by EndAccess in Rewind, so the two must be called in pairs.
         If _trackingEnabled Then
             _changeTracker.BeginAccess(GameData.AccountStatus.Shared)
         End If
     End Sub
 
-    Public Sub Rewind() Implements IRecordSet.Flush
+    Public Sub Rewind() Implements IRecordSet.EndSharedAccess
         If _trackingEnabled Then
             _changeTracker.EndAccess(GameData.AccountStatus.Shared)
         End If
     End Sub
 
-    Public Property IsOpen() As Boolean Implements IRecordSet.IsLocked
+    Public Property IsOpen() As Boolean Implements IRecordSet.IsLockEnabled
         Get
             Return _isOpen
         End Get
@@ -571,7 +571,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub Replace(ByVal key As Integer, ByVal values As Integer()) Implements IRecordSet.Move
+    Public Sub Replace(ByVal key As Integer, ByVal values As Integer()) Implements IRecordSet.Flag
         If _lookupMap Is Nothing Then
             _lookupMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
@@ -596,7 +596,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Replace(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Move
+    Public Sub Replace(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Flag
         Dim existing As Integer()
         ' While a fetched row is current and key resolves to its index, values are collected in
         ' _pendingKeys instead of _lookupMap, without duplicates.
@@ -626,7 +626,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Reverse() Implements IRecordSet.Sort
+    Public Sub Reverse() Implements IRecordSet.ReleaseOwnership
         ' This also discards the change-log entries written for key columns by Assign.
         If _lookupMap IsNot Nothing Then
             _lookupMap.Reset()
@@ -650,13 +650,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End With
     End Function
 
-    Public ReadOnly Property Current() As ValueSequence Implements IRecordSet.First
+    Public ReadOnly Property Current() As ValueSequence Implements IRecordSet.StoredRow
         Get
             Return _rows(_currentIndex)
         End Get
     End Property
 
-    Public ReadOnly Property Last() As ValueSequence Implements IRecordSet.Last
+    Public ReadOnly Property Last() As ValueSequence Implements IRecordSet.EditedRow
         Get
             Return _currentRow
         End Get
@@ -788,7 +788,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return RecordCore.Slice(_rows, indexes)
     End Function
 
-    Public Function Compare(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer Implements IRecordSet.Compare
+    Public Function Compare(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer Implements IRecordSet.EndEdit
         _originalRow = _rows(_currentIndex)
         Dim newId As Integer = _originalRow.RowId
         If Not cancel Then
@@ -814,7 +814,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return newId
     End Function
 
-    Public Sub Swap(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Swap
+    Public Sub Swap(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Unflag
         RecordCore.Unflag(_rows, Find(key), _lookupMap, key, value)
     End Sub
 

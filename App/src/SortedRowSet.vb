@@ -6,12 +6,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected _orderState As GameData.RowStatus
     Protected _isLoaded As Boolean
     Protected _clearStores As Boolean
-    Protected _isTracked As Boolean
+    Protected _isLockingOn As Boolean
     Protected _stateFlags As Short
     Protected _rowCounter As Integer
-    Protected _rowValues As BufferList(Of ColumnDefinition)
+    Protected _fields As BufferList(Of ColumnDefinition)
     Protected _keyIndex As ArrayMap(Of GameData.SizePair, Integer)
-    Protected _rowHistory As BufferList(Of GameData.SkillEntry)
+    Protected _trackedFields As BufferList(Of GameData.SkillEntry)
     Protected _rows As CloneableList(Of ValueSequence)
     Protected _sortMode As GameData.SortOrder
     Protected _filterColumns As Integer()
@@ -33,11 +33,11 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected _suspendCount As Integer
     Protected _cascadeDelete As Boolean
     Protected _cascadeUpdate As Boolean
-    Protected _rowIndexMap As DisposableDictionary(Of Integer, Integer())
+    Protected _flaggedColumns As DisposableDictionary(Of Integer, Integer())
     Protected _snapshotCount As Integer
     Protected _lockManager As SessionCache
     Private _isLockEnabled As Boolean
-    Protected _pendingRowKeys As Integer()
+    Protected _queuedFlags As Integer()
     Private _isDisposed As Boolean = False
     Private _label As String
 
@@ -50,18 +50,18 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+    Public ReadOnly Property FieldAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.FieldAt
         Get
-            Return _rowValues.Item(index)
+            Return _fields.Item(index)
         End Get
     End Property
 
-    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+    Public ReadOnly Property FieldByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.FieldByKey
         Get
             Dim key As GameData.SizePair
             key.Key = fieldId
             key.SubKey = keyId
-            Return _rowValues.Item(_keyIndex.GetValue(key))
+            Return _fields.Item(_keyIndex.GetValue(key))
         End Get
     End Property
 
@@ -80,7 +80,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Public ReadOnly Property FieldCount As Integer Implements IRecordReader.FieldCount
         Get
-            Return _rowValues.Count
+            Return _fields.Count
         End Get
     End Property
 
@@ -96,13 +96,13 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public ReadOnly Property Offsets As Integer() Implements IRecordReader.Offsets
+    Public ReadOnly Property SortColumns As Integer() Implements IRecordReader.SortColumns
         Get
             Return _sortColumns
         End Get
     End Property
 
-    Public Property Layout As GameData.SortOrder Implements IRecordSet.Layout
+    Public Property SortMode As GameData.SortOrder Implements IRecordSet.SortMode
         Get
             Return _sortMode
         End Get
@@ -111,7 +111,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property Indexes As Integer() Implements IRecordSet.Indexes
+    Public ReadOnly Property KeyColumns As Integer() Implements IRecordSet.KeyColumns
         Get
             Return _filterColumns
         End Get
@@ -119,7 +119,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Public Sub New()
         _clearStores = True
-        _rowValues = New BufferList(Of ColumnDefinition)(False)
+        _fields = New BufferList(Of ColumnDefinition)(False)
         _keyIndex = New ArrayMap(Of GameData.SizePair, Integer)(False)
         _rows = New CloneableList(Of ValueSequence)(False)
         _indexState = New IndexState()
@@ -128,23 +128,23 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Public Sub New(ByVal skipInit As Boolean)
     End Sub
 
-    Public Sub Assign(ByVal index As Integer) Implements IRecordSet.Assign
-        Assign(New Integer() {index})
+    Public Sub SetKeyColumns(ByVal column As Integer) Implements IRecordSet.SetKeyColumns
+        SetKeyColumns(New Integer() {column})
     End Sub
 
-    Public Sub Assign(ByVal indexes As Integer()) Implements IRecordSet.Assign
+    Public Sub SetKeyColumns(ByVal columns As Integer()) Implements IRecordSet.SetKeyColumns
         ' The index tables are rebuilt only when the column set differs from the current one, so
         ' assigning the same columns again keeps the existing entries.
-        If _filterColumns Is Nothing OrElse Not ValueComparer.ArraysEqual(_filterColumns, indexes) Then
-            _filterColumns = indexes
+        If _filterColumns Is Nothing OrElse Not ValueComparer.ArraysEqual(_filterColumns, columns) Then
+            _filterColumns = columns
             ' A table is created only for one, two or three columns. Other lengths still replace
             ' the filter columns but build no table. The tables for the other lengths keep
             ' whatever they held before.
-            If indexes.Length = 1 Then
+            If columns.Length = 1 Then
                 _singleIndex = New DisposableDictionary(Of TKey1, Integer)(False)
-            ElseIf indexes.Length = 2 Then
+            ElseIf columns.Length = 2 Then
                 _pairIndex = New DisposableDictionary(Of GameData.DualKeyEntry(Of TKey1, TKey2), Integer)(False)
-            ElseIf indexes.Length = 3 Then
+            ElseIf columns.Length = 3 Then
                 _tripleIndex = New DisposableDictionary(Of GameData.TripleKeyEntry(Of TKey1, TKey2, TKey3), Integer)(False)
             End If
             If _indexState Is Nothing Then
@@ -153,22 +153,22 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Remove(ByVal index As Integer) Implements IRecordReader.Remove
-        SetOrignalSort(New Integer() {index})
+    Public Sub SortBy(ByVal column As Integer) Implements IRecordReader.SortBy
+        ApplySort(New Integer() {column})
     End Sub
 
-    Public Sub Write(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.Write
-        ' Clearing the flag first means the value is stored and keyed but gets no history entry.
-        RecordCore.AddField(_rowValues, _keyIndex, _rowHistory, value, resetTracking)
+    Public Sub AddField(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.AddField
+        ' Clearing the flag first means the value is stored and keyed but gets no tracked-field entry.
+        RecordCore.AddField(_fields, _keyIndex, _trackedFields, value, resetTracking)
     End Sub
 
-    Public Sub Write(ByVal fieldId As Short, ByVal dataType As DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
-        RecordCore.AddField(_rowValues, _keyIndex, _rowHistory, RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
+    Public Sub AddField(ByVal fieldId As Short, ByVal dataType As DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.AddField
+        RecordCore.AddField(_fields, _keyIndex, _trackedFields, RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
     End Sub
 
     Public Sub Store(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
         Dim lockTaken As Boolean
-        If _isTracked Then
+        If _isLockingOn Then
             ' The write lock is taken only when locking has been enabled. Both the Catch block and
             ' the normal path release it, and the error is rethrown wrapped with the same message.
             lockTaken = _lockManager.TryLock()
@@ -176,11 +176,11 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Dim position, rowId As Integer
         Try
             position = _rows.Count
-            ' The row id is read before the hook runs, so the RowMap entry uses the id the row had
+            ' The row id is read before the hook runs, so the KeyMap entry uses the id the row had
             ' on entry.
             rowId = row.RowId
             If _filterColumns IsNot Nothing Then
-                OnRowChanged(row, rowId)
+                AddKeys(row, rowId)
             End If
             If _indexState IsNot Nothing Then
                 With _indexState
@@ -194,24 +194,24 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             End If
             _rows.Add(row)
             If _indexState IsNot Nothing Then
-                OnRowChanged(row, notify, validate, position, replace)
+                OnRowStored(row, notify, validate, position, replace)
             End If
         Catch ex As Exception
-            If _isTracked Then
+            If _isLockingOn Then
                 _lockManager.Unlock(lockTaken)
             End If
             Throw New Exception(ex.Message, ex)
         End Try
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.Unlock(lockTaken)
         End If
     End Sub
 
-    Protected Overridable Sub OnRowChanged(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal replace As Boolean)
+    Protected Overridable Sub OnRowStored(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal replace As Boolean)
     End Sub
 
-    Protected Overridable Function OnRowChanged(ByVal row As ValueSequence, ByVal position As Integer, ByVal flag As Boolean) As Integer
-        Return position
+    Protected Overridable Function GetKeyedRowId(ByVal row As ValueSequence, ByVal rowId As Integer, ByVal flag As Boolean) As Integer
+        Return rowId
     End Function
 
     Public Function IndexOf(ByVal row As ValueSequence) As Integer Implements IRecordSet.IndexOf
@@ -229,7 +229,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Dim index As Integer
         ' The probe is sized to the field count and fills only the first sort column, so
         ' _sortColumns must be set and the comparer must order on that column.
-        Dim probe As New ValueSequence(0, _rowValues.Count)
+        Dim probe As New ValueSequence(0, _fields.Count)
         probe.Item(_sortColumns(0)) = value
         index = _rows.BinarySearch(probe, _comparer)
         If index >= 0 Then
@@ -238,7 +238,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Return Not index
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal count As Integer)
+    Protected Overridable Sub OnRowInserted(ByVal position As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal count As Integer)
     End Sub
 
     Public Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
@@ -261,34 +261,34 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Return _rows(index)
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal position As Integer, ByVal row As ValueSequence)
+    Protected Overridable Sub OnRowRemoving(ByVal position As Integer, ByVal row As ValueSequence)
     End Sub
 
     Protected Overridable Sub OnReset()
     End Sub
 
-    Public Sub Seek(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
-        OnRowChanged(index, 1, False, dispose)
+    Public Sub RemoveAt(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveAt
+        RemoveRows(index, 1, False, dispose)
     End Sub
 
-    Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
-        OnRowChanged(start, count, False, dispose)
+    Public Sub RemoveRange(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.RemoveRange
+        RemoveRows(start, count, False, dispose)
     End Sub
 
-    Public Overridable Sub Commit() Implements IRecordReader.Commit
+    Public Overridable Sub ClearRows() Implements IRecordReader.ClearRows
         Dim lockTaken As Boolean
-        If _isTracked Then
+        If _isLockingOn Then
             lockTaken = _lockManager.TryLock()
         End If
         Try
             ' Only the rows, the row counter and the index entries are cleared. The field catalog,
             ' filter columns and sort settings stay, and the index tables are emptied but kept.
             OnClearing()
-            OnRowChanged(0, _rows.Count, True, True)
+            RemoveRows(0, _rows.Count, True, True)
             _rowCounter = 0
-            If _rowIndexMap IsNot Nothing Then
-                _rowIndexMap.Reset()
-                _rowIndexMap = Nothing
+            If _flaggedColumns IsNot Nothing Then
+                _flaggedColumns.Reset()
+                _flaggedColumns = Nothing
             End If
             If _singleIndex IsNot Nothing Then
                 _singleIndex.Reset()
@@ -300,12 +300,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                 _tripleIndex.Reset()
             End If
         Catch ex As Exception
-            If _isTracked Then
+            If _isLockingOn Then
                 _lockManager.Unlock(lockTaken)
             End If
             Throw New Exception(ex.Message, ex)
         End Try
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.Unlock(lockTaken)
         End If
     End Sub
@@ -313,14 +313,14 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnClearing()
     End Sub
 
-    Public Overridable Sub Restore(ByVal clearAll As Boolean) Implements IRecordReader.Restore
+    Public Overridable Sub Reset(ByVal clearAll As Boolean) Implements IRecordReader.Reset
         Dim lockTaken As Boolean
-        If _isTracked Then
+        If _isLockingOn Then
             lockTaken = _lockManager.TryLock()
         End If
         Try
             OnResetting()
-            OnRowChanged(0, _rows.Count, True, True)
+            RemoveRows(0, _rows.Count, True, True)
             _stateFlags = 0
             _rowCounter = 0
             _orderState = GameData.RowStatus.None
@@ -332,9 +332,9 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             End If
             _sortColumns = Nothing
             _comparer = Nothing
-            If _rowIndexMap IsNot Nothing Then
-                _rowIndexMap.Reset()
-                _rowIndexMap = Nothing
+            If _flaggedColumns IsNot Nothing Then
+                _flaggedColumns.Reset()
+                _flaggedColumns = Nothing
             End If
             If _pendingIndex IsNot Nothing Then
                 _pendingIndex.Reset()
@@ -362,24 +362,24 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                 End If
             End If
             ' _clearStores is set only by the parameterless constructor. An instance built with
-            ' New(skipInit) keeps its field catalog across Restore.
+            ' New(skipInit) keeps its field catalog across Reset.
             If _clearStores Then
                 _snapshotCount = 0
-                _rowValues.Reset()
+                _fields.Reset()
                 _keyIndex.Reset()
-                If _rowHistory IsNot Nothing Then
-                    _rowHistory.Reset()
-                    _rowHistory = Nothing
+                If _trackedFields IsNot Nothing Then
+                    _trackedFields.Reset()
+                    _trackedFields = Nothing
                 End If
             End If
             _label = Nothing
         Catch ex As Exception
-            If _isTracked Then
+            If _isLockingOn Then
                 _lockManager.Unlock(lockTaken)
             End If
             Throw New Exception(ex.Message, ex)
         End Try
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.Unlock(lockTaken)
         End If
     End Sub
@@ -391,16 +391,16 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Rewind(Nothing)
     End Sub
 
-    Public ReadOnly Property Cells As ValueSequence() Implements IRecordReader.Cells
+    Public ReadOnly Property Rows As ValueSequence() Implements IRecordReader.Rows
         Get
             Return _rows.ToArray()
         End Get
     End Property
 
-    Public Function ReadAt(ByVal index As Integer, ByVal editing As Boolean) As ValueSequence Implements IRecordSet.ReadAt
-        If _isTracked Then
-            ' BeginChange for Edit is ended only in Compare, so every ReadAt must be followed by a
-            ' Compare call.
+    Public Function BeginEdit(ByVal index As Integer, ByVal editing As Boolean) As ValueSequence Implements IRecordSet.BeginEdit
+        If _isLockingOn Then
+            ' The Exclusive hold taken here is ended only in EndEdit, so every BeginEdit must be
+            ' followed by an EndEdit call.
             _lockManager.Enter(GameData.AccountStatus.Exclusive)
         End If
         _isEditing = editing
@@ -409,7 +409,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         Else
             _editIndex = index
         End If
-        ' Edits go to a clone, and the stored row is unchanged until Compare commits it.
+        ' Edits go to a clone, and the stored row is unchanged until EndEdit commits it.
         _editRow = DirectCast(_rows(_editIndex).Clone(), ValueSequence)
         Return _editRow
     End Function
@@ -418,7 +418,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         _editIndex = index
     End Sub
 
-    Public Function Compare(ByVal cancel As Boolean, ByVal flag As Boolean) As Integer Implements IRecordSet.Compare
+    Public Function EndEdit(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer Implements IRecordSet.EndEdit
         _originalRow = _rows(_editIndex)
         Dim originalId As Integer = _originalRow.RowId
         Dim newId As Integer = originalId
@@ -428,11 +428,11 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             _rows(_editIndex) = _editRow
             newId = GetEditedKey()
             If _editMode = GameData.RowMode.None Then
-                RecordCore.DisposeReplaced(_editRow, _originalRow, _rowHistory, _rowIndexMap)
-                ' Columns queued by Move while this row was being edited are now recorded under
+                RecordCore.DisposeReplaced(_editRow, _originalRow, _trackedFields, _flaggedColumns)
+                ' Columns queued by Flag while this row was being edited are now recorded under
                 ' the edited row's id.
-                If _pendingRowKeys IsNot Nothing Then
-                    Move(_editRow.RowId, _pendingRowKeys)
+                If _queuedFlags IsNot Nothing Then
+                    Flag(_editRow.RowId, _queuedFlags)
                 End If
             End If
         End If
@@ -442,8 +442,8 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         _editSnapshotIndex = -1
         _editRow = Nothing
         _originalRow = Nothing
-        _pendingRowKeys = Nothing
-        If _isTracked Then
+        _queuedFlags = Nothing
+        If _isLockingOn Then
             _lockManager.Leave(GameData.AccountStatus.Exclusive)
         End If
         If originalId <> newId Then
@@ -465,9 +465,9 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub BeginIndexing() Implements IRecordSet.Compact
-        If _isTracked Then
-            ' This BeginChange for Index is ended in Prune.
+    Public Sub BeginIndexing() Implements IRecordSet.BeginUpdate
+        If _isLockingOn Then
+            ' This Update hold is ended in EndIndexing.
             _lockManager.Enter(GameData.AccountStatus.Update)
         End If
         If _indexState IsNot Nothing Then
@@ -490,13 +490,13 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnIndexRebuilt()
     End Sub
 
-    Public Sub Prune() Implements IRecordSet.Prune
+    Public Sub EndIndexing() Implements IRecordSet.EndUpdate
         If _pendingIndex IsNot Nothing Then
             _pendingIndex.Reset()
             _pendingIndex = Nothing
         End If
         _hasPendingIndex = False
-        If _isTracked Then
+        If _isLockingOn Then
             _lockManager.Leave(GameData.AccountStatus.Update)
         End If
     End Sub
@@ -506,18 +506,18 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         _cascadeUpdate = cascadeUpdate
     End Sub
 
-    Public ReadOnly Property GetIndexPairs(ByVal withLock As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
+    Public ReadOnly Property FlaggedColumns(ByVal withLock As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.FlaggedColumns
         Get
             ' Without the lock flag, or when locking is off, the live map is returned. Otherwise
             ' the caller gets the result of Clone taken under a read lock, or Nothing when there
             ' is no map.
-            If Not withLock OrElse Not _isTracked Then
-                Return _rowIndexMap
+            If Not withLock OrElse Not _isLockingOn Then
+                Return _flaggedColumns
             End If
             Dim copy As DisposableDictionary(Of Integer, Integer()) = Nothing
             _lockManager.BeginAccess(GameData.AccountStatus.[Shared])
-            If _rowIndexMap IsNot Nothing Then
-                copy = DirectCast(_rowIndexMap.Clone(), DisposableDictionary(Of Integer, Integer()))
+            If _flaggedColumns IsNot Nothing Then
+                copy = DirectCast(_flaggedColumns.Clone(), DisposableDictionary(Of Integer, Integer()))
             End If
             _lockManager.EndAccess(GameData.AccountStatus.[Shared])
             Return copy
@@ -526,12 +526,12 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
 
     Protected Overridable Sub DisposeCore(ByVal disposing As Boolean)
         If Not _isDisposed Then
-            ' Restore runs first because it needs the stores and the lock manager still in place.
+            ' Reset runs first because it needs the stores and the lock manager still in place.
             ' The _isDisposed flag makes any later call skip cleanup.
-            Restore(True)
-            _rowValues = Nothing
+            Reset(True)
+            _fields = Nothing
             _keyIndex = Nothing
-            _rowHistory = Nothing
+            _trackedFields = Nothing
             _rows = Nothing
             _indexState = Nothing
             If _lockManager IsNot Nothing Then
@@ -547,49 +547,50 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         GC.SuppressFinalize(Me)
     End Sub
 
-    Public Sub Truncate() Implements IRecordSet.Truncate
+    Public Sub MarkFieldCount() Implements IRecordSet.MarkFieldCount
         ' The snapshot count is set to the number of field entries stored so far.
-        _snapshotCount = _rowValues.Count
+        _snapshotCount = _fields.Count
     End Sub
 
-    Public Sub Refresh() Implements IRecordSet.Refresh
-        ' Refresh and Flush must be called in pairs. They do nothing when locking is off.
-        If _isTracked Then
+    Public Sub BeginSharedAccess() Implements IRecordSet.BeginSharedAccess
+        ' BeginSharedAccess and EndSharedAccess must be called in pairs. They do nothing when
+        ' locking is off.
+        If _isLockingOn Then
             _lockManager.BeginAccess(GameData.AccountStatus.[Shared])
         End If
     End Sub
 
-    Public Sub Flush() Implements IRecordSet.Flush
-        If _isTracked Then
+    Public Sub EndSharedAccess() Implements IRecordSet.EndSharedAccess
+        If _isLockingOn Then
             _lockManager.EndAccess(GameData.AccountStatus.[Shared])
         End If
     End Sub
 
-    Public Property IsLocked As Boolean Implements IRecordSet.IsLocked
+    Public Property IsLockEnabled As Boolean Implements IRecordSet.IsLockEnabled
         Get
             Return _isLockEnabled
         End Get
         Set(ByVal value As Boolean)
             _isLockEnabled = value
-            ' Setting the flag to True turns tracking on and creates the lock manager once.
-            ' Setting it to False clears only the flag, and tracking stays on.
-            If value AndAlso Not _isTracked Then
-                _isTracked = True
+            ' Setting the flag to True turns locking on and creates the lock manager once.
+            ' Setting it to False clears only the flag, and locking stays on.
+            If value AndAlso Not _isLockingOn Then
+                _isLockingOn = True
                 _lockManager = New SessionCache()
             End If
         End Set
     End Property
 
-    Public Sub Move(ByVal rowId As Integer, ByVal columns As Integer()) Implements IRecordSet.Move
-        If _rowIndexMap Is Nothing Then
-            _rowIndexMap = New DisposableDictionary(Of Integer, Integer())(False)
+    Public Sub Flag(ByVal rowId As Integer, ByVal columns As Integer()) Implements IRecordSet.Flag
+        If _flaggedColumns Is Nothing Then
+            _flaggedColumns = New DisposableDictionary(Of Integer, Integer())(False)
         End If
         Dim changed As Boolean
-        If Not _rowIndexMap.ContainsKey(rowId) Then
+        If Not _flaggedColumns.ContainsKey(rowId) Then
             ' A new row id stores the array as passed, without removing duplicates.
-            _rowIndexMap.Add(rowId, columns)
+            _flaggedColumns.Add(rowId, columns)
         Else
-            Dim current As Integer() = _rowIndexMap.Item(rowId)
+            Dim current As Integer() = _flaggedColumns.Item(rowId)
             Dim i As Integer
             For i = 0 To columns.Length - 1
                 ' Only columns not already listed are appended. For example, current {2, 5} with
@@ -601,54 +602,54 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
                 End If
             Next
             If changed Then
-                _rowIndexMap.Item(rowId) = current
+                _flaggedColumns.Item(rowId) = current
             End If
         End If
     End Sub
 
-    Public Sub Swap(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Swap
-        RecordCore.Unflag(_rows, Find(rowId), _rowIndexMap, rowId, column)
+    Public Sub Unflag(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Unflag
+        RecordCore.Unflag(_rows, Find(rowId), _flaggedColumns, rowId, column)
     End Sub
 
-    Public Sub Move(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Move
+    Public Sub Flag(ByVal rowId As Integer, ByVal column As Integer) Implements IRecordSet.Flag
         Dim current As Integer()
-        ' While this row is being edited, columns are queued in _pendingRowKeys and not in the
-        ' map. Compare moves them under the edited row's id.
+        ' While this row is being edited, columns are queued in _queuedFlags and not in the
+        ' map. EndEdit moves them under the edited row's id.
         If _editRow IsNot Nothing AndAlso _editIndex = Find(rowId) Then
-            If _pendingRowKeys Is Nothing Then
-                _pendingRowKeys = New Integer() {column}
+            If _queuedFlags Is Nothing Then
+                _queuedFlags = New Integer() {column}
                 Return
             End If
-            If Not ValueComparer.Contains(column, _pendingRowKeys) Then
-                ReDim Preserve _pendingRowKeys(_pendingRowKeys.Length)
-                _pendingRowKeys(_pendingRowKeys.Length - 1) = column
+            If Not ValueComparer.Contains(column, _queuedFlags) Then
+                ReDim Preserve _queuedFlags(_queuedFlags.Length)
+                _queuedFlags(_queuedFlags.Length - 1) = column
             End If
             Return
         End If
-        If _rowIndexMap Is Nothing Then
-            _rowIndexMap = New DisposableDictionary(Of Integer, Integer())(False)
+        If _flaggedColumns Is Nothing Then
+            _flaggedColumns = New DisposableDictionary(Of Integer, Integer())(False)
         End If
-        If Not _rowIndexMap.ContainsKey(rowId) Then
-            _rowIndexMap.Add(rowId, New Integer() {column})
+        If Not _flaggedColumns.ContainsKey(rowId) Then
+            _flaggedColumns.Add(rowId, New Integer() {column})
         Else
-            current = _rowIndexMap.Item(rowId)
+            current = _flaggedColumns.Item(rowId)
             If Not ValueComparer.Contains(column, current) Then
                 ReDim Preserve current(current.Length)
                 current(current.Length - 1) = column
-                _rowIndexMap.Item(rowId) = current
+                _flaggedColumns.Item(rowId) = current
             End If
         End If
     End Sub
 
-    Public Sub Sort() Implements IRecordSet.Sort
-        ' The map and history are dropped without disposing any stored values.
-        If _rowIndexMap IsNot Nothing Then
-            _rowIndexMap.Reset()
-            _rowIndexMap = Nothing
+    Public Sub ReleaseOwnership() Implements IRecordSet.ReleaseOwnership
+        ' The map and tracked-field list are dropped without disposing any stored values.
+        If _flaggedColumns IsNot Nothing Then
+            _flaggedColumns.Reset()
+            _flaggedColumns = Nothing
         End If
-        If _rowHistory IsNot Nothing Then
-            _rowHistory.Reset()
-            _rowHistory = Nothing
+        If _trackedFields IsNot Nothing Then
+            _trackedFields.Reset()
+            _trackedFields = Nothing
         End If
     End Sub
 
@@ -663,15 +664,15 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End With
     End Function
 
-    Public ReadOnly Property First As ValueSequence Implements IRecordSet.First
+    Public ReadOnly Property StoredRow As ValueSequence Implements IRecordSet.StoredRow
         Get
-            ' First and Last are meaningful only between ReadAt and Compare. First is the stored
-            ' row and Last is the edited clone.
+            ' StoredRow and EditedRow are meaningful only between BeginEdit and EndEdit. StoredRow is
+            ' the stored row and EditedRow is the edited clone.
             Return _rows(_editIndex)
         End Get
     End Property
 
-    Public ReadOnly Property Last As ValueSequence Implements IRecordSet.Last
+    Public ReadOnly Property EditedRow As ValueSequence Implements IRecordSet.EditedRow
         Get
             Return _editRow
         End Get
@@ -680,33 +681,33 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     ''' <summary>
     ''' Sorts the rows on the columns and rebuilds the row positions.
     ''' </summary>
-    Private Sub SetOrignalSort(ByVal columns As Integer())
-        RecordCore.SetSort(_rows, _rowValues, columns, _sortColumns, _comparer)
+    Private Sub ApplySort(ByVal columns As Integer())
+        RecordCore.SetSort(_rows, _fields, columns, _sortColumns, _comparer)
         If _indexState IsNot Nothing Then
             RebuildIndex()
         End If
     End Sub
 
     ''' <summary>
-    ''' Key hook: the row's key values map to its id (which an override of the Function may change).
+    ''' Adds the row's key values, mapped to its id (which an override of GetKeyedRowId may change).
     ''' </summary>
-    Private Sub OnRowChanged(ByVal row As ValueSequence, ByVal rowId As Integer)
-        RecordCore.SetKey(_filterColumns, row, OnRowChanged(row, rowId, False), False, _singleIndex, _pairIndex, _tripleIndex)
+    Private Sub AddKeys(ByVal row As ValueSequence, ByVal rowId As Integer)
+        RecordCore.SetKey(_filterColumns, row, GetKeyedRowId(row, rowId, False), False, _singleIndex, _pairIndex, _tripleIndex)
     End Sub
 
     ''' <summary>
     ''' Removes count rows from start, with their key entries and flags; positions are rebuilt, or
     ''' reset when clearing.
     ''' </summary>
-    Private Sub OnRowChanged(ByVal start As Integer, ByVal count As Integer, ByVal clearing As Boolean, ByVal dispose As Boolean)
+    Private Sub RemoveRows(ByVal start As Integer, ByVal count As Integer, ByVal clearing As Boolean, ByVal dispose As Boolean)
         Dim i As Integer
         For i = start To start + count - 1
             If _filterColumns IsNot Nothing Then
                 RecordCore.SetKey(_filterColumns, _rows(i), _rows(i).RowId, True, _singleIndex, _pairIndex, _tripleIndex)
             End If
-            OnRowChanged(i, _rows(i))
+            OnRowRemoving(i, _rows(i))
         Next
-        RecordCore.RemoveRows(_rows, start, count, dispose, _rowIndexMap, _rowHistory)
+        RecordCore.RemoveRows(_rows, start, count, dispose, _flaggedColumns, _trackedFields)
         If _indexState IsNot Nothing Then
             If clearing Then
                 _indexState.Reset()
@@ -757,20 +758,20 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     ''' </summary>
     Public Sub Insert(ByVal index As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean) Implements IRecordSet.Insert
         Dim lockTaken As Boolean
-        If _isTracked Then
+        If _isLockingOn Then
             lockTaken = _lockManager.TryLock()
         End If
         Try
             If _filterColumns IsNot Nothing Then
-                OnRowChanged(row, row.RowId)
+                AddKeys(row, row.RowId)
             End If
             _rows.Insert(index, row)
             If _indexState IsNot Nothing Then
                 RebuildIndex()
             End If
-            OnRowChanged(index, row, notify, validate, 1)
+            OnRowInserted(index, row, notify, validate, 1)
         Finally
-            If _isTracked Then
+            If _isLockingOn Then
                 _lockManager.Unlock(lockTaken)
             End If
         End Try
