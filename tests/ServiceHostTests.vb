@@ -24,12 +24,12 @@ Public Class ServiceHostTests
         Try
             Assert.Equal(0, host.ExitCode)
             Assert.True(GlobalState.IsStarting())
-            Assert.True(GameData.xk().IsEnabled)
+            Assert.True(GameData.GetSessionManager().IsEnabled)
         Finally
             host.StopNow()
         End Try
         Assert.False(GlobalState.IsStarting())
-        Assert.False(GameData.xk().IsEnabled)
+        Assert.False(GameData.GetSessionManager().IsEnabled)
         ' A second stop does no harm.
         host.StopNow()
     End Sub
@@ -44,7 +44,7 @@ Public Class ServiceHostTests
             Assert.Equal(GlobalState.itf(), second.ExitCode)
             Assert.NotEqual(0, second.ExitCode)
             ' The failed start stopped the session manager but left the running service alone.
-            Assert.False(GameData.xk().IsEnabled)
+            Assert.False(GameData.GetSessionManager().IsEnabled)
             Assert.True(GlobalState.IsStarting())
             second.StopNow()
             Assert.True(GlobalState.IsStarting())
@@ -61,7 +61,7 @@ Public Class ServiceHostTests
         Assert.Equal(GlobalState.itf(), host.ExitCode)
         Assert.NotEqual(0, host.ExitCode)
         Assert.False(GlobalState.IsStarting())
-        Assert.False(GameData.xk().IsEnabled)
+        Assert.False(GameData.GetSessionManager().IsEnabled)
         ' The stop that follows the failed start.
         host.StopNow()
         Assert.False(GlobalState.IsStarting())

@@ -64,22 +64,22 @@ Partial Friend Class GameData
     ''' </summary>
     Public Const Multiplier As Integer = 8
 
-    Public Shared Sub xk(ByVal v As FlagRecord)
+    Public Shared Sub SetFlags(ByVal v As FlagRecord)
         storedFlags = v
     End Sub
 
-    Public Shared Sub xk(ByVal v As Difficulty)
+    Public Shared Sub SetDifficulty(ByVal v As Difficulty)
         storedDifficulty = v
     End Sub
 
-    Public Shared Sub xk(ByVal v As Visibility)
+    Public Shared Sub SetVisibility(ByVal v As Visibility)
         storedVisibility = v
     End Sub
 
     ''' <summary>
     ''' The session manager, created on first use, so a stop without a start still finds one.
     ''' </summary>
-    Public Shared Function xk() As SessionManager
+    Public Shared Function GetSessionManager() As SessionManager
         If storedSession Is Nothing Then
             storedSession = New SessionManager()
         End If

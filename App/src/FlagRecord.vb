@@ -1,5 +1,5 @@
 ''' <summary>
-''' Flags stored by GameData.xk at service start; nothing reads them yet.
+''' Flags stored by GameData.SetFlags at service start; nothing reads them yet.
 ''' </summary>
 Friend Class FlagRecord
 End Class

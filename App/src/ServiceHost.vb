@@ -19,9 +19,9 @@ Friend Class ServiceHost
         ' スーパークラスの呼び出し
         MyBase.OnStart(args)
 
-        GameData.xk(New FlagRecord())
-        GameData.xk(CType(7, GameData.Difficulty))
-        GameData.xk(CType(3, GameData.Visibility))
+        GameData.SetFlags(New FlagRecord())
+        GameData.SetDifficulty(CType(7, GameData.Difficulty))
+        GameData.SetVisibility(CType(3, GameData.Visibility))
         EmptyCacheMarker.ioz()
 
         If Not ValueComparer.ij() Then
@@ -34,7 +34,7 @@ Friend Class ServiceHost
             Return
         End If
 
-        GameData.xk().__nd29f91b3b57e7bf42716c4ba()
+        GameData.GetSessionManager().__nd29f91b3b57e7bf42716c4ba()
 
         If ServiceHelper.izd(args) = CType(-2, GameData.IoResult) Then
             _failedInit = True
@@ -53,7 +53,7 @@ Friend Class ServiceHost
             ServiceHelper.izd()
         End If
 
-        GameData.xk().__ndbc1b4c900ffe48d575b5da5()
+        GameData.GetSessionManager().__ndbc1b4c900ffe48d575b5da5()
 
         ' スーパークラスの呼び出し
         MyBase.OnStop()
@@ -65,7 +65,7 @@ Friend Class ServiceHost
             ServiceHelper.izd()
         End If
 
-        GameData.xk().__ndbc1b4c900ffe48d575b5da5()
+        GameData.GetSessionManager().__ndbc1b4c900ffe48d575b5da5()
 
         ' スーパークラスの呼び出し
         MyBase.OnShutdown()
