@@ -7,7 +7,7 @@ Friend Class ServiceHelper
     ''' </summary>
     ''' <param name="args">args(0) はデータフォルダ (省略時は作業フォルダの DataFolderName)</param>
     ''' <returns>データフォルダがなければ CodeMinus2</returns>
-    Friend Shared Function izd(ByVal args As String()) As GameData.IoResult
+    Friend Shared Function StartService(ByVal args As String()) As GameData.IoResult
         GlobalState.BeginStart()
 
         Dim folder As String
@@ -30,7 +30,7 @@ Friend Class ServiceHelper
     ''' <summary>
     ''' サービス処理 の終了
     ''' </summary>
-    Friend Shared Sub izd()
+    Friend Shared Sub StopService()
         GlobalState.EndService()
     End Sub
 

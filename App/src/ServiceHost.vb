@@ -36,7 +36,7 @@ Friend Class ServiceHost
 
         GameData.GetSessionManager().__nd29f91b3b57e7bf42716c4ba()
 
-        If ServiceHelper.izd(args) = CType(-2, GameData.IoResult) Then
+        If ServiceHelper.StartService(args) = CType(-2, GameData.IoResult) Then
             _failedInit = True
             ' 終了コード設定
             Me.ExitCode = GlobalState.itf()
@@ -50,7 +50,7 @@ Friend Class ServiceHost
     Protected Overrides Sub OnStop()
 
         If Not _failedInit Then
-            ServiceHelper.izd()
+            ServiceHelper.StopService()
         End If
 
         GameData.GetSessionManager().__ndbc1b4c900ffe48d575b5da5()
@@ -62,7 +62,7 @@ Friend Class ServiceHost
     Protected Overrides Sub OnShutdown()
 
         If Not _failedInit Then
-            ServiceHelper.izd()
+            ServiceHelper.StopService()
         End If
 
         GameData.GetSessionManager().__ndbc1b4c900ffe48d575b5da5()
