@@ -41,7 +41,7 @@ Public Class ServiceHostTests
         Try
             Dim second As New TestHost()
             second.StartWith(Path.GetTempPath())
-            Assert.Equal(GlobalState.itf(), second.ExitCode)
+            Assert.Equal(GlobalState.GetLastError(), second.ExitCode)
             Assert.NotEqual(0, second.ExitCode)
             ' The failed start stopped the session manager but left the running service alone.
             Assert.False(GameData.GetSessionManager().IsEnabled)
@@ -58,7 +58,7 @@ Public Class ServiceHostTests
     Public Sub MissingDataFolderFailsTheStart()
         Dim host As New TestHost()
         host.StartWith(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N")))
-        Assert.Equal(GlobalState.itf(), host.ExitCode)
+        Assert.Equal(GlobalState.GetLastError(), host.ExitCode)
         Assert.NotEqual(0, host.ExitCode)
         Assert.False(GlobalState.IsStarting())
         Assert.False(GameData.GetSessionManager().IsEnabled)

@@ -45,7 +45,7 @@ Friend Class GlobalState
     ''' <summary>
     ''' 起動失敗時の終了コード
     ''' </summary>
-    Friend Shared Function itf() As Integer
+    Friend Shared Function GetLastError() As Integer
         Return _LastError
     End Function
 

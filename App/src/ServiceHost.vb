@@ -27,7 +27,7 @@ Friend Class ServiceHost
         If Not ValueComparer.ij() Then
             _failedInit = True
             ' 終了コード設定
-            Me.ExitCode = GlobalState.itf()
+            Me.ExitCode = GlobalState.GetLastError()
 
             ' サービス の停止
             Me.Stop()
@@ -39,7 +39,7 @@ Friend Class ServiceHost
         If ServiceHelper.StartService(args) = CType(-2, GameData.IoResult) Then
             _failedInit = True
             ' 終了コード設定
-            Me.ExitCode = GlobalState.itf()
+            Me.ExitCode = GlobalState.GetLastError()
 
             ' サービス の停止
             Me.Stop()
