@@ -22,7 +22,7 @@ Friend Class ServiceHost
         GameData.SetFlags(New FlagRecord())
         GameData.SetDifficulty(CType(7, GameData.Difficulty))
         GameData.SetVisibility(CType(3, GameData.Visibility))
-        EmptyCacheMarker.ioz()
+        EmptyCacheMarker.PrepareStart()
 
         If Not ValueComparer.ij() Then
             _failedInit = True
