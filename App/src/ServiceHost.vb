@@ -34,7 +34,7 @@ Friend Class ServiceHost
             Return
         End If
 
-        GameData.GetSessionManager().__nd29f91b3b57e7bf42716c4ba()
+        GameData.GetSessionManager().Start()
 
         If ServiceHelper.StartService(args) = CType(-2, GameData.IoResult) Then
             _failedInit = True
@@ -53,7 +53,7 @@ Friend Class ServiceHost
             ServiceHelper.StopService()
         End If
 
-        GameData.GetSessionManager().__ndbc1b4c900ffe48d575b5da5()
+        GameData.GetSessionManager().Stop()
 
         ' スーパークラスの呼び出し
         MyBase.OnStop()
@@ -65,7 +65,7 @@ Friend Class ServiceHost
             ServiceHelper.StopService()
         End If
 
-        GameData.GetSessionManager().__ndbc1b4c900ffe48d575b5da5()
+        GameData.GetSessionManager().Stop()
 
         ' スーパークラスの呼び出し
         MyBase.OnShutdown()

@@ -13,14 +13,14 @@ Partial Friend Class SessionManager
     ''' <summary>
     ''' 開始
     ''' </summary>
-    Public Sub __nd29f91b3b57e7bf42716c4ba()
+    Public Sub Start()
         _isEnabled = True
     End Sub
 
     ''' <summary>
     ''' 停止: 登録されたコールバックを呼び、破棄する (二度目、開始前の停止は何もしない)
     ''' </summary>
-    Public Sub __ndbc1b4c900ffe48d575b5da5()
+    Public Sub [Stop]()
         SyncLock _Callbacks
             Dim i As Integer
             For i = 0 To _Callbacks.Count - 1
