@@ -20,8 +20,8 @@ Friend Class ServiceHost
         MyBase.OnStart(args)
 
         GameData.SetFlags(New FlagRecord())
-        GameData.SetDifficulty(CType(7, GameData.Difficulty))
-        GameData.SetVisibility(CType(3, GameData.Visibility))
+        GameData.SetDifficulty(GameData.Difficulty.Value7)
+        GameData.SetVisibility(GameData.Visibility.Value3)
         EmptyCacheMarker.PrepareStart()
 
         If Not ValueComparer.ij() Then
@@ -36,7 +36,7 @@ Friend Class ServiceHost
 
         GameData.GetSessionManager().Start()
 
-        If ServiceHelper.StartService(args) = CType(-2, GameData.IoResult) Then
+        If ServiceHelper.StartService(args) = GameData.IoResult.CodeMinus2 Then
             _failedInit = True
             ' 終了コード設定
             Me.ExitCode = GlobalState.GetLastError()
