@@ -1,14 +1,5 @@
 <CodeAttribute(520S)>
 Partial Friend Class GameData
-    ''' <summary>
-    ''' GameData is a Friend class, so these Public members are visible only inside this assembly. A
-    ''' Shared ReadOnly field can be assigned only in its own declaration or in a Shared Sub New of
-    ''' GameData. That constructor may sit in any Partial declaration of the class, because all
-    ''' parts compile into one type. Once type initialization has finished, ordinary code can no
-    ''' longer reassign these fields. Code inside that shared constructor that reads a field before
-    ''' assigning it sees the type default: Nothing for String, ChrW(0) for Char, 0 for numbers and
-    ''' Date.MinValue for Date.
-    ''' </summary>
     Public Shared ReadOnly Text1 As String
     Public Shared ReadOnly Text2 As String
     Public Shared ReadOnly Text3 As String
@@ -53,22 +44,12 @@ Partial Friend Class GameData
     Public Shared ReadOnly Text42 As String
     Public Shared ReadOnly Text43 As String
     Public Shared ReadOnly Text44 As String
-    ''' <summary>
-    ''' ReadOnly fixes only the array reference held in TextList1. Any code in the assembly can
-    ''' still overwrite an element with TextList1(i) = value, and every reader shares the one array,
-    ''' so such a change is seen everywhere. Hand out a copy, for example from Clone, to code that
-    ''' may modify it.
-    ''' </summary>
     Public Shared ReadOnly TextList1() As String
     Public Shared ReadOnly Text45 As String
     Public Shared ReadOnly Text46 As String
     Public Shared ReadOnly Text47 As String
     Public Shared ReadOnly Text48 As String
     Public Shared ReadOnly Text49 As String
-    ''' <summary>
-    ''' Each Symbol field is a Char, which is one UTF-16 code unit. A character outside the Basic
-    ''' Multilingual Plane needs two code units and cannot be stored in a single Symbol field.
-    ''' </summary>
     Public Shared ReadOnly Symbol1 As Char
     Public Shared ReadOnly Symbol2 As Char
     Public Shared ReadOnly Symbol3 As Char
@@ -171,10 +152,6 @@ Partial Friend Class GameData
     Public Shared ReadOnly Text87 As String
     Public Shared ReadOnly Text88 As String
     Public Shared ReadOnly Text89 As String
-    ''' <summary>
-    ''' Integer runs from -2147483648 to 2147483647. With VB's default integer overflow checking,
-    ''' arithmetic that crosses those bounds throws OverflowException instead of wrapping around.
-    ''' </summary>
     Public Shared ReadOnly Number1 As Integer
     Public Shared ReadOnly Number2 As Integer
     Public Shared ReadOnly Number3 As Integer
@@ -207,21 +184,12 @@ Partial Friend Class GameData
     Public Shared ReadOnly Text115 As String
     Public Shared ReadOnly Text116 As String
     Public Shared ReadOnly Text117 As String
-    ''' <summary>
-    ''' A Byte holds 0 to 255, and Byte + Byte in VB yields a Byte. Under default overflow checking,
-    ''' 200 + 100 therefore throws rather than giving 300. Widen one operand first, as in
-    ''' CInt(ByteValue1) + ByteValue2, when the sum can exceed 255.
-    ''' </summary>
     Public Shared ReadOnly ByteValue1 As Byte
     Public Shared ReadOnly ByteValue2 As Byte
     Public Shared ReadOnly ByteValue3 As Byte
     Public Shared ReadOnly ByteValue4 As Byte
     Public Shared ReadOnly ByteValue5 As Byte
     Public Shared ReadOnly ByteValue6 As Byte
-    ''' <summary>
-    ''' Short arithmetic stays Short, so ShortValue1 + 1 throws OverflowException when ShortValue1
-    ''' is 32767.
-    ''' </summary>
     Public Shared ReadOnly ShortValue1 As Short
     Public Shared ReadOnly Text118 As String
     Public Shared ReadOnly Text119 As String
@@ -241,15 +209,7 @@ Partial Friend Class GameData
     Public Shared ReadOnly Text133 As String
     Public Shared ReadOnly Text134 As String
     Public Shared ReadOnly Text135 As String
-    ''' <summary>
-    ''' Number5 is Integer while the fields that follow are Long. Moving a Long into an Integer
-    ''' needs CInt, which throws when the value lies outside the Integer range.
-    ''' </summary>
     Public Shared ReadOnly Number5 As Integer
-    ''' <summary>
-    ''' LongValue1 to LongValue8 are 64-bit. Adding two of them overflows only beyond
-    ''' 9223372036854775807.
-    ''' </summary>
     Public Shared ReadOnly LongValue1 As Long
     Public Shared ReadOnly LongValue2 As Long
     Public Shared ReadOnly LongValue3 As Long
@@ -269,18 +229,8 @@ Partial Friend Class GameData
     Public Shared ReadOnly Text140 As String
     Public Shared ReadOnly Text141 As String
     Public Shared ReadOnly Text142 As String
-    ''' <summary>
-    ''' ULongValue1 cannot be negative. In VB, mixing a ULong with a Long or Integer operand widens
-    ''' both to Decimal, so ULongValue1 + LongValue1 is a Decimal and needs an explicit conversion
-    ''' back. Assigning a negative number to a ULong throws OverflowException.
-    ''' </summary>
     Public Shared ReadOnly ULongValue1 As ULong
     Public Shared ReadOnly Number10 As Integer
-    ''' <summary>
-    ''' Date values carry 100-nanosecond ticks and a Kind. Comparing DateValue1 to DateValue7 with
-    ''' DateTime.Now or DateTime.UtcNow is meaningful only if they were produced with the same Kind.
-    ''' Subtracting two of them yields a TimeSpan.
-    ''' </summary>
     Public Shared ReadOnly DateValue1 As Date
     Public Shared ReadOnly DateValue2 As Date
     Public Shared ReadOnly DateValue3 As Date
@@ -301,29 +251,15 @@ Partial Friend Class GameData
     Public Shared ReadOnly Text150 As String
     Public Shared ReadOnly Text151 As String
     Public Shared ReadOnly Text152 As String
-    ''' <summary>
-    ''' LongValue10 and LongValue11 are declared apart from the earlier Long group, but they follow
-    ''' the same range and conversion rules.
-    ''' </summary>
     Public Shared ReadOnly LongValue10 As Long
     Public Shared ReadOnly LongValue11 As Long
     Public Shared ReadOnly Number13 As Integer
     Public Shared ReadOnly Number14 As Integer
-    ''' <summary>
-    ''' Symbol63 to Symbol65 are Char like the other Symbol fields. Comparing a Char with a
-    ''' one-character String goes through conversion, so Split and IndexOf overloads that take Char
-    ''' and String can behave differently.
-    ''' </summary>
     Public Shared ReadOnly Symbol63 As Char
     Public Shared ReadOnly Symbol64 As Char
     Public Shared ReadOnly Symbol65 As Char
     Public Shared ReadOnly Text153 As String
     Public Shared ReadOnly Text154 As String
     Public Shared ReadOnly Text155 As String
-    ''' <summary>
-    ''' Number15 is the last field in this declaration. Field declaration order matters only for
-    ''' initializers written on the declarations themselves, which VB runs in textual order before
-    ''' the body of Sub New.
-    ''' </summary>
     Public Shared ReadOnly Number15 As Integer
 End Class
