@@ -1,9 +1,4 @@
 Partial Friend Class GameData
-    ''' <summary>
-    ''' These Private Shared fields are writable and shared by every thread in the process. Nothing
-    ''' in their declarations serializes access, so code that updates them from more than one thread
-    ''' has to coordinate itself.
-    ''' </summary>
     Private Shared storedNumber1 As Integer
     Private Shared storedNumber2 As Integer
     Private Shared storedNumber3 As Integer
@@ -22,10 +17,6 @@ Partial Friend Class GameData
     Private Shared storedText1 As String
     Private Shared storedVisibility As Visibility
     Private Shared storedPriority As LookupCodes.Priority
-    ''' <summary>
-    ''' storedBytes1 and storedBytes2 are array references. Assigning one to another variable shares
-    ''' the same bytes rather than copying them, and both stay Nothing until an array is assigned.
-    ''' </summary>
     Private Shared storedBytes1() As Byte
     Private Shared storedBytes2() As Byte
     Private Shared storedNumber11 As Integer
@@ -44,10 +35,6 @@ Partial Friend Class GameData
     Private Shared storedHandle As IntPtr
     Private Shared storedText5 As String
 
-    ''' <summary>
-    ''' These follow the same Shared ReadOnly rule as the other GameData constants: they are set
-    ''' only during type initialization. TextList2 still allows its elements to be changed.
-    ''' </summary>
     Public Shared ReadOnly Text156 As String
     Public Shared ReadOnly Text157 As String
     Public Shared ReadOnly Text158 As String
