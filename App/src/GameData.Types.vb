@@ -1,13 +1,6 @@
 Imports RENVEDOR.Common
 
 Partial Friend Class GameData
-    ''' <summary>
-    ''' Every enum here has Short as its underlying type unless it names another. Members must
-    ''' therefore lie between -32768 and 32767, and a value beyond that fails to compile. A member
-    ''' without "= n" takes the previous member's value plus one, and the first member defaults to
-    ''' 0. CType of any Short to one of these enums succeeds even when no member has that value, so
-    ''' check [Enum].IsDefined before trusting a value read from outside.
-    ''' </summary>
     Public Enum AccountStatus As Short
         None
         [Shared]
@@ -45,31 +38,16 @@ Partial Friend Class GameData
         Value3
     End Enum
 
-    ''' <summary>
-    ''' A Structure, so assignment and ByVal passing copy Key and Value. When TKey or TValue is a
-    ''' reference type, only the reference is copied and both copies point at one object. There is
-    ''' no Equals or GetHashCode override, so equality falls back to ValueType's field-by-field
-    ''' versions.
-    ''' </summary>
     Public Structure KeyValueEntry(Of TKey, TValue)
         Public Key As TKey
         Public Value As TValue
     End Structure
 
-    ''' <summary>
-    ''' Item is typed Object, so a value type stored there is boxed. The box is a separate copy, and
-    ''' later changes to the original variable do not show in Item. Index defaults to 0 in a new
-    ''' slot.
-    ''' </summary>
     Public Structure ObjectSlot
         Public Item As Object
         Public Index As Integer
     End Structure
 
-    ''' <summary>
-    ''' ObjectCounter adds Mode to the ObjectSlot layout. The two are distinct types, so one cannot
-    ''' be assigned to the other without copying the fields by hand.
-    ''' </summary>
     Public Structure ObjectCounter
         Public Item As Object
         Public Index As Integer
@@ -89,21 +67,11 @@ Partial Friend Class GameData
         Public Elapsed As Long
     End Structure
 
-    ''' <summary>
-    ''' Value is Object, so numbers and structures stored in it are boxed, and reading them back
-    ''' needs a cast to the exact boxed type. DirectCast of a boxed Short to Integer throws
-    ''' InvalidCastException; CInt converts it.
-    ''' </summary>
     Public Structure ItemSlot
         Public ItemId As RENVEDORDefine.ItemIds
         Public Value As Object
     End Structure
 
-    ''' <summary>
-    ''' Sequence is Long. An incrementing counter stored here overflows only after
-    ''' 9223372036854775807, and under default checking the next increment throws. Timestamp and
-    ''' Result default as in SessionRecord.
-    ''' </summary>
     Public Structure ItemEntry
         Public Timestamp As Date
         Public Sequence As Long
@@ -112,19 +80,11 @@ Partial Friend Class GameData
         Public Value As Object
     End Structure
 
-    ''' <summary>
-    ''' Key and SubKey are Short, capped at 32767.
-    ''' </summary>
     Public Structure SizePair
         Public Key As Short
         Public SubKey As Short
     End Structure
 
-    ''' <summary>
-    ''' Path, Title and FileName are Strings that default to Nothing, so calling .Length on an
-    ''' unfilled record throws NullReferenceException; String.IsNullOrEmpty handles both cases.
-    ''' Flags defaults to ErrorFlags.Value0. EscapeChar, PointId and SpecialId are Byte, 0 to 255.
-    ''' </summary>
     Public Structure AccountRecord
         Public Path As String
         Public Flags As ErrorFlags
@@ -142,10 +102,6 @@ Partial Friend Class GameData
         Public SpecialId As Byte
     End Structure
 
-    ''' <summary>
-    ''' Coordinate uses Integer while SizePair uses Short. Moving an X or Y into a SizePair field
-    ''' needs CShort, which throws above 32767 or below -32768.
-    ''' </summary>
     Public Structure Coordinate
         Public X As Integer
         Public Y As Integer
@@ -167,10 +123,6 @@ Partial Friend Class GameData
         Public Value As Long
     End Structure
 
-    ''' <summary>
-    ''' Name and Description default to Nothing. First and Second are Short, so adding them as Short
-    ''' overflows when the sum exceeds 32767.
-    ''' </summary>
     Public Structure GuildEntry
         Public First As Short
         Public Second As Short
@@ -178,10 +130,6 @@ Partial Friend Class GameData
         Public Description As String
     End Structure
 
-    ''' <summary>
-    ''' Value1 and Duration are Long while StepNo and Value2 are Short. Moving a Long into either
-    ''' Short needs CShort, which throws outside -32768 to 32767.
-    ''' </summary>
     Public Structure QuestEntry
         Public StepNo As Short
         Public Time As Date
@@ -191,11 +139,6 @@ Partial Friend Class GameData
         Public Text As String
     End Structure
 
-    ''' <summary>
-    ''' When DualKeyEntry or TripleKeyEntry is used as a Dictionary key, equality and hashing come
-    ''' from ValueType's defaults. Two entries match only when every key field is equal by its own
-    ''' Equals.
-    ''' </summary>
     Public Structure DualKeyEntry(Of TKey1, TKey2)
         Public Key1 As TKey1
         Public Key2 As TKey2
@@ -207,18 +150,11 @@ Partial Friend Class GameData
         Public Key3 As TKey3
     End Structure
 
-    ''' <summary>
-    ''' Key is Short and Position is Integer. A Position copied into a Short field overflows above 32767.
-    ''' </summary>
     Public Structure SkillEntry
         Public Key As Short
         Public Position As Integer
     End Structure
 
-    ''' <summary>
-    ''' Total is Integer while the four Stat fields are Short. Adding Stat fields as Short overflows
-    ''' at 32767, so widen to Integer before summing; four stats at 32767 add up to 131068.
-    ''' </summary>
     Public Structure CharacterStats
         Public Stat1 As Short
         Public Stat2 As Short
@@ -228,11 +164,6 @@ Partial Friend Class GameData
         Public Label As String
     End Structure
 
-    ''' <summary>
-    ''' Copying an InventoryPage copies Header by value but shares the Items array. A change to
-    ''' Items(i) through one copy shows in every copy. Items is Nothing in a default page, and For
-    ''' Each over Nothing throws NullReferenceException.
-    ''' </summary>
     Public Structure InventoryPage
         Public Header As SessionRecord
         Public Items() As ItemSlot
@@ -260,10 +191,6 @@ Partial Friend Class GameData
         Public IsCom As Boolean
     End Structure
 
-    ''' <summary>
-    ''' Identifier is an array reference, shared by every copy of the structure and Nothing until
-    ''' assigned. Code is Short.
-    ''' </summary>
     Public Structure PacketPayload
         Public IsSerial As Boolean
         Public FilePath As String
@@ -292,22 +219,10 @@ Partial Friend Class GameData
         Public Arguments As BufferList(Of Object)
     End Structure
 
-    ''' <summary>
-    ''' ProgressHandler and MessageHandler share a signature but are distinct delegate types. An
-    ''' instance of one cannot be assigned to a variable of the other, although New
-    ''' MessageHandler(AddressOf p.Invoke) wraps one in the other. Invoking a handler variable that
-    ''' is Nothing throws NullReferenceException.
-    ''' </summary>
     Public Delegate Sub ShutdownHandler()
     Public Delegate Sub ProgressHandler(ByVal value As Object)
     Public Delegate Sub MessageHandler(ByVal value As Object)
 
-    ''' <summary>
-    ''' WorldState has twenty-three fields, and ByVal passing copies all of them, so a callee that
-    ''' changes a ByVal copy leaves the caller's value untouched. A WorldState read from a List
-    ''' indexer or a property cannot have a field assigned in place. Copy it to a variable, change
-    ''' the field, and store it back.
-    ''' </summary>
     Public Structure WorldState
         Public Path As String
         Public NameHandle As Long
@@ -319,16 +234,8 @@ Partial Friend Class GameData
         Public ProductType As Long
         Public NetworkType As Long
         Public PathExists As Boolean
-        ''' <summary>
-        ''' Result and EditResult are UInteger, 0 to 4294967295. Under default checking, assigning a
-        ''' negative Integer to either throws OverflowException.
-        ''' </summary>
         Public Result As UInteger
         Public EditResult As UInteger
-        ''' <summary>
-        ''' Alignment is a Rank, 0 to 4. Boolean fields such as PathExists, CalibrationExists,
-        ''' StaticTested and LowLevelAccessDisabled all start False.
-        ''' </summary>
         Public Alignment As Rank
         Public Note As String
         Public NodeHandle As Long
@@ -342,10 +249,6 @@ Partial Friend Class GameData
         Public LowLevelAccessDisabled As Boolean
     End Structure
 
-    ''' <summary>
-    ''' Record is a nested AccountRecord held by value, so copying a PlayerSnapshot copies the
-    ''' record's fields. The record's String fields still point at the same String instances.
-    ''' </summary>
     Public Structure PlayerSnapshot
         Public IsValid As Boolean
         Public Result As ResultCode
@@ -353,10 +256,6 @@ Partial Friend Class GameData
         Public Children As BufferList(Of PlayerSnapshot)
     End Structure
 
-    ''' <summary>
-    ''' Amount is Integer, so totals over many entries can pass 2147483647 and overflow unless they
-    ''' are summed as Long.
-    ''' </summary>
     Public Structure RewardEntry
         Public Name As String
         Public Amount As Integer
