@@ -24,12 +24,12 @@ Public Class ServiceHostTests
         Try
             Assert.Equal(0, host.ExitCode)
             Assert.True(GlobalState.IsStarting())
-            Assert.True(GameData.xk().IsEnabled)
+            Assert.True(GameData.GetSessionManager().IsEnabled)
         Finally
             host.StopNow()
         End Try
         Assert.False(GlobalState.IsStarting())
-        Assert.False(GameData.xk().IsEnabled)
+        Assert.False(GameData.GetSessionManager().IsEnabled)
         ' A second stop does no harm.
         host.StopNow()
     End Sub
@@ -41,10 +41,10 @@ Public Class ServiceHostTests
         Try
             Dim second As New TestHost()
             second.StartWith(Path.GetTempPath())
-            Assert.Equal(GlobalState.itf(), second.ExitCode)
+            Assert.Equal(GlobalState.GetLastError(), second.ExitCode)
             Assert.NotEqual(0, second.ExitCode)
             ' The failed start stopped the session manager but left the running service alone.
-            Assert.False(GameData.xk().IsEnabled)
+            Assert.False(GameData.GetSessionManager().IsEnabled)
             Assert.True(GlobalState.IsStarting())
             second.StopNow()
             Assert.True(GlobalState.IsStarting())
@@ -58,10 +58,10 @@ Public Class ServiceHostTests
     Public Sub MissingDataFolderFailsTheStart()
         Dim host As New TestHost()
         host.StartWith(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N")))
-        Assert.Equal(GlobalState.itf(), host.ExitCode)
+        Assert.Equal(GlobalState.GetLastError(), host.ExitCode)
         Assert.NotEqual(0, host.ExitCode)
         Assert.False(GlobalState.IsStarting())
-        Assert.False(GameData.xk().IsEnabled)
+        Assert.False(GameData.GetSessionManager().IsEnabled)
         ' The stop that follows the failed start.
         host.StopNow()
         Assert.False(GlobalState.IsStarting())

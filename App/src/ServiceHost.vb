@@ -19,27 +19,27 @@ Friend Class ServiceHost
         ' スーパークラスの呼び出し
         MyBase.OnStart(args)
 
-        GameData.xk(New FlagRecord())
-        GameData.xk(CType(7, GameData.Difficulty))
-        GameData.xk(CType(3, GameData.Visibility))
-        EmptyCacheMarker.ioz()
+        GameData.SetFlags(New FlagRecord())
+        GameData.SetDifficulty(GameData.Difficulty.Value7)
+        GameData.SetVisibility(GameData.Visibility.Value3)
+        EmptyCacheMarker.PrepareStart()
 
         If Not ValueComparer.ij() Then
             _failedInit = True
             ' 終了コード設定
-            Me.ExitCode = GlobalState.itf()
+            Me.ExitCode = GlobalState.GetLastError()
 
             ' サービス の停止
             Me.Stop()
             Return
         End If
 
-        GameData.xk().__nd29f91b3b57e7bf42716c4ba()
+        GameData.GetSessionManager().Start()
 
-        If ServiceHelper.izd(args) = CType(-2, GameData.IoResult) Then
+        If ServiceHelper.StartService(args) = GameData.IoResult.CodeMinus2 Then
             _failedInit = True
             ' 終了コード設定
-            Me.ExitCode = GlobalState.itf()
+            Me.ExitCode = GlobalState.GetLastError()
 
             ' サービス の停止
             Me.Stop()
@@ -50,10 +50,10 @@ Friend Class ServiceHost
     Protected Overrides Sub OnStop()
 
         If Not _failedInit Then
-            ServiceHelper.izd()
+            ServiceHelper.StopService()
         End If
 
-        GameData.xk().__ndbc1b4c900ffe48d575b5da5()
+        GameData.GetSessionManager().Stop()
 
         ' スーパークラスの呼び出し
         MyBase.OnStop()
@@ -62,10 +62,10 @@ Friend Class ServiceHost
     Protected Overrides Sub OnShutdown()
 
         If Not _failedInit Then
-            ServiceHelper.izd()
+            ServiceHelper.StopService()
         End If
 
-        GameData.xk().__ndbc1b4c900ffe48d575b5da5()
+        GameData.GetSessionManager().Stop()
 
         ' スーパークラスの呼び出し
         MyBase.OnShutdown()
