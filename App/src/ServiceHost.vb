@@ -24,7 +24,7 @@ Friend Class ServiceHost
         GameData.xk(CType(3, GameData.Visibility))
         EmptyCacheMarker.ioz()
 
-        If Not ValueComparer.ij() Then
+        If Not ValueComparer.CanStartService() Then
             _failedInit = True
             ' 終了コード設定
             Me.ExitCode = GlobalState.itf()

@@ -8,7 +8,7 @@ Friend Class ValueComparer
     ''' <summary>
     ''' 起動前チェック: このプロセスでサービスが起動済または起動中なら False
     ''' </summary>
-    Friend Shared Function ij() As Boolean
+    Friend Shared Function CanStartService() As Boolean
         If GlobalState.IsStarting() Then
             GlobalState.SetLastError(ErrorServiceAlreadyRunning)
             Return False
