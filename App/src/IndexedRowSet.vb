@@ -173,7 +173,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub Remove(ByVal column As Integer) Implements IRecordReader.Remove
-        Me.Remove(New Integer() {column})
+        SortOn(New Integer() {column})
     End Sub
 
     Public Sub Assign(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.Write
@@ -199,7 +199,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             position = _rows.Count
             rowId = row.RowId
             If _indexColumns IsNot Nothing Then
-                OnRowChanged(row, rowId)
+                AddRowKeys(row, rowId)
             End If
             If _indexState IsNot Nothing Then
                 With _indexState
@@ -212,7 +212,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             End If
             _rows.Add(row)
             If _indexState IsNot Nothing Then
-                OnRowChanged(row, notify, validate, position, deferred)
+                OnRowAdded(row, notify, validate, position, deferred)
             End If
         Catch ex As Exception
             If _trackingEnabled Then
@@ -225,10 +225,10 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Protected Overridable Sub OnRowChanged(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal deferred As Boolean)
+    Protected Overridable Sub OnRowAdded(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal deferred As Boolean)
     End Sub
 
-    Protected Overridable Function OnRowChanged(ByVal row As ValueSequence, ByVal rowId As Integer, ByVal replace As Boolean) As Integer
+    Protected Overridable Function GetKeyedRowId(ByVal row As ValueSequence, ByVal rowId As Integer, ByVal replace As Boolean) As Integer
         Return rowId
     End Function
 
@@ -256,7 +256,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return Not index
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal index As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer)
+    Protected Overridable Sub OnRowInserted(ByVal index As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer)
     End Sub
 
     Public Function Extract(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
@@ -279,18 +279,18 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return _rows(index)
     End Function
 
-    Protected Overridable Sub OnRowChanged(ByVal index As Integer, ByVal row As ValueSequence)
+    Protected Overridable Sub OnRowRemoving(ByVal index As Integer, ByVal row As ValueSequence)
     End Sub
 
     Protected Overridable Sub OnRefresh()
     End Sub
 
-    Public Sub Mark(ByVal index As Integer, ByVal deferred As Boolean) Implements IRecordReader.Seek
-        OnRowChanged(index, 1, False, deferred)
+    Public Sub Mark(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
+        RemoveRows(index, 1, False, dispose)
     End Sub
 
-    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal deferred As Boolean) Implements IRecordReader.Skip
-        OnRowChanged(index, total, False, deferred)
+    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
+        RemoveRows(index, total, False, dispose)
     End Sub
 
     ''' <summary>
@@ -304,7 +304,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
         Try
             OnClearing()
-            OnRowChanged(0, _rows.Count, True, True)
+            RemoveRows(0, _rows.Count, True, True)
             _recordCountMark = 0
             If _lookupMap IsNot Nothing Then
                 _lookupMap.Reset()
@@ -344,7 +344,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
         Try
             OnReset()
-            OnRowChanged(0, _rows.Count, True, True)
+            RemoveRows(0, _rows.Count, True, True)
             KeyWidth2 = 0
             _recordCountMark = 0
             _statusFlags = GameData.RowStatus.None
@@ -666,7 +666,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' <summary>
     ''' Sorts the rows on the columns and rebuilds the row positions.
     ''' </summary>
-    Private Sub Remove(ByVal columns As Integer())
+    Private Sub SortOn(ByVal columns As Integer())
         RecordCore.SetSort(_rows, _records, columns, _sortColumns, _rowComparer)
         If _indexState IsNot Nothing Then
             RebuildIndexes()
@@ -674,23 +674,23 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     ''' <summary>
-    ''' Key hook: the row's key values map to its id (which an override of the Function may change).
+    ''' Key hook: the row's key values map to its id (which an override of GetKeyedRowId may change).
     ''' </summary>
-    Private Sub OnRowChanged(ByVal row As ValueSequence, ByVal rowId As Integer)
-        RecordCore.SetKey(_indexColumns, row, OnRowChanged(row, rowId, False), False, _index1, _index2, _index3)
+    Private Sub AddRowKeys(ByVal row As ValueSequence, ByVal rowId As Integer)
+        RecordCore.SetKey(_indexColumns, row, GetKeyedRowId(row, rowId, False), False, _index1, _index2, _index3)
     End Sub
 
     ''' <summary>
     ''' Removes count rows from start, with their key entries and flags; positions are rebuilt, or
     ''' reset when clearing.
     ''' </summary>
-    Private Sub OnRowChanged(ByVal start As Integer, ByVal count As Integer, ByVal clearing As Boolean, ByVal dispose As Boolean)
+    Private Sub RemoveRows(ByVal start As Integer, ByVal count As Integer, ByVal clearing As Boolean, ByVal dispose As Boolean)
         Dim i As Integer
         For i = start To start + count - 1
             If _indexColumns IsNot Nothing Then
                 RecordCore.SetKey(_indexColumns, _rows(i), _rows(i).RowId, True, _index1, _index2, _index3)
             End If
-            OnRowChanged(i, _rows(i))
+            OnRowRemoving(i, _rows(i))
         Next
         RecordCore.RemoveRows(_rows, start, count, dispose, _lookupMap, _changeLog)
         If _indexState IsNot Nothing Then
@@ -748,13 +748,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
         Try
             If _indexColumns IsNot Nothing Then
-                OnRowChanged(row, row.RowId)
+                AddRowKeys(row, row.RowId)
             End If
             _rows.Insert(index, row)
             If _indexState IsNot Nothing Then
                 RebuildIndexes()
             End If
-            OnRowChanged(index, row, notify, validate, 1)
+            OnRowInserted(index, row, notify, validate, 1)
         Finally
             If _trackingEnabled Then
                 _changeTracker.Unlock(lockTaken)
