@@ -13,10 +13,10 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected _isDirty As Boolean
     Protected _ownsStorage As Boolean
     Protected _trackingEnabled As Boolean
-    Protected KeyWidth2 As Short
+    Protected _width As Short
     Protected _recordCountMark As Integer
-    Protected _records As BufferList(Of ColumnDefinition)
-    Protected _recordIndexMap As ArrayMap(Of GameData.SizePair, Integer)
+    Protected _fields As BufferList(Of ColumnDefinition)
+    Protected _fieldIndexMap As ArrayMap(Of GameData.SizePair, Integer)
     Protected _changeLog As BufferList(Of GameData.SkillEntry)
     Protected _rows As CloneableList(Of ValueSequence)
     Protected _sortOrder As GameData.SortOrder
@@ -36,11 +36,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected _rowById As DisposableDictionary(Of Integer, ValueSequence)
     Protected _hasFilter As Boolean
     Protected _filterMap As DisposableDictionary(Of Integer, Boolean)
-    Protected ChangeCount2 As Integer
+    Protected _capacity As Integer
     Protected _allowAdd As Boolean
     Protected _allowRemove As Boolean
-    Protected _lookupMap As DisposableDictionary(Of Integer, Integer())
-    Protected _rowCountMark As Integer
+    Protected _flagMap As DisposableDictionary(Of Integer, Integer())
+    Protected _fieldCountMark As Integer
     Protected _changeTracker As SessionCache
     Private _isOpen As Boolean
     Protected _pendingKeys As Integer()
@@ -53,16 +53,16 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
 
     Public Property Width() As Short Implements IRecordSet.Scale
         Get
-            Return KeyWidth2
+            Return _width
         End Get
         Set(ByVal value As Short)
-            KeyWidth2 = value
+            _width = value
         End Set
     End Property
 
     Public ReadOnly Property ItemAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
         Get
-            Return _records(index)
+            Return _fields(index)
         End Get
     End Property
 
@@ -71,7 +71,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             Dim pair As GameData.SizePair
             pair.Key = key
             pair.SubKey = subKey
-            Return _records(_recordIndexMap.GetValue(pair))
+            Return _fields(_fieldIndexMap.GetValue(pair))
         End Get
     End Property
 
@@ -81,16 +81,16 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             Dim pair As GameData.SizePair
             pair.Key = key
             pair.SubKey = subKey
-            If Not _recordIndexMap.TryGetValue(pair, index) Then
+            If Not _fieldIndexMap.TryGetValue(pair, index) Then
                 Return -1
             End If
             Return index
         End Get
     End Property
 
-    Public ReadOnly Property Length() As Integer Implements IRecordReader.FieldCount
+    Public ReadOnly Property FieldCount() As Integer Implements IRecordReader.FieldCount
         Get
-            Return _records.Count()
+            Return _fields.Count()
         End Get
     End Property
 
@@ -106,7 +106,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public ReadOnly Property Positions() As Integer() Implements IRecordReader.Offsets
+    Public ReadOnly Property SortColumns() As Integer() Implements IRecordReader.Offsets
         Get
             Return _sortColumns
         End Get
@@ -135,8 +135,8 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         ' Only this constructor sets _ownsStorage, and Reset clears column definitions only when
         ' it is True.
         _ownsStorage = True
-        _records = New BufferList(Of ColumnDefinition)(False)
-        _recordIndexMap = New ArrayMap(Of GameData.SizePair, Integer)(False)
+        _fields = New BufferList(Of ColumnDefinition)(False)
+        _fieldIndexMap = New ArrayMap(Of GameData.SizePair, Integer)(False)
         _rows = New CloneableList(Of ValueSequence)(False)
         _indexState = New IndexState()
     End Sub
@@ -149,11 +149,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
 
 #Region " Method "
 
-    Public Sub SetBits(ByVal column As Integer) Implements IRecordSet.Assign
-        Me.SetBits(New Integer() {column})
+    Public Sub SetIndexColumns(ByVal column As Integer) Implements IRecordSet.Assign
+        Me.SetIndexColumns(New Integer() {column})
     End Sub
 
-    Public Sub SetBits(ByVal columns As Integer()) Implements IRecordSet.Assign
+    Public Sub SetIndexColumns(ByVal columns As Integer()) Implements IRecordSet.Assign
         ' The dictionaries are rebuilt only when the column set changes. Dictionaries of other
         ' widths are kept, and a length outside 1 to 3 records the columns without creating any
         ' dictionary.
@@ -172,18 +172,18 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Remove(ByVal column As Integer) Implements IRecordReader.Remove
+    Public Sub SortOn(ByVal column As Integer) Implements IRecordReader.Remove
         SortOn(New Integer() {column})
     End Sub
 
-    Public Sub Assign(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.Write
+    Public Sub AddField(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.Write
         ' With clearKey the key flag is dropped first, so no change-log entry is written for this
         ' column.
-        RecordCore.AddField(_records, _recordIndexMap, _changeLog, column, clearKey)
+        RecordCore.AddField(_fields, _fieldIndexMap, _changeLog, column, clearKey)
     End Sub
 
-    Public Sub Assign(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordReader.Write
-        RecordCore.AddField(_records, _recordIndexMap, _changeLog, RecordCore.NewField(id, dataType, size, isKey), False)
+    Public Sub AddField(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordReader.Write
+        RecordCore.AddField(_fields, _fieldIndexMap, _changeLog, RecordCore.NewField(id, dataType, size, isKey), False)
     End Sub
 
     Public Sub AddRow(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal deferred As Boolean) Implements IRecordReader.Store
@@ -247,7 +247,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Dim index As Integer
         ' The probe has one field per column and only the first sort column is filled.
         ' _sortColumns must be set, and _rowComparer must order rows the way _rows is sorted.
-        Dim probe As New ValueSequence(0, _records.Count())
+        Dim probe As New ValueSequence(0, _fields.Count())
         probe(_sortColumns(0)) = value
         index = _rows.BinarySearch(probe, _rowComparer)
         If index >= 0 Then
@@ -259,20 +259,20 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnRowInserted(ByVal index As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer)
     End Sub
 
-    Public Function Extract(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
-        ' A Nothing value returns Nothing without calling Store.
+    Public Function FindRow(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
+        ' A Nothing value returns Nothing without calling Match.
         If value Is Nothing Then
             Return Nothing
         End If
-        Dim index As Integer = Store(value, column, False)
+        Dim index As Integer = Match(value, column, False)
         If index < 0 Then
             Return Nothing
         End If
         Return _rows(index)
     End Function
 
-    Public Function Extract(ByVal values As Object(), ByVal columns As Integer()) As ValueSequence
-        Dim index As Integer = Store(values, columns)
+    Public Function FindRow(ByVal values As Object(), ByVal columns As Integer()) As ValueSequence
+        Dim index As Integer = Match(values, columns)
         If index < 0 Then
             Return Nothing
         End If
@@ -285,11 +285,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnRefresh()
     End Sub
 
-    Public Sub Mark(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
+    Public Sub RemoveAt(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
         RemoveRows(index, 1, False, dispose)
     End Sub
 
-    Public Sub Move(ByVal index As Integer, ByVal total As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
+    Public Sub RemoveRange(ByVal index As Integer, ByVal total As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
         RemoveRows(index, total, False, dispose)
     End Sub
 
@@ -306,9 +306,9 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             OnClearing()
             RemoveRows(0, _rows.Count, True, True)
             _recordCountMark = 0
-            If _lookupMap IsNot Nothing Then
-                _lookupMap.Reset()
-                _lookupMap = Nothing
+            If _flagMap IsNot Nothing Then
+                _flagMap.Reset()
+                _flagMap = Nothing
             End If
             If _index1 IsNot Nothing Then
                 _index1.Reset()
@@ -345,7 +345,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Try
             OnReset()
             RemoveRows(0, _rows.Count, True, True)
-            KeyWidth2 = 0
+            _width = 0
             _recordCountMark = 0
             _statusFlags = GameData.RowStatus.None
             _sortOrder = GameData.SortOrder.None
@@ -354,9 +354,9 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             End If
             _sortColumns = Nothing
             _rowComparer = Nothing
-            If _lookupMap IsNot Nothing Then
-                _lookupMap.Reset()
-                _lookupMap = Nothing
+            If _flagMap IsNot Nothing Then
+                _flagMap.Reset()
+                _flagMap = Nothing
             End If
             If _filterMap IsNot Nothing Then
                 _filterMap.Reset()
@@ -386,9 +386,9 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             ' Column definitions and the change log are cleared only when this instance created
             ' its own storage.
             If _ownsStorage Then
-                _rowCountMark = 0
-                _records.Reset()
-                _recordIndexMap.Reset()
+                _fieldCountMark = 0
+                _fields.Reset()
+                _fieldIndexMap.Reset()
                 If _changeLog IsNot Nothing Then
                     _changeLog.Reset()
                     _changeLog = Nothing
@@ -409,17 +409,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnReset()
     End Sub
 
-    Public Sub Clear() Implements IRecordSet.Rewind
-        Me.Clear(Nothing)
+    Public Sub Rewind() Implements IRecordSet.Rewind
+        Me.Rewind(Nothing)
     End Sub
 
-    Public ReadOnly Property Blocks() As ValueSequence() Implements IRecordReader.Cells
+    Public ReadOnly Property Rows() As ValueSequence() Implements IRecordReader.Cells
         Get
             Return _rows.ToArray()
         End Get
     End Property
 
-    Public Function GetBlock(ByVal index As Integer, ByVal preferClone As Boolean) As ValueSequence Implements IRecordSet.ReadAt
+    Public Function BeginEdit(ByVal index As Integer, ByVal preferClone As Boolean) As ValueSequence Implements IRecordSet.ReadAt
         If _trackingEnabled Then
             ' No Leave matches this Enter inside the method, so the exclusive hold lasts past the
             ' return.
@@ -447,17 +447,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return _currentRow.RowId
     End Function
 
-    Public Property Count() As Integer Implements IRecordSet.Capacity
+    Public Property Capacity() As Integer Implements IRecordSet.Capacity
         Get
-            Return ChangeCount2
+            Return _capacity
         End Get
         Set(ByVal value As Integer)
-            ChangeCount2 = value
+            _capacity = value
         End Set
     End Property
 
-    Public Sub Flush() Implements IRecordSet.Compact
-        ' This Enter of Update is matched by the Leave in Close, so calls must come in pairs.
+    Public Sub BeginIndexing() Implements IRecordSet.Compact
+        ' This Enter of Update is matched by the Leave in EndIndexing, so calls must come in pairs.
         If _trackingEnabled Then
             _changeTracker.Enter(GameData.AccountStatus.Update)
         End If
@@ -482,7 +482,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnIndexesRebuilt()
     End Sub
 
-    Public Sub Close() Implements IRecordSet.Prune
+    Public Sub EndIndexing() Implements IRecordSet.Prune
         If _filterMap IsNot Nothing Then
             _filterMap.Reset()
             _filterMap = Nothing
@@ -493,22 +493,22 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub Sort(ByVal allowAdd As Boolean, ByVal allowRemove As Boolean) Implements IRecordSet.Configure
+    Public Sub Configure(ByVal allowAdd As Boolean, ByVal allowRemove As Boolean) Implements IRecordSet.Configure
         _allowAdd = allowAdd
         _allowRemove = allowRemove
     End Sub
 
-    Public ReadOnly Property Split(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
+    Public ReadOnly Property GetIndexPairs(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.GetIndexPairs
         Get
             ' Without safe or tracking, this returns the live map, which may be Nothing. Otherwise it
             ' returns a clone taken under shared access.
             If Not safe OrElse Not _trackingEnabled Then
-                Return _lookupMap
+                Return _flagMap
             End If
             Dim copy As DisposableDictionary(Of Integer, Integer()) = Nothing
             _changeTracker.BeginAccess(GameData.AccountStatus.Shared)
-            If _lookupMap IsNot Nothing Then
-                copy = CType(_lookupMap.Clone(), DisposableDictionary(Of Integer, Integer()))
+            If _flagMap IsNot Nothing Then
+                copy = CType(_flagMap.Clone(), DisposableDictionary(Of Integer, Integer()))
             End If
             _changeTracker.EndAccess(GameData.AccountStatus.Shared)
             Return copy
@@ -522,8 +522,8 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub ReleaseResources(ByVal disposing As Boolean)
         If Not _disposed Then
             Reset(True)
-            _records = Nothing
-            _recordIndexMap = Nothing
+            _fields = Nothing
+            _fieldIndexMap = Nothing
             _changeLog = Nothing
             _rows = Nothing
             _indexState = Nothing
@@ -541,17 +541,17 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub Trim() Implements IRecordSet.Truncate
-        _rowCountMark = _records.Count()
+        _fieldCountMark = _fields.Count()
     End Sub
 
-    Public Sub Commit() Implements IRecordSet.Refresh
-        ' BeginAccess here is matched by EndAccess in Rewind, so the two must be called in pairs.
+    Public Sub BeginSharedAccess() Implements IRecordSet.Refresh
+        ' BeginAccess here is matched by EndAccess in EndSharedAccess, so the two must be called in pairs.
         If _trackingEnabled Then
             _changeTracker.BeginAccess(GameData.AccountStatus.Shared)
         End If
     End Sub
 
-    Public Sub Rewind() Implements IRecordSet.Flush
+    Public Sub EndSharedAccess() Implements IRecordSet.Flush
         If _trackingEnabled Then
             _changeTracker.EndAccess(GameData.AccountStatus.Shared)
         End If
@@ -571,15 +571,15 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub Replace(ByVal key As Integer, ByVal values As Integer()) Implements IRecordSet.Move
-        If _lookupMap Is Nothing Then
-            _lookupMap = New DisposableDictionary(Of Integer, Integer())(False)
+    Public Sub Flag(ByVal key As Integer, ByVal values As Integer()) Implements IRecordSet.Move
+        If _flagMap Is Nothing Then
+            _flagMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
         Dim changed As Boolean = False
-        If Not _lookupMap.ContainsKey(key) Then
-            _lookupMap.Add(key, values)
+        If Not _flagMap.ContainsKey(key) Then
+            _flagMap.Add(key, values)
         Else
-            Dim existing As Integer() = _lookupMap.GetValue(key)
+            Dim existing As Integer() = _flagMap.GetValue(key)
             Dim i As Integer
             For i = 0 To values.Length - 1
                 If Not ValueComparer.Contains(values(i), existing) Then
@@ -591,15 +591,15 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
                 End If
             Next
             If changed Then
-                _lookupMap.SetValue(key, existing)
+                _flagMap.SetValue(key, existing)
             End If
         End If
     End Sub
 
-    Public Sub Replace(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Move
+    Public Sub Flag(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Move
         Dim existing As Integer()
         ' While a fetched row is current and key resolves to its index, values are collected in
-        ' _pendingKeys instead of _lookupMap, without duplicates.
+        ' _pendingKeys instead of _flagMap, without duplicates.
         If _currentRow IsNot Nothing AndAlso _currentIndex = Find(key) Then
             If _pendingKeys Is Nothing Then
                 Me._pendingKeys = New Integer() {value}
@@ -611,26 +611,26 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             End If
             Return
         End If
-        If _lookupMap Is Nothing Then
-            _lookupMap = New DisposableDictionary(Of Integer, Integer())(False)
+        If _flagMap Is Nothing Then
+            _flagMap = New DisposableDictionary(Of Integer, Integer())(False)
         End If
-        If Not _lookupMap.ContainsKey(key) Then
-            _lookupMap.Add(key, New Integer() {value})
+        If Not _flagMap.ContainsKey(key) Then
+            _flagMap.Add(key, New Integer() {value})
         Else
-            existing = _lookupMap.GetValue(key)
+            existing = _flagMap.GetValue(key)
             If Not ValueComparer.Contains(value, existing) Then
                 ReDim Preserve existing(existing.Length)
                 existing(existing.Length - 1) = value
-                _lookupMap.SetValue(key, existing)
+                _flagMap.SetValue(key, existing)
             End If
         End If
     End Sub
 
-    Public Sub Reverse() Implements IRecordSet.Sort
-        ' This also discards the change-log entries written for key columns by Assign.
-        If _lookupMap IsNot Nothing Then
-            _lookupMap.Reset()
-            _lookupMap = Nothing
+    Public Sub ClearFlags() Implements IRecordSet.Sort
+        ' This also discards the change-log entries written for key columns by AddField.
+        If _flagMap IsNot Nothing Then
+            _flagMap.Reset()
+            _flagMap = Nothing
         End If
         If _changeLog IsNot Nothing Then
             _changeLog.Reset()
@@ -667,7 +667,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' Sorts the rows on the columns and rebuilds the row positions.
     ''' </summary>
     Private Sub SortOn(ByVal columns As Integer())
-        RecordCore.SetSort(_rows, _records, columns, _sortColumns, _rowComparer)
+        RecordCore.SetSort(_rows, _fields, columns, _sortColumns, _rowComparer)
         If _indexState IsNot Nothing Then
             RebuildIndexes()
         End If
@@ -692,7 +692,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             End If
             OnRowRemoving(i, _rows(i))
         Next
-        RecordCore.RemoveRows(_rows, start, count, dispose, _lookupMap, _changeLog)
+        RecordCore.RemoveRows(_rows, start, count, dispose, _flagMap, _changeLog)
         If _indexState IsNot Nothing Then
             If clearing Then
                 _indexState.Reset()
@@ -702,11 +702,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Function Store(ByVal value As Object, ByVal column As Integer, ByVal exact As Boolean) As Integer Implements IRecordReader.Match
+    Public Function Match(ByVal value As Object, ByVal column As Integer, ByVal exact As Boolean) As Integer Implements IRecordReader.Match
         Return RecordCore.ScanMatch(_rows, value, column)
     End Function
 
-    Public Function Store(ByVal values As Object(), ByVal columns As Integer()) As Integer Implements IRecordReader.Match
+    Public Function Match(ByVal values As Object(), ByVal columns As Integer()) As Integer Implements IRecordReader.Match
         Return RecordCore.ScanMatch(_rows, values, columns)
     End Function
 
@@ -776,7 +776,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' <summary>
     ''' Puts the cursor back at its start.
     ''' </summary>
-    Public Sub Clear(ByRef position As GameData.Cursor) Implements IRecordSet.Rewind
+    Public Sub Rewind(ByRef position As GameData.Cursor) Implements IRecordSet.Rewind
         position = Nothing
     End Sub
 
@@ -788,7 +788,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return RecordCore.Slice(_rows, indexes)
     End Function
 
-    Public Function Compare(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer Implements IRecordSet.Compare
+    Public Function EndEdit(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer Implements IRecordSet.Compare
         _originalRow = _rows(_currentIndex)
         Dim newId As Integer = _originalRow.RowId
         If Not cancel Then
@@ -796,9 +796,9 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             _rows(_currentIndex) = _currentRow
             newId = GetCurrentKey()
             If _currentMode = GameData.RowMode.None Then
-                RecordCore.DisposeReplaced(_currentRow, _originalRow, _changeLog, _lookupMap)
+                RecordCore.DisposeReplaced(_currentRow, _originalRow, _changeLog, _flagMap)
                 If _pendingKeys IsNot Nothing Then
-                    Replace(_currentRow.RowId, _pendingKeys)
+                    Flag(_currentRow.RowId, _pendingKeys)
                 End If
             End If
         End If
@@ -814,8 +814,8 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Return newId
     End Function
 
-    Public Sub Swap(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Swap
-        RecordCore.Unflag(_rows, Find(key), _lookupMap, key, value)
+    Public Sub Unflag(ByVal key As Integer, ByVal value As Integer) Implements IRecordSet.Swap
+        RecordCore.Unflag(_rows, Find(key), _flagMap, key, value)
     End Sub
 
     Public Property Label As String Implements IRecordReader.Label
