@@ -7,8 +7,8 @@ Partial Friend Class RecordSetBase
     ''' Storage is created at declaration, so every instance starts with empty column and row lists,
     ''' whichever constructor runs.
     ''' </summary>
-    Protected _records As New BufferList(Of ColumnDefinition)(False)
-    Protected _recordIndexMap As New ArrayMap(Of GameData.SizePair, Integer)(False)
+    Protected _fields As New BufferList(Of ColumnDefinition)(False)
+    Protected _fieldIndexMap As New ArrayMap(Of GameData.SizePair, Integer)(False)
     Protected _rows As New CloneableList(Of ValueSequence)(False)
     Protected _sortColumns As Integer()
     Protected _rowComparer As IComparer(Of ValueSequence)
@@ -24,47 +24,47 @@ Partial Friend Class RecordSetBase
 
     Public ReadOnly Property GetFieldValue(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
         Get
-            Return _records(index)
+            Return _fields(index)
         End Get
     End Property
 
     Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
         Get
-            Return _records(_recordIndexMap.GetValue(RecordCore.FieldKey(fieldId, keyId)))
+            Return _fields(_fieldIndexMap.GetValue(RecordCore.FieldKey(fieldId, keyId)))
         End Get
     End Property
 
     Public ReadOnly Property FindKeyIndex(ByVal fieldId As Short, ByVal keyId As Short) As Integer Implements IRecordReader.FindKeyIndex
         Get
-            Return RecordCore.FieldIndex(_recordIndexMap, fieldId, keyId)
+            Return RecordCore.FieldIndex(_fieldIndexMap, fieldId, keyId)
         End Get
     End Property
 
     Public ReadOnly Property FieldCount As Integer Implements IRecordReader.FieldCount
         Get
-            Return _records.Count
+            Return _fields.Count
         End Get
     End Property
 
-    Public ReadOnly Property Length As Integer Implements IRecordReader.Length
+    Public ReadOnly Property RowCount As Integer Implements IRecordReader.Length
         Get
             Return _rows.Count
         End Get
     End Property
 
-    Public ReadOnly Property GetRow(ByVal index As Integer) As ValueSequence Implements IRecordReader.GetRow
+    Public ReadOnly Property RowAt(ByVal index As Integer) As ValueSequence Implements IRecordReader.GetRow
         Get
             Return _rows(index)
         End Get
     End Property
 
-    Public ReadOnly Property Offsets As Integer() Implements IRecordReader.Offsets
+    Public ReadOnly Property SortColumns As Integer() Implements IRecordReader.Offsets
         Get
             Return _sortColumns
         End Get
     End Property
 
-    Public ReadOnly Property Cells As ValueSequence() Implements IRecordReader.Cells
+    Public ReadOnly Property Rows As ValueSequence() Implements IRecordReader.Cells
         Get
             Return _rows.ToArray()
         End Get
@@ -82,44 +82,44 @@ Partial Friend Class RecordSetBase
     ''' <summary>
     ''' A reader keeps no history of tracked fields, so the list built here is dropped.
     ''' </summary>
-    Public Sub Write(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.Write
-        RecordCore.AddField(_records, _recordIndexMap, Nothing, value, resetTracking)
+    Public Sub AddField(ByVal value As ColumnDefinition, ByVal resetTracking As Boolean) Implements IRecordReader.Write
+        RecordCore.AddField(_fields, _fieldIndexMap, Nothing, value, resetTracking)
     End Sub
 
-    Public Sub Write(ByVal fieldId As Short, ByVal dataType As RENVEDOR.Common.RENVEDORDefine.DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
-        Write(RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
+    Public Sub AddField(ByVal fieldId As Short, ByVal dataType As RENVEDOR.Common.RENVEDORDefine.DataTypes, ByVal keyId As Short, ByVal tracked As Boolean) Implements IRecordReader.Write
+        AddField(RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
     End Sub
 
-    Public Sub Store(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
+    Public Sub AddRow(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
         _rows.Add(row)
     End Sub
 
-    Public Sub Seek(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
+    Public Sub RemoveAt(ByVal index As Integer, ByVal dispose As Boolean) Implements IRecordReader.Seek
         RecordCore.RemoveRows(_rows, index, 1, dispose, Nothing, Nothing)
     End Sub
 
-    Public Sub Skip(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
+    Public Sub RemoveRange(ByVal start As Integer, ByVal count As Integer, ByVal dispose As Boolean) Implements IRecordReader.Skip
         RecordCore.RemoveRows(_rows, start, count, dispose, Nothing, Nothing)
     End Sub
 
-    Public Overridable Sub Commit() Implements IRecordReader.Commit
-        Skip(0, _rows.Count, True)
+    Public Overridable Sub Empty() Implements IRecordReader.Commit
+        RemoveRange(0, _rows.Count, True)
     End Sub
 
-    Public Overridable Sub Restore(ByVal clearAll As Boolean) Implements IRecordReader.Restore
-        Commit()
+    Public Overridable Sub Reset(ByVal clearAll As Boolean) Implements IRecordReader.Restore
+        Empty()
         _sortColumns = Nothing
         _rowComparer = Nothing
-        _records.Reset()
-        _recordIndexMap.Reset()
+        _fields.Reset()
+        _fieldIndexMap.Reset()
         _label = Nothing
     End Sub
 
-    Public Sub Remove(ByVal index As Integer) Implements IRecordReader.Remove
-        RecordCore.SetSort(_rows, _records, New Integer() {index}, _sortColumns, _rowComparer)
+    Public Sub SortOn(ByVal index As Integer) Implements IRecordReader.Remove
+        RecordCore.SetSort(_rows, _fields, New Integer() {index}, _sortColumns, _rowComparer)
     End Sub
 
-    Public Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
+    Public Function FindRow(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
         If value Is Nothing Then
             Return Nothing
         End If
@@ -151,7 +151,7 @@ Partial Friend Class RecordSetBase
     End Function
 
     Public Function Read(ByVal index As Integer) As ValueSequence Implements IRecordReader.Read
-        Return GetRow(index)
+        Return RowAt(index)
     End Function
 
     Public Sub ReadBatch(ByVal indexes As Integer(), ByVal flags As Boolean(), ByVal start As Integer, ByVal count As Integer) Implements IRecordReader.ReadBatch
@@ -168,9 +168,9 @@ Partial Friend Class RecordSetBase
 
     Protected Overridable Sub ReleaseResources(ByVal disposing As Boolean)
         If Not _disposed Then
-            Restore(True)
-            _records = Nothing
-            _recordIndexMap = Nothing
+            Reset(True)
+            _fields = Nothing
+            _fieldIndexMap = Nothing
             _rows = Nothing
         End If
         _disposed = True
