@@ -64,8 +64,7 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
                     Throw New InvalidOperationException()
                 End If
                 ' Builds a new KeyValuePair from the entry's key and value on every read.
-                Dim kvp As New KeyValuePair(Of TKey, TValue)(_list(_index).key, _list(_index).value)
-                Return kvp
+                Return New KeyValuePair(Of TKey, TValue)(_list(_index).key, _list(_index).value)
             End Get
         End Property
 

@@ -170,9 +170,8 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
 
             i = 0
             Do While i <= _count - 1
-                Dim j As Integer = i
-                If (Not _keyArray(j).value Is Nothing) Then
-                    DirectCast(_keyArray(j).value, IDisposable).Dispose()
+                If (Not _keyArray(i).value Is Nothing) Then
+                    DirectCast(_keyArray(i).value, IDisposable).Dispose()
                 End If
                 i += 1
             Loop
@@ -194,7 +193,6 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     ''' and those size entries already count as live.
     ''' </summary>
     Public Sub New(ByVal size As Integer, ByVal ownerValueObjects As Boolean)
-        _isPreallocated = True
         _keyArray = New GameData.KeyValueEntry(Of TKey, TValue)(size) {}
         _count = size
         _isPreallocated = False
@@ -202,7 +200,6 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     End Sub
 
     Public Sub New(ByVal tempList() As GameData.KeyValueEntry(Of TKey, TValue), ByVal ownerValueObjects As Boolean)
-        _isPreallocated = True
         ' Takes the caller's array without copying it; changes made through either reference are
         ' shared.
         _keyArray = tempList
@@ -216,7 +213,6 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     ''' </summary>
     Public Sub New(ByVal tempList() As GameData.KeyValueEntry(Of TKey, TValue), ByVal count As Integer, _
                     ByVal isPreallocated As Boolean, ByVal ownerValueObjects As Boolean)
-        _isPreallocated = True
         _keyArray = tempList
         _count = count
         _isPreallocated = isPreallocated
@@ -232,9 +228,8 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
         Dim isCloneable As Boolean
         i = 0
         Do While i <= _count - 1
-            Dim j As Integer = i
-            If Not _keyArray(j).value Is Nothing Then
-                If Not TypeOf _keyArray(j).value Is ICloneable Then
+            If Not _keyArray(i).value Is Nothing Then
+                If Not TypeOf _keyArray(i).value Is ICloneable Then
                     Exit Do
                 End If
                 isCloneable = True
@@ -259,10 +254,9 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
         Dim new_list(_count - 1) As GameData.KeyValueEntry(Of TKey, TValue)
         k = 0
         Do While k <= _count - 1
-            Dim l As Integer = k
-            new_list(l).key = _keyArray(l).key
-            If Not _keyArray(l).value Is Nothing Then
-                new_list(l).value = DirectCast(CType(_keyArray(l).value, ICloneable).Clone, TValue)
+            new_list(k).key = _keyArray(k).key
+            If Not _keyArray(k).value Is Nothing Then
+                new_list(k).value = DirectCast(CType(_keyArray(k).value, ICloneable).Clone, TValue)
             End If
             k += 1
         Loop

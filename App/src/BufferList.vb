@@ -99,9 +99,6 @@ Friend Class BufferList(Of T)
             Array.Copy(_array, index, _array, index + 1, _count - index)
         End If
         _array(index) = value
-        If index > 0 Then
-            Array.Copy(_array, _array, index)
-        End If
         _count += 1
     End Sub
 
@@ -172,9 +169,8 @@ Friend Class BufferList(Of T)
             Dim i As Integer
             i = 0
             Do While i <= _count - 1
-                Dim j As Integer = i
-                If Not _array(j) Is Nothing Then
-                    DirectCast(_array(j), IDisposable).Dispose()
+                If Not _array(i) Is Nothing Then
+                    DirectCast(_array(i), IDisposable).Dispose()
                 End If
                 i += 1
             Loop
@@ -190,9 +186,8 @@ Friend Class BufferList(Of T)
             Dim i As Integer
             i = 0
             Do While i <= _count - 1
-                Dim j As Integer = i
-                If Not _array(j) Is Nothing Then
-                    DirectCast(_array(j), IDisposable).Dispose()
+                If Not _array(i) Is Nothing Then
+                    DirectCast(_array(i), IDisposable).Dispose()
                 End If
                 i += 1
             Loop
@@ -215,7 +210,6 @@ Friend Class BufferList(Of T)
     ''' items. Size 0 gives an empty array.
     ''' </summary>
     Public Sub New(ByVal size As Integer, ByVal ownerValueObjects As Boolean, ByVal reserve As Boolean)
-        _isPreallocated = True
         _array = New T(size - 1) {}
         If reserve = False Then
             _count = size
@@ -228,7 +222,6 @@ Friend Class BufferList(Of T)
     End Sub
 
     Public Sub New(ByVal tempArray() As T, ByVal ownerValueObjects As Boolean)
-        _isPreallocated = True
         ' Nothing leaves the list empty with no array; the first Add then creates one.
         If tempArray IsNot Nothing Then
             _array = tempArray
@@ -240,7 +233,6 @@ Friend Class BufferList(Of T)
 
     Public Sub New(ByVal tempArray() As T, ByVal count As Integer, ByVal reservedSize As Integer, _
                     ByVal isPreallocated As Boolean, ByVal ownerValueObjects As Boolean)
-        _isPreallocated = True
         _array = tempArray
         _count = count
         _reservedSize = reservedSize
@@ -256,9 +248,8 @@ Friend Class BufferList(Of T)
         Dim isCloneable As Boolean
         i = 0
         Do While i <= _count - 1
-            Dim j As Integer = i
-            If Not _array(j) Is Nothing Then
-                If Not TypeOf _array(j) Is ICloneable Then
+            If Not _array(i) Is Nothing Then
+                If Not TypeOf _array(i) Is ICloneable Then
                     Exit Do
                 End If
                 isCloneable = True
@@ -279,9 +270,8 @@ Friend Class BufferList(Of T)
         Dim newArray(_count - 1) As T
         k = 0
         Do While k <= _count - 1
-            Dim l As Integer = k
-            If Not _array(l) Is Nothing Then
-                newArray(l) = DirectCast(CType(_array(l), ICloneable).Clone, T)
+            If Not _array(k) Is Nothing Then
+                newArray(k) = DirectCast(CType(_array(k), ICloneable).Clone, T)
             End If
             k += 1
         Loop

@@ -28,8 +28,7 @@ Friend Class CloneableList(Of T)
             Dim value As T
             i = 0
             Do While i <= Count - 1
-                Dim j As Integer = i
-                value = Me.Item(j)
+                value = Me.Item(i)
                 If value IsNot Nothing Then
                     DirectCast(value, IDisposable).Dispose()
                 End If
@@ -55,8 +54,7 @@ Friend Class CloneableList(Of T)
             Dim value As T
             i = index
             Do While i <= index + count - 1
-                Dim j As Integer = i
-                value = Me.Item(j)
+                value = Me.Item(i)
                 If Not value Is Nothing Then
                     DirectCast(value, IDisposable).Dispose()
                 End If
@@ -66,7 +64,7 @@ Friend Class CloneableList(Of T)
         MyBase.RemoveRange(index, count)
         ' Trims once at most 30% of the capacity is used; 3 items left in a capacity of 10 trims
         ' it to 3.
-        If (Capacity > 0) AndAlso (CDbl(Count / Capacity) <= 0.3) Then
+        If (Capacity > 0) AndAlso (Count / Capacity <= 0.3) Then
             MyBase.TrimExcess()
         End If
     End Sub
@@ -80,8 +78,7 @@ Friend Class CloneableList(Of T)
         Dim i As Integer
         i = 0
         Do While i <= Count - 1
-            Dim j As Integer = i
-            value = MyBase.Item(j)
+            value = MyBase.Item(i)
             If Not value Is Nothing Then
                 If Not TypeOf value Is ICloneable Then
                     Exit Do
@@ -99,8 +96,7 @@ Friend Class CloneableList(Of T)
             Dim k As Integer
             k = 0
             Do While k <= Count - 1
-                Dim l As Integer = k
-                value = MyBase.Item(l)
+                value = MyBase.Item(k)
                 If value Is Nothing Then
                     cloneValue.Add(value)
                 Else

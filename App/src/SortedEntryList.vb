@@ -117,7 +117,7 @@ Friend Class SortedEntryList(Of TKey, TValue)
         _AutoDispose = AutoDispose
 
         ' インスタンスを生成して設定
-        _Comparer = DirectCast(CObj(New SortKeyComparer(Of TValue)), System.Collections.Generic.IComparer(Of GameData.KeyValueEntry(Of TKey, TValue)))
+        _Comparer = DirectCast(New SortKeyComparer(Of TValue), System.Collections.Generic.IComparer(Of GameData.KeyValueEntry(Of TKey, TValue)))
 
     End Sub
 
@@ -140,7 +140,7 @@ Friend Class SortedEntryList(Of TKey, TValue)
         If Comparer Is Nothing Then
 
             ' インスタンスを生成して設定
-            _Comparer = DirectCast(CObj(New SortKeyComparer(Of TValue)), System.Collections.Generic.IComparer(Of GameData.KeyValueEntry(Of TKey, TValue)))
+            _Comparer = DirectCast(New SortKeyComparer(Of TValue), System.Collections.Generic.IComparer(Of GameData.KeyValueEntry(Of TKey, TValue)))
 
         Else
 
@@ -350,7 +350,7 @@ Friend Class SortedEntryList(Of TKey, TValue)
                 If Not Pair.Value Is Nothing Then
 
                     ' オブジェクトをクローズする
-                    DirectCast(CObj(Pair.Value), IDisposable).Dispose()
+                    DirectCast(Pair.Value, IDisposable).Dispose()
 
                 End If
 

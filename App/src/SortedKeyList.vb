@@ -61,7 +61,7 @@ Friend Class SortedKeyList(Of TKey)
         _Sort = Sort
 
         ' ソート用のインスタンスを生成して設定
-        _Comparer = DirectCast(CObj(New IntOrStringComparer()), System.Collections.Generic.IComparer(Of TKey))
+        _Comparer = DirectCast(New IntOrStringComparer(), System.Collections.Generic.IComparer(Of TKey))
 
     End Sub
 
@@ -82,7 +82,7 @@ Friend Class SortedKeyList(Of TKey)
         If Comparer Is Nothing Then
 
             ' ソート用のインスタンスを生成して設定
-            _Comparer = DirectCast(CObj(New IntOrStringComparer()), System.Collections.Generic.IComparer(Of TKey))
+            _Comparer = DirectCast(New IntOrStringComparer(), System.Collections.Generic.IComparer(Of TKey))
 
         Else
 
