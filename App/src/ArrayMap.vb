@@ -199,11 +199,11 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
         _ownerValueObjects = ownerValueObjects
     End Sub
 
-    Public Sub New(ByVal tempList() As GameData.KeyValueEntry(Of TKey, TValue), ByVal ownerValueObjects As Boolean)
+    Public Sub New(ByVal entries() As GameData.KeyValueEntry(Of TKey, TValue), ByVal ownerValueObjects As Boolean)
         ' Takes the caller's array without copying it; changes made through either reference are
         ' shared.
-        _keyArray = tempList
-        _count = tempList.Length
+        _keyArray = entries
+        _count = entries.Length
         _isPreallocated = False
         _ownerValueObjects = ownerValueObjects
     End Sub
@@ -211,9 +211,9 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     ''' <summary>
     ''' Carries capacity state across, as used by Clone; count may be less than the array length.
     ''' </summary>
-    Public Sub New(ByVal tempList() As GameData.KeyValueEntry(Of TKey, TValue), ByVal count As Integer, _
+    Public Sub New(ByVal entries() As GameData.KeyValueEntry(Of TKey, TValue), ByVal count As Integer, _
                     ByVal isPreallocated As Boolean, ByVal ownerValueObjects As Boolean)
-        _keyArray = tempList
+        _keyArray = entries
         _count = count
         _isPreallocated = isPreallocated
         _ownerValueObjects = ownerValueObjects
@@ -251,16 +251,16 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
         End If
         ' The deep copy is trimmed to _count entries and becomes fixed-size; it owns its clones as
         ' this map owns its values.
-        Dim new_list(_count - 1) As GameData.KeyValueEntry(Of TKey, TValue)
+        Dim newEntries(_count - 1) As GameData.KeyValueEntry(Of TKey, TValue)
         k = 0
         Do While k <= _count - 1
-            new_list(k).key = _keyArray(k).key
+            newEntries(k).key = _keyArray(k).key
             If Not _keyArray(k).value Is Nothing Then
-                new_list(k).value = DirectCast(CType(_keyArray(k).value, ICloneable).Clone, TValue)
+                newEntries(k).value = DirectCast(CType(_keyArray(k).value, ICloneable).Clone, TValue)
             End If
             k += 1
         Loop
-        Return New ArrayMap(Of TKey, TValue)(new_list, _ownerValueObjects)
+        Return New ArrayMap(Of TKey, TValue)(newEntries, _ownerValueObjects)
     End Function
 
     Public ReadOnly Property GetKey(ByVal index As Integer) As TKey

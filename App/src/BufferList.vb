@@ -221,19 +221,19 @@ Friend Class BufferList(Of T)
         _ownerValueObjects = ownerValueObjects
     End Sub
 
-    Public Sub New(ByVal tempArray() As T, ByVal ownerValueObjects As Boolean)
+    Public Sub New(ByVal items() As T, ByVal ownerValueObjects As Boolean)
         ' Nothing leaves the list empty with no array; the first Add then creates one.
-        If tempArray IsNot Nothing Then
-            _array = tempArray
-            _count = tempArray.Length
+        If items IsNot Nothing Then
+            _array = items
+            _count = items.Length
         End If
         _isPreallocated = False
         _ownerValueObjects = ownerValueObjects
     End Sub
 
-    Public Sub New(ByVal tempArray() As T, ByVal count As Integer, ByVal reservedSize As Integer, _
+    Public Sub New(ByVal items() As T, ByVal count As Integer, ByVal reservedSize As Integer, _
                     ByVal isPreallocated As Boolean, ByVal ownerValueObjects As Boolean)
-        _array = tempArray
+        _array = items
         _count = count
         _reservedSize = reservedSize
         _isPreallocated = isPreallocated

@@ -38,28 +38,28 @@ Friend Class DisposableDictionary(Of TKey, TValue)
 
     Public Function Clone() As Object Implements ICloneable.Clone
         Dim isCloneable As Boolean = False
-        Dim flag As Boolean = False
+        Dim modeDecided As Boolean = False
         ' A shallow copy never owns its values, so resetting it leaves shared items undisposed; a
         ' deep copy owns its cloned values as this dictionary owns its own.
-        Dim cloneClone As New DisposableDictionary(Of TKey, TValue)(False)
+        Dim copy As New DisposableDictionary(Of TKey, TValue)(False)
         Dim kvpair As KeyValuePair(Of TKey, TValue)
         For Each kvpair In Me
             ' Only the first non-null value decides the mode; if a later value is not ICloneable,
             ' its CType cast throws.
-            If Not flag AndAlso Not kvpair.Value Is Nothing Then
-                flag = True
+            If Not modeDecided AndAlso Not kvpair.Value Is Nothing Then
+                modeDecided = True
                 If TypeOf kvpair.Value Is ICloneable Then
                     isCloneable = True
                 End If
             End If
             If isCloneable AndAlso kvpair.Value IsNot Nothing Then
-                cloneClone.Add(kvpair.Key, DirectCast(CType(kvpair.Value, ICloneable).Clone, TValue))
+                copy.Add(kvpair.Key, DirectCast(CType(kvpair.Value, ICloneable).Clone, TValue))
             Else
-                cloneClone.Add(kvpair.Key, kvpair.Value)
+                copy.Add(kvpair.Key, kvpair.Value)
             End If
         Next
-        cloneClone._disposeValues = _disposeValues AndAlso isCloneable
-        Return cloneClone
+        copy._disposeValues = _disposeValues AndAlso isCloneable
+        Return copy
     End Function
 
     Public Function GetKeyList() As BufferList(Of TKey)

@@ -6,13 +6,13 @@ Partial Friend Class SessionCache
 #Region "Declarations"
 
     Private _reentrantUpgrade As Boolean
-    Private _currentItem As GameData.AccountStatus
+    Private _currentMode As GameData.AccountStatus
     Private _lockCookie As LockCookie
     Private _myLock As New ReaderWriterLock
     ''' <summary>
     ''' The map does not own its values, so resetting it never disposes account entries.
     ''' </summary>
-    Private _myDictionary As New ArrayMap(Of Integer, GameData.AccountStatus)(False)
+    Private _threadModes As New ArrayMap(Of Integer, GameData.AccountStatus)(False)
 
 #End Region
 
@@ -86,27 +86,27 @@ Partial Friend Class SessionCache
             _myLock.ReleaseLock()
         End If
         _reentrantUpgrade = False
-        SyncLock _myDictionary
-            _myDictionary.Reset()
+        SyncLock _threadModes
+            _threadModes.Reset()
         End SyncLock
-        _currentItem = GameData.AccountStatus.None
+        _currentMode = GameData.AccountStatus.None
     End Sub
 
     ''' <summary>
     ''' The mode each thread holds, keyed by its managed thread id (a nested hold adds a second entry).
     ''' </summary>
     Private Sub Record(ByVal mode As GameData.AccountStatus)
-        SyncLock _myDictionary
-            _myDictionary.Add(Thread.CurrentThread.ManagedThreadId, mode)
+        SyncLock _threadModes
+            _threadModes.Add(Thread.CurrentThread.ManagedThreadId, mode)
         End SyncLock
-        _currentItem = mode
+        _currentMode = mode
     End Sub
 
     Private Sub Forget()
-        SyncLock _myDictionary
-            _myDictionary.Remove(Thread.CurrentThread.ManagedThreadId)
+        SyncLock _threadModes
+            _threadModes.Remove(Thread.CurrentThread.ManagedThreadId)
         End SyncLock
-        _currentItem = GameData.AccountStatus.None
+        _currentMode = GameData.AccountStatus.None
     End Sub
 
 #End Region
