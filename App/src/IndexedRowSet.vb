@@ -17,7 +17,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected _recordCountMark As Integer
     Protected _fields As BufferList(Of ColumnDefinition)
     Protected _fieldIndexMap As ArrayMap(Of GameData.SizePair, Integer)
-    Protected _changeLog As BufferList(Of GameData.SkillEntry)
+    Protected _trackedFields As BufferList(Of GameData.SkillEntry)
     Protected _rows As CloneableList(Of ValueSequence)
     Protected _sortOrder As GameData.SortOrder
     Protected _indexColumns As Integer()
@@ -34,7 +34,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected _originalRow As ValueSequence
     Protected _currentMode As GameData.RowMode
     Protected _rowById As DisposableDictionary(Of Integer, ValueSequence)
-    Protected _hasFilter As Boolean
+    Protected _isIndexing As Boolean
     Protected _filterMap As DisposableDictionary(Of Integer, Boolean)
     Protected _capacity As Integer
     Protected _allowAdd As Boolean
@@ -60,13 +60,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property ItemAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+    Public ReadOnly Property FieldAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
         Get
             Return _fields(index)
         End Get
     End Property
 
-    Public ReadOnly Property ItemByKey(ByVal key As Short, ByVal subKey As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+    Public ReadOnly Property FieldByKey(ByVal key As Short, ByVal subKey As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
         Get
             Dim pair As GameData.SizePair
             pair.Key = key
@@ -75,7 +75,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public ReadOnly Property IndexOfItem(ByVal key As Short, ByVal subKey As Short) As Integer Implements IRecordReader.FindKeyIndex
+    Public ReadOnly Property FieldIndex(ByVal key As Short, ByVal subKey As Short) As Integer Implements IRecordReader.FindKeyIndex
         Get
             Dim index As Integer
             Dim pair As GameData.SizePair
@@ -121,7 +121,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property Indices() As Integer() Implements IRecordSet.Indexes
+    Public ReadOnly Property IndexColumns() As Integer() Implements IRecordSet.Indexes
         Get
             Return _indexColumns
         End Get
@@ -177,13 +177,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub AddField(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.Write
-        ' With clearKey the key flag is dropped first, so no change-log entry is written for this
+        ' With clearKey the key flag is dropped first, so no tracked-field entry is written for this
         ' column.
-        RecordCore.AddField(_fields, _fieldIndexMap, _changeLog, column, clearKey)
+        RecordCore.AddField(_fields, _fieldIndexMap, _trackedFields, column, clearKey)
     End Sub
 
     Public Sub AddField(ByVal id As Short, ByVal dataType As RENVEDORDefine.DataTypes, ByVal size As Short, ByVal isKey As Boolean) Implements IRecordReader.Write
-        RecordCore.AddField(_fields, _fieldIndexMap, _changeLog, RecordCore.NewField(id, dataType, size, isKey), False)
+        RecordCore.AddField(_fields, _fieldIndexMap, _trackedFields, RecordCore.NewField(id, dataType, size, isKey), False)
     End Sub
 
     Public Sub AddRow(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal deferred As Boolean) Implements IRecordReader.Store
@@ -364,7 +364,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
                     _filterMap = Nothing
                 End If
             End If
-            _hasFilter = False
+            _isIndexing = False
             If _index1 IsNot Nothing Then
                 _index1.Reset()
                 If full Then
@@ -383,15 +383,15 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
                     _index3 = Nothing
                 End If
             End If
-            ' Column definitions and the change log are cleared only when this instance created
+            ' Column definitions and the tracked fields are cleared only when this instance created
             ' its own storage.
             If _ownsStorage Then
                 _fieldCountMark = 0
                 _fields.Reset()
                 _fieldIndexMap.Reset()
-                If _changeLog IsNot Nothing Then
-                    _changeLog.Reset()
-                    _changeLog = Nothing
+                If _trackedFields IsNot Nothing Then
+                    _trackedFields.Reset()
+                    _trackedFields = Nothing
                 End If
             End If
             _label = Nothing
@@ -462,7 +462,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             _changeTracker.Enter(GameData.AccountStatus.Update)
         End If
         If _indexState IsNot Nothing Then
-            _hasFilter = True
+            _isIndexing = True
         End If
     End Sub
 
@@ -487,7 +487,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             _filterMap.Reset()
             _filterMap = Nothing
         End If
-        _hasFilter = False
+        _isIndexing = False
         If _trackingEnabled Then
             _changeTracker.Leave(GameData.AccountStatus.Update)
         End If
@@ -524,7 +524,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             Reset(True)
             _fields = Nothing
             _fieldIndexMap = Nothing
-            _changeLog = Nothing
+            _trackedFields = Nothing
             _rows = Nothing
             _indexState = Nothing
             If _changeTracker IsNot Nothing Then
@@ -540,7 +540,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         GC.SuppressFinalize(Me)
     End Sub
 
-    Public Sub Trim() Implements IRecordSet.Truncate
+    Public Sub MarkFieldCount() Implements IRecordSet.Truncate
         _fieldCountMark = _fields.Count()
     End Sub
 
@@ -627,14 +627,14 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     End Sub
 
     Public Sub ClearFlags() Implements IRecordSet.Sort
-        ' This also discards the change-log entries written for key columns by AddField.
+        ' This also discards the tracked-field entries written for key columns by AddField.
         If _flagMap IsNot Nothing Then
             _flagMap.Reset()
             _flagMap = Nothing
         End If
-        If _changeLog IsNot Nothing Then
-            _changeLog.Reset()
-            _changeLog = Nothing
+        If _trackedFields IsNot Nothing Then
+            _trackedFields.Reset()
+            _trackedFields = Nothing
         End If
     End Sub
 
@@ -692,7 +692,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             End If
             OnRowRemoving(i, _rows(i))
         Next
-        RecordCore.RemoveRows(_rows, start, count, dispose, _flagMap, _changeLog)
+        RecordCore.RemoveRows(_rows, start, count, dispose, _flagMap, _trackedFields)
         If _indexState IsNot Nothing Then
             If clearing Then
                 _indexState.Reset()
@@ -796,7 +796,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             _rows(_currentIndex) = _currentRow
             newId = GetCurrentKey()
             If _currentMode = GameData.RowMode.None Then
-                RecordCore.DisposeReplaced(_currentRow, _originalRow, _changeLog, _flagMap)
+                RecordCore.DisposeReplaced(_currentRow, _originalRow, _trackedFields, _flagMap)
                 If _pendingKeys IsNot Nothing Then
                     Flag(_currentRow.RowId, _pendingKeys)
                 End If

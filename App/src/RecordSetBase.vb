@@ -22,19 +22,19 @@ Partial Friend Class RecordSetBase
         GC.SuppressFinalize(Me)
     End Sub
 
-    Public ReadOnly Property GetFieldValue(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
+    Public ReadOnly Property FieldAt(ByVal index As Integer) As ColumnDefinition Implements IRecordReader.GetFieldValue
         Get
             Return _fields(index)
         End Get
     End Property
 
-    Public ReadOnly Property GetFieldValueByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
+    Public ReadOnly Property FieldByKey(ByVal fieldId As Short, ByVal keyId As Short) As ColumnDefinition Implements IRecordReader.GetFieldValueByKey
         Get
             Return _fields(_fieldIndexMap.GetValue(RecordCore.FieldKey(fieldId, keyId)))
         End Get
     End Property
 
-    Public ReadOnly Property FindKeyIndex(ByVal fieldId As Short, ByVal keyId As Short) As Integer Implements IRecordReader.FindKeyIndex
+    Public ReadOnly Property FieldIndex(ByVal fieldId As Short, ByVal keyId As Short) As Integer Implements IRecordReader.FindKeyIndex
         Get
             Return RecordCore.FieldIndex(_fieldIndexMap, fieldId, keyId)
         End Get
