@@ -170,9 +170,8 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
 
             i = 0
             Do While i <= _count - 1
-                Dim j As Integer = i
-                If (Not _keyArray(j).value Is Nothing) Then
-                    DirectCast(_keyArray(j).value, IDisposable).Dispose()
+                If (Not _keyArray(i).value Is Nothing) Then
+                    DirectCast(_keyArray(i).value, IDisposable).Dispose()
                 End If
                 i += 1
             Loop
@@ -194,19 +193,17 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     ''' and those size entries already count as live.
     ''' </summary>
     Public Sub New(ByVal size As Integer, ByVal ownerValueObjects As Boolean)
-        _isPreallocated = True
         _keyArray = New GameData.KeyValueEntry(Of TKey, TValue)(size) {}
         _count = size
         _isPreallocated = False
         _ownerValueObjects = ownerValueObjects
     End Sub
 
-    Public Sub New(ByVal tempList() As GameData.KeyValueEntry(Of TKey, TValue), ByVal ownerValueObjects As Boolean)
-        _isPreallocated = True
+    Public Sub New(ByVal entries() As GameData.KeyValueEntry(Of TKey, TValue), ByVal ownerValueObjects As Boolean)
         ' Takes the caller's array without copying it; changes made through either reference are
         ' shared.
-        _keyArray = tempList
-        _count = tempList.Length
+        _keyArray = entries
+        _count = entries.Length
         _isPreallocated = False
         _ownerValueObjects = ownerValueObjects
     End Sub
@@ -214,10 +211,9 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
     ''' <summary>
     ''' Carries capacity state across, as used by Clone; count may be less than the array length.
     ''' </summary>
-    Public Sub New(ByVal tempList() As GameData.KeyValueEntry(Of TKey, TValue), ByVal count As Integer, _
+    Public Sub New(ByVal entries() As GameData.KeyValueEntry(Of TKey, TValue), ByVal count As Integer, _
                     ByVal isPreallocated As Boolean, ByVal ownerValueObjects As Boolean)
-        _isPreallocated = True
-        _keyArray = tempList
+        _keyArray = entries
         _count = count
         _isPreallocated = isPreallocated
         _ownerValueObjects = ownerValueObjects
@@ -232,9 +228,8 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
         Dim isCloneable As Boolean
         i = 0
         Do While i <= _count - 1
-            Dim j As Integer = i
-            If Not _keyArray(j).value Is Nothing Then
-                If Not TypeOf _keyArray(j).value Is ICloneable Then
+            If Not _keyArray(i).value Is Nothing Then
+                If Not TypeOf _keyArray(i).value Is ICloneable Then
                     Exit Do
                 End If
                 isCloneable = True
@@ -256,17 +251,16 @@ Partial Friend Class ArrayMap(Of TKey, TValue)
         End If
         ' The deep copy is trimmed to _count entries and becomes fixed-size; it owns its clones as
         ' this map owns its values.
-        Dim new_list(_count - 1) As GameData.KeyValueEntry(Of TKey, TValue)
+        Dim newEntries(_count - 1) As GameData.KeyValueEntry(Of TKey, TValue)
         k = 0
         Do While k <= _count - 1
-            Dim l As Integer = k
-            new_list(l).key = _keyArray(l).key
-            If Not _keyArray(l).value Is Nothing Then
-                new_list(l).value = DirectCast(CType(_keyArray(l).value, ICloneable).Clone, TValue)
+            newEntries(k).key = _keyArray(k).key
+            If Not _keyArray(k).value Is Nothing Then
+                newEntries(k).value = DirectCast(CType(_keyArray(k).value, ICloneable).Clone, TValue)
             End If
             k += 1
         Loop
-        Return New ArrayMap(Of TKey, TValue)(new_list, _ownerValueObjects)
+        Return New ArrayMap(Of TKey, TValue)(newEntries, _ownerValueObjects)
     End Function
 
     Public ReadOnly Property GetKey(ByVal index As Integer) As TKey

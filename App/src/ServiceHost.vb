@@ -24,7 +24,7 @@ Friend Class ServiceHost
         GameData.SetVisibility(GameData.Visibility.Value3)
         EmptyCacheMarker.PrepareStart()
 
-        If Not ValueComparer.ij() Then
+        If Not ValueComparer.CanStartService() Then
             _failedInit = True
             ' 終了コード設定
             Me.ExitCode = GlobalState.GetLastError()
