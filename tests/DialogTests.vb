@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports RENVEDOR.Common.RENVEDORDefine
 Imports Xunit
 
-''' <summary>App's message dialog (FormSlotTwo) and file compare dialog (FormSlotThree).</summary>
+''' <summary>App's message dialog (MessageDialog) and file compare dialog (FormSlotThree).</summary>
 Public Class DialogTests
 
     Private ReadOnly _notified As New List(Of MessageKind)
@@ -13,7 +13,7 @@ Public Class DialogTests
     End Sub
 
     Private Class EscapeMessage
-        Inherits FormSlotTwo
+        Inherits MessageDialog
         Public Sub New()
             MyBase.New(LangMessageIds.CheckLogoff, MsgBoxStyle.YesNo, MessageIconKind.None)
         End Sub
@@ -43,7 +43,7 @@ Public Class DialogTests
         AddHandler AppMain.MessageNotified, AddressOf OnNotified
         Try
             ' Input is an Information message: OkOnly shows image 1 and a single OK button.
-            Using dialog As New FormSlotTwo(LangMessageIds.Input, MsgBoxStyle.OkOnly, MessageIconKind.None)
+            Using dialog As New MessageDialog(LangMessageIds.Input, MsgBoxStyle.OkOnly, MessageIconKind.None)
                 dialog.Show()
                 Assert.Equal("Check", dialog.Text)
                 Assert.Equal("Input", dialog.txtMessage.Text)
@@ -54,15 +54,15 @@ Public Class DialogTests
                 Assert.Same(dialog.btnSelect2, dialog.ActiveControl)
             End Using
             ' ConfirmCancelWizard is a Question message with default button 1: image 2, No focused.
-            Using dialog As New FormSlotTwo(LangMessageIds.ConfirmCancelWizard, MsgBoxStyle.YesNo, MessageIconKind.None)
+            Using dialog As New MessageDialog(LangMessageIds.ConfirmCancelWizard, MsgBoxStyle.YesNo, MessageIconKind.None)
                 dialog.Show()
                 Assert.Same(Image(2), dialog.imgIcon.Image)
                 Assert.Same(dialog.btnSelect2, dialog.ActiveControl)
             End Using
             ' NotExists is a Warning message: image 3, Yes and No, Yes focused (default button 0).
-            Using dialog As New FormSlotTwo(LangMessageIds.NotExists, MsgBoxStyle.YesNo, MessageIconKind.None)
+            Using dialog As New MessageDialog(LangMessageIds.NotExists, MsgBoxStyle.YesNo, MessageIconKind.None)
                 Dim seen As Object() = Nothing
-                Using ActOn(Of FormSlotTwo)(Sub(d)
+                Using ActOn(Of MessageDialog)(Sub(d)
                                                 seen = {d.imgIcon.Image, d.btnSelect1.Text, d.btnSelect2.Text, d.ActiveControl}
                                                 d.btnSelect2.PerformClick()
                                             End Sub)

@@ -63,7 +63,7 @@ Partial Class FormSlotThree
         ' entry is read below for LastWriteTime, so GetEntryInfo must fill it before that point.
         Dim entry As ItemEntry = Nothing
 
-        ' Unlike FormSlotTwo, the Load event is raised before the compare table is checked.
+        ' Unlike MessageDialog, the Load event is raised before the compare table is checked.
         MyBase.OnLoad(e)
 
         ' The dialog bails out only when the compare table is both unloaded and marked Failed. Any

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class FormSlotTwo
+Partial Class MessageDialog
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
@@ -59,7 +59,7 @@ Partial Class FormSlotTwo
         Me.btnSelect1.TabIndex = 0
         Me.btnSelect1.Visible = False
         '
-        'FormSlotTwo
+        'MessageDialog
         '
         Me.ClientSize = New System.Drawing.Size(374, 142)
         Me.Controls.Add(Me.btnSelect1)
@@ -70,7 +70,7 @@ Partial Class FormSlotTwo
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "FormSlotTwo"
+        Me.Name = "MessageDialog"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         CType(Me.imgIcon, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1,6 +1,6 @@
 Imports RENVEDOR.Common.RENVEDORDefine
 
-Partial Class FormSlotTwo
+Partial Class MessageDialog
     Inherits System.Windows.Forms.Form
 
 #Region "変数"
@@ -41,7 +41,7 @@ Partial Class FormSlotTwo
     ''' <returns>OK, Yes, No (Escape なら Cancel)</returns>
     '''=========================================================================
     Friend Shared Function ShowMessage(ByVal id As LangMessageIds, ByVal buttons As MsgBoxStyle, ByVal icon As MessageIconKind) As DialogResult
-        Using dialog As New FormSlotTwo(id, buttons, icon)
+        Using dialog As New MessageDialog(id, buttons, icon)
             Return dialog.ShowDialog()
         End Using
     End Function
