@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports RENVEDOR.Common.RENVEDORDefine
 Imports Xunit
 
-''' <summary>App's message dialog (MessageDialog) and file compare dialog (FormSlotThree).</summary>
+''' <summary>App's message dialog (MessageDialog) and file compare dialog (FileCompareDialog).</summary>
 Public Class DialogTests
 
     Private ReadOnly _notified As New List(Of MessageKind)
@@ -24,7 +24,7 @@ Public Class DialogTests
     End Class
 
     Private Class EscapeCompare
-        Inherits FormSlotThree
+        Inherits FileCompareDialog
         Public Sub New()
             MyBase.New("/nonexistent/a.txt", DateTime.Now)
         End Sub
@@ -87,7 +87,7 @@ Public Class DialogTests
         File.SetLastWriteTime(path, New DateTime(2020, 1, 2, 3, 4, 5))
         AddHandler AppMain.MessageNotified, AddressOf OnNotified
         Try
-            Using dialog As New FormSlotThree(path, newDate)
+            Using dialog As New FileCompareDialog(path, newDate)
                 dialog.Show()
                 Assert.Equal("Overwrite", dialog.Text)
                 Assert.Equal(New String() {"Yes", "Overwrite all", "No", "No to all", "Cancel"}, _
@@ -103,9 +103,9 @@ Public Class DialogTests
             Dim choices As ComparingUserSelect() = {ComparingUserSelect.YES, ComparingUserSelect.ALL_OVERWRITE, _
                 ComparingUserSelect.NO, ComparingUserSelect.ALL_NO, ComparingUserSelect.CANCEL}
             For i As Integer = 0 To 4
-                Using dialog As New FormSlotThree(path, newDate)
+                Using dialog As New FileCompareDialog(path, newDate)
                     Dim button As Button = {dialog.btnSelect1, dialog.btnSelect2, dialog.btnSelect3, dialog.btnSelect4, dialog.btnSelect5}(i)
-                    Using ActOn(Of FormSlotThree)(Sub(d) button.PerformClick())
+                    Using ActOn(Of FileCompareDialog)(Sub(d) button.PerformClick())
                         Assert.Equal(If(i = 4, DialogResult.Cancel, DialogResult.OK), dialog.ShowDialog())
                     End Using
                     Assert.Equal(choices(i), dialog.UserSelect)
@@ -121,7 +121,7 @@ Public Class DialogTests
             Dim requests As Integer = AppMain.GetController().RequestCount
             SessionCacheRegistry.SetState(TableKey.Compare, CacheState.Failed)
             Try
-                Using dialog As New FormSlotThree(path, newDate)
+                Using dialog As New FileCompareDialog(path, newDate)
                     dialog.Show()
                     Assert.Equal("lblMessage", dialog.lblMessage.Text)
                 End Using

@@ -138,7 +138,7 @@ Partial Class MessageDialog
             ' With DialogResult set, clicking the button closes a modal dialog and returns that
             ' result.
             btnSelect2.DialogResult = DialogResult.OK
-            ' These labels and suffixes are shared with FormSlotThree's buttons, so a change to
+            ' These labels and suffixes are shared with FileCompareDialog's buttons, so a change to
             ' either text shows in both dialogs.
             btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 16) & _
                               StringTable.TextAt1902Len10()

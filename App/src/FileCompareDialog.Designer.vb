@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class FormSlotThree
+Partial Class FileCompareDialog
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
@@ -23,7 +23,7 @@ Partial Class FormSlotThree
         Me.btnSelect4 = New System.Windows.Forms.Button
         Me.imgIcon = New System.Windows.Forms.PictureBox
         Me.lblMessage = New System.Windows.Forms.Label
-        Me.label1 = New System.Windows.Forms.Label
+        Me.lblOldFileMessage = New System.Windows.Forms.Label
         Me.imgIconOldFile = New System.Windows.Forms.PictureBox
         Me.lblOldFileInfo = New System.Windows.Forms.Label
         Me.lblNewFileInfo = New System.Windows.Forms.Label
@@ -52,12 +52,12 @@ Partial Class FormSlotThree
         Me.lblMessage.Size = New System.Drawing.Size(420, 34)
         Me.lblMessage.Text = "lblMessage"
         '
-        'label1
+        'lblOldFileMessage
         '
-        Me.label1.Location = New System.Drawing.Point(12, 56)
-        Me.label1.Name = "label1"
-        Me.label1.Size = New System.Drawing.Size(460, 16)
-        Me.label1.Text = "label1"
+        Me.lblOldFileMessage.Location = New System.Drawing.Point(12, 56)
+        Me.lblOldFileMessage.Name = "lblOldFileMessage"
+        Me.lblOldFileMessage.Size = New System.Drawing.Size(460, 16)
+        Me.lblOldFileMessage.Text = "lblOldFileMessage"
         '
         'imgIconOldFile
         '
@@ -134,7 +134,7 @@ Partial Class FormSlotThree
         Me.btnSelect5.TabIndex = 4
         Me.btnSelect5.Text = "btnSelect5"
         '
-        'FormSlotThree
+        'FileCompareDialog
         '
         Me.ClientSize = New System.Drawing.Size(490, 198)
         Me.Controls.Add(Me.btnSelect5)
@@ -146,7 +146,7 @@ Partial Class FormSlotThree
         Me.Controls.Add(Me.lblNewFileInfo)
         Me.Controls.Add(Me.lblOldFileInfo)
         Me.Controls.Add(Me.imgIconOldFile)
-        Me.Controls.Add(Me.label1)
+        Me.Controls.Add(Me.lblOldFileMessage)
         Me.Controls.Add(Me.lblMessage)
         Me.Controls.Add(Me.imgIcon)
         Me.Controls.Add(Me.btnSelect4)
@@ -154,10 +154,10 @@ Partial Class FormSlotThree
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "FormSlotThree"
+        Me.Name = "FileCompareDialog"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "FormSlotThree"
+        Me.Text = "FileCompareDialog"
         CType(Me.imgIcon, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.imgIconOldFile, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.imgIconNewFile, System.ComponentModel.ISupportInitialize).EndInit()
@@ -168,7 +168,7 @@ Partial Class FormSlotThree
     Friend WithEvents btnSelect4 As System.Windows.Forms.Button
     Friend imgIcon As System.Windows.Forms.PictureBox
     Friend lblMessage As System.Windows.Forms.Label
-    Friend label1 As System.Windows.Forms.Label
+    Friend lblOldFileMessage As System.Windows.Forms.Label
     Friend imgIconOldFile As System.Windows.Forms.PictureBox
     Friend lblOldFileInfo As System.Windows.Forms.Label
     Friend lblNewFileInfo As System.Windows.Forms.Label

@@ -1,4 +1,4 @@
-Partial Class FormSlotThree
+Partial Class FileCompareDialog
     Inherits System.Windows.Forms.Form
 
 #Region "変数"
@@ -45,7 +45,7 @@ Partial Class FormSlotThree
     ''' 上書き確認ダイアログを表示し、ユーザーの選択区分を返す
     ''' </summary>
     Friend Shared Function ShowCompare(ByVal filePath As String, ByVal newFileDate As DateTime) As ComparingUserSelect
-        Using dialog As New FormSlotThree(filePath, newFileDate)
+        Using dialog As New FileCompareDialog(filePath, newFileDate)
             dialog.ShowDialog()
             Return dialog.UserSelect
         End Using
@@ -89,7 +89,7 @@ Partial Class FormSlotThree
         lblMessage.Text = ValueComparison.FormatText(SessionCacheRegistry.GetText(RowKey.Message, 130), _
                                                      New String() {FlagHelpers.GetPathPart(filePath, PathPart.Folder, False, "\"c), _
                                                                    FlagHelpers.GetPathPart(filePath, PathPart.FileName, True, "\"c)})
-        label1.Text = SessionCacheRegistry.GetText(RowKey.Text, 281)
+        lblOldFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, 281)
         lblNewFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, 282)
 
         btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, 17) & StringTable.SuffixText()
