@@ -1,3 +1,5 @@
+Imports RENVEDOR.Common.RENVEDORDefine
+
 Partial Class FileCompareDialog
     Inherits System.Windows.Forms.Form
 
@@ -77,7 +79,7 @@ Partial Class FileCompareDialog
         End If
 
         Me.Icon = WindowResource.GetFormIcon()
-        Me.Text = SessionCacheRegistry.GetText(RowKey.Text, 280)
+        Me.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.OverWrite)
 
         imgIcon.Image = CType(SessionCacheRegistry.GetItem(RowKey.Image, _
                                                            2, _
@@ -86,32 +88,32 @@ Partial Class FileCompareDialog
                                                            0), System.Drawing.Image)
         ' The message receives two parts of filePath, its folder and its file name, both split at
         ' backslashes.
-        lblMessage.Text = ValueComparison.FormatText(SessionCacheRegistry.GetText(RowKey.Message, 130), _
+        lblMessage.Text = ValueComparison.FormatText(SessionCacheRegistry.GetText(RowKey.Message, LangMessageIds.CheckExistFile2), _
                                                      New String() {FlagHelpers.GetPathPart(filePath, PathPart.Folder, False, "\"c), _
                                                                    FlagHelpers.GetPathPart(filePath, PathPart.FileName, True, "\"c)})
-        lblOldFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, 281)
-        lblNewFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, 282)
+        lblOldFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.OriginalFile)
+        lblNewFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.NewFileOverWrite)
 
-        btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, 17) & StringTable.SuffixText()
-        btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 283) & StringTable.TextAt1416Len10()
-        btnSelect3.Text = SessionCacheRegistry.GetText(RowKey.Text, 18) & StringTable.TextAt1508Len10()
-        btnSelect4.Text = SessionCacheRegistry.GetText(RowKey.Text, 284) & StringTable.TextAt1902Len10()
+        btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.Yes) & StringTable.SuffixText()
+        btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.AllOverWrite) & StringTable.TextAt1416Len10()
+        btnSelect3.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.No) & StringTable.TextAt1508Len10()
+        btnSelect4.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.AllNo) & StringTable.TextAt1902Len10()
         ' This is the only one of the five buttons with no suffix appended.
-        btnSelect5.Text = SessionCacheRegistry.GetText(RowKey.Text, 47)
+        btnSelect5.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.Cancel)
 
         ' 既存ファイルの情報
         FlagHelpers.GetEntryInfo(FlagHelpers.ToFullPath(filePath), entry, EntryInfoKind.Full, False)
         ' The same path gives both icons. False marks the existing file and True the new one.
         imgIconOldFile.Image = FileIconHelper.GetFileIcon(filePath, False)
-        lblOldFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, 26) & _
+        lblOldFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.UpdateDateTime) & _
                               CStr(LabelSeparator) & _
                               CStr(LabelSpacer) & _
                               entry.LastWriteTime.ToString(SessionCacheRegistry.GetText(RowKey.Format, 2))
 
         ' 新しいファイルの情報
         imgIconNewFile.Image = FileIconHelper.GetFileIcon(filePath, True)
-        ' Both date labels use text 26 and format 2, so the two times line up for comparison.
-        lblNewFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, 26) & _
+        ' Both date labels use UpdateDateTime and format 2, so the two times line up for comparison.
+        lblNewFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.UpdateDateTime) & _
                               CStr(LabelSeparator) & _
                               CStr(LabelSpacer) & _
                               newFileDate.ToString(SessionCacheRegistry.GetText(RowKey.Format, 2))

@@ -33,7 +33,7 @@ Partial Class MessageDialog
         messageId = id
         uiButton = buttons
         uiIcon = icon
-        txtMessage.Text = SessionCacheRegistry.GetText(RowKey.Message, CShort(id))
+        txtMessage.Text = SessionCacheRegistry.GetText(RowKey.Message, id)
     End Sub
 
     '''=========================================================================
@@ -60,7 +60,7 @@ Partial Class MessageDialog
         ' it, and an icon value that matches no case leaves both icoType and the image untouched.
         Dim icoType As MessageKind = MessageKind.Information
         message = CType(SessionCacheRegistry.GetItem(RowKey.MessageDefinition, _
-                                                     CShort(messageId), _
+                                                     messageId, _
                                                      TableKey.Default, _
                                                      -1, _
                                                      0), MessageInfo)
@@ -72,7 +72,7 @@ Partial Class MessageDialog
         ' フォームアイコンの設定
         Me.Icon = WindowResource.GetFormIcon()
         ' フォームタイトルの設定
-        Me.Text = SessionCacheRegistry.GetText(RowKey.Text, 15)
+        Me.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.Check)
 
         ' アイコンが未設定ならデフォルト値を設定
         If message.Icon = MessageIconKind.None Then
@@ -140,7 +140,7 @@ Partial Class MessageDialog
             btnSelect2.DialogResult = DialogResult.OK
             ' These labels and suffixes are shared with FileCompareDialog's buttons, so a change to
             ' either text shows in both dialogs.
-            btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 16) & _
+            btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.OK) & _
                               StringTable.TextAt1902Len10()
             btnSelect2.Focus()
         ElseIf uiButton = MsgBoxStyle.YesNo Then
@@ -152,9 +152,9 @@ Partial Class MessageDialog
             btnSelect1.DialogResult = DialogResult.Yes
             btnSelect2.DialogResult = DialogResult.No
 
-            btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, 17) & _
+            btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.Yes) & _
                               StringTable.SuffixText()
-            btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 18) & _
+            btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.No) & _
                               StringTable.TextAt1508Len10()
 
             ' デフォルトボタンを選択
