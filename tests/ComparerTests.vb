@@ -83,25 +83,25 @@ Public Class ComparerTests
         Dim tables As ITrackedDictionary(Of Short, String)() = {New TrackedDictionary(Of Short, String)(), New TrackedSortedDictionary(Of Short, String)()}
         For Each table As ITrackedDictionary(Of Short, String) In tables
             ' Before tracking, the pairs do nothing.
-            table.SuspendLevelTwo()
-            table.SuspendLevelOne()
+            table.EnterUpdate()
+            table.EnterShared()
             table.IsTracking = True
             table.IsTracking = False
             Assert.True(table.IsTracking)
 
-            table.SuspendLevelOne()
-            table.SuspendLevelOne()
-            table.ResumeLevelOne()
-            table.ResumeLevelOne()
+            table.EnterShared()
+            table.EnterShared()
+            table.LeaveShared()
+            table.LeaveShared()
 
             ' The update hold keeps another thread's shared hold waiting until it is released.
-            table.SuspendLevelTwo()
+            table.EnterUpdate()
             Dim reader As Task = Task.Run(Sub()
-                                              table.SuspendLevelOne()
-                                              table.ResumeLevelOne()
+                                              table.EnterShared()
+                                              table.LeaveShared()
                                           End Sub)
             Assert.False(reader.Wait(300))
-            table.ResumeLevelTwo()
+            table.LeaveUpdate()
             Assert.True(reader.Wait(5000))
         Next
     End Sub

@@ -148,10 +148,10 @@ Friend Interface ITrackedDictionary(Of TKey, TValue)
   Inherits IKeyedCollection(Of TKey, TValue)
 
   Property IsTracking As Boolean
-  Sub SuspendLevelTwo()
-  Sub ResumeLevelTwo()
-  Sub SuspendLevelOne()
-  Sub ResumeLevelOne()
+  Sub EnterUpdate()
+  Sub LeaveUpdate()
+  Sub EnterShared()
+  Sub LeaveShared()
   Property TrackingVersion As Integer
 End Interface
 

@@ -72,11 +72,11 @@ Friend Class SessionCacheRegistry
     Dim table As ITrackedDictionary(Of Short, String) = Nothing
     Dim text As String = Nothing
     If s_tableTexts.TryGetValue(TableKey.Default, texts) AndAlso texts.TryGetValue(CShort(kind), table) Then
-      table.SuspendLevelOne()
+      table.EnterShared()
       Try
         If table.ContainsKey(id) Then text = table.Item(id)
       Finally
-        table.ResumeLevelOne()
+        table.LeaveShared()
       End Try
     End If
     Return If(text, String.Empty)

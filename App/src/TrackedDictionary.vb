@@ -3,7 +3,7 @@ Friend Class TrackedDictionary(Of TKey, TValue)
   Implements ITrackedDictionary(Of TKey, TValue)
 
   Private m_isTracking As Boolean
-  Private m_changeLog As SessionCache
+  Private m_lock As SessionCache
   Private m_trackingVersion As Integer
 
   Public Sub New()
@@ -16,40 +16,40 @@ Friend Class TrackedDictionary(Of TKey, TValue)
     End Get
     Set(ByVal value As Boolean)
       ' Tracking can only be turned on. Setting False is ignored, and setting True again keeps the
-      ' current log instead of starting a new one.
+      ' current lock instead of making a new one.
       If value AndAlso Not m_isTracking Then
         m_isTracking = True
-        m_changeLog = New SessionCache()
+        m_lock = New SessionCache()
       End If
     End Set
   End Property
 
   ''' <summary>
-  ''' Level two takes the update hold (Enter and Leave), while level one takes the shared hold
+  ''' EnterUpdate takes the update hold (Enter and Leave), while EnterShared takes the shared hold
   ''' (BeginAccess and EndAccess), on the same lock helper.
   ''' </summary>
-  Public Sub SuspendLevelTwo() Implements ITrackedDictionary(Of TKey, TValue).SuspendLevelTwo
-    ' This does nothing until tracking is on, so m_changeLog is never used while it is Nothing.
+  Public Sub EnterUpdate() Implements ITrackedDictionary(Of TKey, TValue).EnterUpdate
+    ' This does nothing until tracking is on, so m_lock is never used while it is Nothing.
     If m_isTracking Then
-      m_changeLog.Enter(GameData.AccountStatus.Update)
+      m_lock.Enter(GameData.AccountStatus.Update)
     End If
   End Sub
 
-  Public Sub ResumeLevelTwo() Implements ITrackedDictionary(Of TKey, TValue).ResumeLevelTwo
+  Public Sub LeaveUpdate() Implements ITrackedDictionary(Of TKey, TValue).LeaveUpdate
     If m_isTracking Then
-      m_changeLog.Leave(GameData.AccountStatus.Update)
+      m_lock.Leave(GameData.AccountStatus.Update)
     End If
   End Sub
 
-  Public Sub SuspendLevelOne() Implements ITrackedDictionary(Of TKey, TValue).SuspendLevelOne
+  Public Sub EnterShared() Implements ITrackedDictionary(Of TKey, TValue).EnterShared
     If m_isTracking Then
-      m_changeLog.BeginAccess(GameData.AccountStatus.Shared)
+      m_lock.BeginAccess(GameData.AccountStatus.Shared)
     End If
   End Sub
 
-  Public Sub ResumeLevelOne() Implements ITrackedDictionary(Of TKey, TValue).ResumeLevelOne
+  Public Sub LeaveShared() Implements ITrackedDictionary(Of TKey, TValue).LeaveShared
     If m_isTracking Then
-      m_changeLog.EndAccess(GameData.AccountStatus.Shared)
+      m_lock.EndAccess(GameData.AccountStatus.Shared)
     End If
   End Sub
 

@@ -3,59 +3,55 @@ Friend Class TrackedSortedDictionary(Of TKey, TValue)
   Implements ITrackedDictionary(Of TKey, TValue)
 
   Private m_isTracking As Boolean
-  Private m_changeLog As SessionCache
+  Private m_lock As SessionCache
   Private m_trackingVersion As Integer
 
   Public Sub New()
     MyBase.New(False)
   End Sub
 
-  ''' <summary>
-  ''' The property and method names differ from TrackedDictionary, but they implement the same
-  ''' interface members. Callers using ITrackedDictionary see the same behavior.
-  ''' </summary>
-  Public Property IsSortedTracking As Boolean Implements ITrackedDictionary(Of TKey, TValue).IsTracking
+  Public Property IsTracking As Boolean Implements ITrackedDictionary(Of TKey, TValue).IsTracking
     Get
       Return m_isTracking
     End Get
     Set(ByVal value As Boolean)
-      ' This can only be turned on. False is ignored, and a repeated True keeps the existing log.
+      ' This can only be turned on. False is ignored, and a repeated True keeps the existing lock.
       If value AndAlso Not m_isTracking Then
         m_isTracking = True
-        m_changeLog = New SessionCache()
+        m_lock = New SessionCache()
       End If
     End Set
   End Property
 
-  Public Sub SuspendSortedLevelTwo() Implements ITrackedDictionary(Of TKey, TValue).SuspendLevelTwo
-    ' These calls do nothing until tracking is on, because m_changeLog is Nothing before then.
+  Public Sub EnterUpdate() Implements ITrackedDictionary(Of TKey, TValue).EnterUpdate
+    ' These calls do nothing until tracking is on, because m_lock is Nothing before then.
     If m_isTracking Then
-      m_changeLog.Enter(GameData.AccountStatus.Update)
+      m_lock.Enter(GameData.AccountStatus.Update)
     End If
   End Sub
 
-  Public Sub ResumeSortedLevelTwo() Implements ITrackedDictionary(Of TKey, TValue).ResumeLevelTwo
+  Public Sub LeaveUpdate() Implements ITrackedDictionary(Of TKey, TValue).LeaveUpdate
     If m_isTracking Then
-      m_changeLog.Leave(GameData.AccountStatus.Update)
+      m_lock.Leave(GameData.AccountStatus.Update)
     End If
   End Sub
 
-  Public Sub SuspendSortedLevelOne() Implements ITrackedDictionary(Of TKey, TValue).SuspendLevelOne
+  Public Sub EnterShared() Implements ITrackedDictionary(Of TKey, TValue).EnterShared
     If m_isTracking Then
-      m_changeLog.BeginAccess(GameData.AccountStatus.Shared)
+      m_lock.BeginAccess(GameData.AccountStatus.Shared)
     End If
   End Sub
 
-  Public Sub ResumeSortedLevelOne() Implements ITrackedDictionary(Of TKey, TValue).ResumeLevelOne
+  Public Sub LeaveShared() Implements ITrackedDictionary(Of TKey, TValue).LeaveShared
     If m_isTracking Then
-      m_changeLog.EndAccess(GameData.AccountStatus.Shared)
+      m_lock.EndAccess(GameData.AccountStatus.Shared)
     End If
   End Sub
 
   ''' <summary>
   ''' The value is stored as given, and nothing here changes it.
   ''' </summary>
-  Public Property SortedTrackingVersion As Integer Implements ITrackedDictionary(Of TKey, TValue).TrackingVersion
+  Public Property TrackingVersion As Integer Implements ITrackedDictionary(Of TKey, TValue).TrackingVersion
     Get
       Return m_trackingVersion
     End Get
