@@ -1,6 +1,5 @@
 Imports RENVEDOR.Common.RENVEDORDefine
 Imports System.IO
-Imports RENVEDOR.Common.Diagnostics.ErrorHandling
 
 #Region "구조체"
 

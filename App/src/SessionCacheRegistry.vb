@@ -34,10 +34,10 @@ Friend Class SessionCacheRegistry
         Do While reader.Peek() >= 0
           fields = reader.ReadLine().Split(ControlChars.Tab)
           If fields.Length < 3 OrElse Not [Enum].TryParse(fields(0), kind) Then Continue Do
-          If Not texts.TryGetValue(CShort(kind), table) Then
+          If Not texts.TryGetValue(kind, table) Then
             table = New TrackedDictionary(Of Short, String)()
             table.IsTracking = True
-            texts.Add(CShort(kind), table)
+            texts.Add(kind, table)
           End If
           table.Add(CShort(fields(1)), fields(2))
           If fields.Length >= 5 Then
@@ -71,7 +71,7 @@ Friend Class SessionCacheRegistry
     Dim texts As DisposableDictionary(Of Short, ITrackedDictionary(Of Short, String)) = Nothing
     Dim table As ITrackedDictionary(Of Short, String) = Nothing
     Dim text As String = Nothing
-    If s_tableTexts.TryGetValue(TableKey.Default, texts) AndAlso texts.TryGetValue(CShort(kind), table) Then
+    If s_tableTexts.TryGetValue(TableKey.Default, texts) AndAlso texts.TryGetValue(kind, table) Then
       table.EnterShared()
       Try
         If table.ContainsKey(id) Then text = table.Item(id)

@@ -51,7 +51,7 @@ Friend Class ValueComparison
   Public Shared Function FormatText(ByVal template As String, ByVal args As String()) As String
     If template Is Nothing Then Return String.Empty
     If args Is Nothing Then Return template
-    Return String.Format(template, CType(args, Object()))
+    Return String.Format(template, args)
   End Function
 
 End Class
