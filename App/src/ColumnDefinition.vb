@@ -2,13 +2,10 @@ Imports RENVEDOR.Common.RENVEDORDefine
 
 Friend Class ColumnDefinition
 
-  ''' <summary>
-  ''' Both index and ordinal are Short, which caps them at 32767.
-  ''' </summary>
-  Private m_index As Short
-  Private m_ordinal As Short
+  Private m_id As Short
+  Private m_size As Short
   Private m_dataType As DataTypes
-  Private m_isKey As Boolean
+  Private m_isTracked As Boolean
   Private m_defaultValue As Object
 
   ''' <summary>
@@ -16,10 +13,10 @@ Friend Class ColumnDefinition
   ''' </summary>
   Public Property Id() As Short
     Get
-      Return m_index
+      Return m_id
     End Get
     Set(ByVal value As Short)
-      m_index = value
+      m_id = value
     End Set
   End Property
 
@@ -28,10 +25,10 @@ Friend Class ColumnDefinition
   ''' </summary>
   Public Property Size() As Short
     Get
-      Return m_ordinal
+      Return m_size
     End Get
     Set(ByVal value As Short)
-      m_ordinal = value
+      m_size = value
     End Set
   End Property
 
@@ -47,12 +44,12 @@ Friend Class ColumnDefinition
   ''' <summary>
   ''' A tracked field: the record set disposes a value of it that an edit replaces.
   ''' </summary>
-  Public Property IsKey() As Boolean
+  Public Property IsTracked() As Boolean
     Get
-      Return m_isKey
+      Return m_isTracked
     End Get
     Set(ByVal value As Boolean)
-      m_isKey = value
+      m_isTracked = value
     End Set
   End Property
 

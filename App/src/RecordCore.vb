@@ -11,14 +11,14 @@ Friend Module RecordCore
 
     ''' <summary>
     ''' Appends a field to the catalog and maps its (Id, Size) key to the catalog index. A tracked
-    ''' field (IsKey) gets a history entry; clearTracked first clears the flag on the caller's object.
+    ''' field (IsTracked) gets a history entry; clearTracked first clears the flag on the caller's object.
     ''' </summary>
     Friend Sub AddField(ByVal catalog As BufferList(Of ColumnDefinition), ByVal keyMap As ArrayMap(Of GameData.SizePair, Integer), _
                         ByRef tracked As BufferList(Of GameData.SkillEntry), ByVal field As ColumnDefinition, ByVal clearTracked As Boolean)
-        If clearTracked AndAlso field.IsKey Then
-            field.IsKey = False
+        If clearTracked AndAlso field.IsTracked Then
+            field.IsTracked = False
         End If
-        If field.IsKey Then
+        If field.IsTracked Then
             Dim entry As GameData.SkillEntry
             If tracked Is Nothing Then
                 tracked = New BufferList(Of GameData.SkillEntry)(False)
@@ -37,7 +37,7 @@ Friend Module RecordCore
         field.Id = id
         field.Size = subKey
         field.DataType = dataType
-        field.IsKey = tracked
+        field.IsTracked = tracked
         Return field
     End Function
 
