@@ -62,18 +62,18 @@ Friend Class FlagHelpers
 
   ''' <summary>
   ''' The part of path before (Folder) or after (FileName) its last separator; a path without the
-  ''' separator is all file name. flag keeps the separator on a Folder and the extension on a
+  ''' separator is all file name. keepEnding keeps the separator on a Folder and the extension on a
   ''' FileName.
   ''' </summary>
-  Public Shared Function GetPathPart(ByVal path As String, ByVal part As PathPart, ByVal flag As Boolean, ByVal separator As Char) As String
+  Public Shared Function GetPathPart(ByVal path As String, ByVal part As PathPart, ByVal keepEnding As Boolean, ByVal separator As Char) As String
     If path Is Nothing Then Return String.Empty
     Dim pos As Integer = path.LastIndexOf(separator)
     If part = PathPart.Folder Then
       If pos < 0 Then Return String.Empty
-      Return path.Substring(0, If(flag, pos + 1, pos))
+      Return path.Substring(0, If(keepEnding, pos + 1, pos))
     End If
     Dim name As String = path.Substring(pos + 1)
-    If Not flag AndAlso name.LastIndexOf("."c) > 0 Then name = name.Substring(0, name.LastIndexOf("."c))
+    If Not keepEnding AndAlso name.LastIndexOf("."c) > 0 Then name = name.Substring(0, name.LastIndexOf("."c))
     Return name
   End Function
 
@@ -254,29 +254,29 @@ Friend Class NameComparer
     Return String.Compare(x.Name, y.Name, StringComparison.OrdinalIgnoreCase)
   End Function
 
-  Public Function Compare(ByVal io1 As ItemEntry, ByVal io2 As ItemEntry) As Integer Implements IComparer(Of ItemEntry).Compare
-    Dim provider1Disconnected = FlagHelpers.HasFlag(io1.Status, FlagBits.COMMUNICATION_CLOSED)
-    Dim provider2Disconnected = FlagHelpers.HasFlag(io2.Status, FlagBits.COMMUNICATION_CLOSED)
+  Public Function Compare(ByVal x As ItemEntry, ByVal y As ItemEntry) As Integer Implements IComparer(Of ItemEntry).Compare
+    Dim xClosed = FlagHelpers.HasFlag(x.Status, FlagBits.COMMUNICATION_CLOSED)
+    Dim yClosed = FlagHelpers.HasFlag(y.Status, FlagBits.COMMUNICATION_CLOSED)
 
     ' A closed item sorts before an open one. When both are closed or both are open, the name
     ' decides.
-    If provider1Disconnected Then
-      If Not provider2Disconnected Then
+    If xClosed Then
+      If Not yClosed Then
         Return -1
       End If
     Else
-      If provider2Disconnected Then Return 1
+      If yClosed Then Return 1
     End If
 
-    Return String.Compare(io1.Name, io2.Name, StringComparison.OrdinalIgnoreCase)
+    Return String.Compare(x.Name, y.Name, StringComparison.OrdinalIgnoreCase)
   End Function
 
-  Public Function Compare(ByVal io1 As SortEntry, ByVal io2 As SortEntry) As Integer Implements IComparer(Of SortEntry).Compare
+  Public Function Compare(ByVal x As SortEntry, ByVal y As SortEntry) As Integer Implements IComparer(Of SortEntry).Compare
     ' A lower Order comes first.
-    Dim order As Integer = io1.Order.CompareTo(io2.Order)
+    Dim order As Integer = x.Order.CompareTo(y.Order)
     If order <> 0 Then Return order
 
-    Return String.Compare(io1.Name, io2.Name, StringComparison.OrdinalIgnoreCase)
+    Return String.Compare(x.Name, y.Name, StringComparison.OrdinalIgnoreCase)
   End Function
 
 End Class
@@ -286,7 +286,6 @@ Friend Class IntOrStringComparer
   Implements IComparer(Of String)
 
   Public Function Compare(ByVal x As Integer, ByVal y As Integer) As Integer Implements System.Collections.Generic.IComparer(Of Integer).Compare
-    ' The result is negative when x is smaller.
     Return x.CompareTo(y)
   End Function
 
