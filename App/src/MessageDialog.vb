@@ -135,8 +135,6 @@ Partial Class MessageDialog
         If uiButton = MsgBoxStyle.OkOnly Then
             ' ok
             btnSelect2.Visible = True
-            ' With DialogResult set, clicking the button closes a modal dialog and returns that
-            ' result.
             btnSelect2.DialogResult = DialogResult.OK
             ' These labels and suffixes are shared with FileCompareDialog's buttons, so a change to
             ' either text shows in both dialogs.
