@@ -106,16 +106,16 @@ Partial Class FileCompareDialog
         ' The same path gives both icons. False marks the existing file and True the new one.
         imgIconOldFile.Image = FileIconHelper.GetFileIcon(filePath, False)
         lblOldFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.UpdateDateTime) & _
-                              CStr(LabelSeparator) & _
-                              CStr(LabelSpacer) & _
+                              LabelSeparator & _
+                              LabelSpacer & _
                               entry.LastWriteTime.ToString(SessionCacheRegistry.GetText(RowKey.Format, 2))
 
         ' 新しいファイルの情報
         imgIconNewFile.Image = FileIconHelper.GetFileIcon(filePath, True)
         ' Both date labels use UpdateDateTime and format 2, so the two times line up for comparison.
         lblNewFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.UpdateDateTime) & _
-                              CStr(LabelSeparator) & _
-                              CStr(LabelSpacer) & _
+                              LabelSeparator & _
+                              LabelSpacer & _
                               newFileDate.ToString(SessionCacheRegistry.GetText(RowKey.Format, 2))
 
         ' 新しい方の日時を赤で表示
