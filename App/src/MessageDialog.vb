@@ -1,6 +1,6 @@
 Imports RENVEDOR.Common.RENVEDORDefine
 
-Partial Class FormSlotTwo
+Partial Class MessageDialog
     Inherits System.Windows.Forms.Form
 
 #Region "変数"
@@ -33,7 +33,7 @@ Partial Class FormSlotTwo
         messageId = id
         uiButton = buttons
         uiIcon = icon
-        txtMessage.Text = SessionCacheRegistry.GetText(RowKey.Message, CShort(id))
+        txtMessage.Text = SessionCacheRegistry.GetText(RowKey.Message, id)
     End Sub
 
     '''=========================================================================
@@ -41,7 +41,7 @@ Partial Class FormSlotTwo
     ''' <returns>OK, Yes, No (Escape なら Cancel)</returns>
     '''=========================================================================
     Friend Shared Function ShowMessage(ByVal id As LangMessageIds, ByVal buttons As MsgBoxStyle, ByVal icon As MessageIconKind) As DialogResult
-        Using dialog As New FormSlotTwo(id, buttons, icon)
+        Using dialog As New MessageDialog(id, buttons, icon)
             Return dialog.ShowDialog()
         End Using
     End Function
@@ -60,7 +60,7 @@ Partial Class FormSlotTwo
         ' it, and an icon value that matches no case leaves both icoType and the image untouched.
         Dim icoType As MessageKind = MessageKind.Information
         message = CType(SessionCacheRegistry.GetItem(RowKey.MessageDefinition, _
-                                                     CShort(messageId), _
+                                                     messageId, _
                                                      TableKey.Default, _
                                                      -1, _
                                                      0), MessageInfo)
@@ -72,7 +72,7 @@ Partial Class FormSlotTwo
         ' フォームアイコンの設定
         Me.Icon = WindowResource.GetFormIcon()
         ' フォームタイトルの設定
-        Me.Text = SessionCacheRegistry.GetText(RowKey.Text, 15)
+        Me.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.Check)
 
         ' アイコンが未設定ならデフォルト値を設定
         If message.Icon = MessageIconKind.None Then
@@ -135,12 +135,10 @@ Partial Class FormSlotTwo
         If uiButton = MsgBoxStyle.OkOnly Then
             ' ok
             btnSelect2.Visible = True
-            ' With DialogResult set, clicking the button closes a modal dialog and returns that
-            ' result.
             btnSelect2.DialogResult = DialogResult.OK
-            ' These labels and suffixes are shared with FormSlotThree's buttons, so a change to
+            ' These labels and suffixes are shared with FileCompareDialog's buttons, so a change to
             ' either text shows in both dialogs.
-            btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 16) & _
+            btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.OK) & _
                               StringTable.TextAt1902Len10()
             btnSelect2.Focus()
         ElseIf uiButton = MsgBoxStyle.YesNo Then
@@ -152,9 +150,9 @@ Partial Class FormSlotTwo
             btnSelect1.DialogResult = DialogResult.Yes
             btnSelect2.DialogResult = DialogResult.No
 
-            btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, 17) & _
+            btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.Yes) & _
                               StringTable.SuffixText()
-            btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 18) & _
+            btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.No) & _
                               StringTable.TextAt1508Len10()
 
             ' デフォルトボタンを選択

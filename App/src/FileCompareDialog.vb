@@ -1,4 +1,6 @@
-Partial Class FormSlotThree
+Imports RENVEDOR.Common.RENVEDORDefine
+
+Partial Class FileCompareDialog
     Inherits System.Windows.Forms.Form
 
 #Region "変数"
@@ -45,7 +47,7 @@ Partial Class FormSlotThree
     ''' 上書き確認ダイアログを表示し、ユーザーの選択区分を返す
     ''' </summary>
     Friend Shared Function ShowCompare(ByVal filePath As String, ByVal newFileDate As DateTime) As ComparingUserSelect
-        Using dialog As New FormSlotThree(filePath, newFileDate)
+        Using dialog As New FileCompareDialog(filePath, newFileDate)
             dialog.ShowDialog()
             Return dialog.UserSelect
         End Using
@@ -63,7 +65,7 @@ Partial Class FormSlotThree
         ' entry is read below for LastWriteTime, so GetEntryInfo must fill it before that point.
         Dim entry As ItemEntry = Nothing
 
-        ' Unlike FormSlotTwo, the Load event is raised before the compare table is checked.
+        ' Unlike MessageDialog, the Load event is raised before the compare table is checked.
         MyBase.OnLoad(e)
 
         ' The dialog bails out only when the compare table is both unloaded and marked Failed. Any
@@ -77,7 +79,7 @@ Partial Class FormSlotThree
         End If
 
         Me.Icon = WindowResource.GetFormIcon()
-        Me.Text = SessionCacheRegistry.GetText(RowKey.Text, 280)
+        Me.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.OverWrite)
 
         imgIcon.Image = CType(SessionCacheRegistry.GetItem(RowKey.Image, _
                                                            2, _
@@ -86,34 +88,34 @@ Partial Class FormSlotThree
                                                            0), System.Drawing.Image)
         ' The message receives two parts of filePath, its folder and its file name, both split at
         ' backslashes.
-        lblMessage.Text = ValueComparison.FormatText(SessionCacheRegistry.GetText(RowKey.Message, 130), _
+        lblMessage.Text = ValueComparison.FormatText(SessionCacheRegistry.GetText(RowKey.Message, LangMessageIds.CheckExistFile2), _
                                                      New String() {FlagHelpers.GetPathPart(filePath, PathPart.Folder, False, "\"c), _
                                                                    FlagHelpers.GetPathPart(filePath, PathPart.FileName, True, "\"c)})
-        label1.Text = SessionCacheRegistry.GetText(RowKey.Text, 281)
-        lblNewFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, 282)
+        lblOldFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.OriginalFile)
+        lblNewFileMessage.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.NewFileOverWrite)
 
-        btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, 17) & StringTable.SuffixText()
-        btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, 283) & StringTable.TextAt1416Len10()
-        btnSelect3.Text = SessionCacheRegistry.GetText(RowKey.Text, 18) & StringTable.TextAt1508Len10()
-        btnSelect4.Text = SessionCacheRegistry.GetText(RowKey.Text, 284) & StringTable.TextAt1902Len10()
+        btnSelect1.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.Yes) & StringTable.SuffixText()
+        btnSelect2.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.AllOverWrite) & StringTable.TextAt1416Len10()
+        btnSelect3.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.No) & StringTable.TextAt1508Len10()
+        btnSelect4.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.AllNo) & StringTable.TextAt1902Len10()
         ' This is the only one of the five buttons with no suffix appended.
-        btnSelect5.Text = SessionCacheRegistry.GetText(RowKey.Text, 47)
+        btnSelect5.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.Cancel)
 
         ' 既存ファイルの情報
         FlagHelpers.GetEntryInfo(FlagHelpers.ToFullPath(filePath), entry, EntryInfoKind.Full, False)
         ' The same path gives both icons. False marks the existing file and True the new one.
         imgIconOldFile.Image = FileIconHelper.GetFileIcon(filePath, False)
-        lblOldFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, 26) & _
-                              CStr(LabelSeparator) & _
-                              CStr(LabelSpacer) & _
+        lblOldFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.UpdateDateTime) & _
+                              LabelSeparator & _
+                              LabelSpacer & _
                               entry.LastWriteTime.ToString(SessionCacheRegistry.GetText(RowKey.Format, 2))
 
         ' 新しいファイルの情報
         imgIconNewFile.Image = FileIconHelper.GetFileIcon(filePath, True)
-        ' Both date labels use text 26 and format 2, so the two times line up for comparison.
-        lblNewFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, 26) & _
-                              CStr(LabelSeparator) & _
-                              CStr(LabelSpacer) & _
+        ' Both date labels use UpdateDateTime and format 2, so the two times line up for comparison.
+        lblNewFileInfo.Text = SessionCacheRegistry.GetText(RowKey.Text, LangResourceIds.UpdateDateTime) & _
+                              LabelSeparator & _
+                              LabelSpacer & _
                               newFileDate.ToString(SessionCacheRegistry.GetText(RowKey.Format, 2))
 
         ' 新しい方の日時を赤で表示
