@@ -102,14 +102,14 @@ Public Class RecordSetTests
     Public Sub HoldsBlockOtherWritersUntilEnded(ByVal kind As String)
         Dim rs As IRecordSet = DirectCast(Fill(NewReader(kind), 1), IRecordSet)
         rs.IsLockEnabled = True
-        rs.BeginUpdate()
+        rs.BeginIndexing()
         rs.BeginSharedAccess()
         rs.Store(New ValueSequence(101, 2), False, False, False)
         Dim other As Task = Task.Run(Sub() rs.Store(New ValueSequence(102, 2), False, False, False))
         Assert.False(other.Wait(300))
         rs.EndSharedAccess()
         Assert.False(other.Wait(300))
-        rs.EndUpdate()
+        rs.EndIndexing()
         Assert.True(other.Wait(5000))
         Assert.Equal(3, rs.Length)
     End Sub

@@ -5,8 +5,8 @@ Friend Interface IKeyedMap(Of TKey, TValue)
     Inherits IKeyedCollection(Of TKey, TValue)
 
     Property IsLockEnabled() As Boolean
-    Sub BeginUpdate()
-    Sub EndUpdate()
+    Sub BeginIndexing()
+    Sub EndIndexing()
     Sub BeginSharedAccess()
     Sub EndSharedAccess()
 End Interface

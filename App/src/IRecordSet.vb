@@ -15,8 +15,8 @@ Friend Interface IRecordSet
     Function EndEdit(ByVal cancel As Boolean, ByVal unused As Boolean) As Integer
     Function Lookup(ByVal keys As Object(), ByVal defaultValue As Object) As Object
     Property Capacity() As Integer
-    Sub BeginUpdate()
-    Sub EndUpdate()
+    Sub BeginIndexing()
+    Sub EndIndexing()
     ReadOnly Property FlaggedColumns(ByVal withLock As Boolean) As DisposableDictionary(Of Integer, Integer())
     Sub MarkFieldCount()
     Sub BeginSharedAccess()

@@ -75,7 +75,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public ReadOnly Property FieldIndex(ByVal key As Short, ByVal subKey As Short) As Integer Implements IRecordReader.FindKeyIndex
+    Public ReadOnly Property FindKeyIndex(ByVal key As Short, ByVal subKey As Short) As Integer Implements IRecordReader.FindKeyIndex
         Get
             Dim index As Integer
             Dim pair As GameData.SizePair
@@ -94,13 +94,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public Overridable ReadOnly Property RowCount() As Integer Implements IRecordReader.Length
+    Public Overridable ReadOnly Property Length() As Integer Implements IRecordReader.Length
         Get
             Return _rows.Count
         End Get
     End Property
 
-    Public Overridable ReadOnly Property RowAt(ByVal index As Integer) As ValueSequence Implements IRecordReader.GetRow
+    Public Overridable ReadOnly Property GetRow(ByVal index As Integer) As ValueSequence Implements IRecordReader.GetRow
         Get
             Return _rows(index)
         End Get
@@ -112,7 +112,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Get
     End Property
 
-    Public Property Kind() As GameData.SortOrder Implements IRecordSet.SortMode
+    Public Property SortMode() As GameData.SortOrder Implements IRecordSet.SortMode
         Get
             Return _sortOrder
         End Get
@@ -121,7 +121,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public ReadOnly Property IndexColumns() As Integer() Implements IRecordSet.KeyColumns
+    Public ReadOnly Property KeyColumns() As Integer() Implements IRecordSet.KeyColumns
         Get
             Return _indexColumns
         End Get
@@ -149,11 +149,11 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
 
 #Region " Method "
 
-    Public Sub SetIndexColumns(ByVal column As Integer) Implements IRecordSet.SetKeyColumns
-        Me.SetIndexColumns(New Integer() {column})
+    Public Sub SetKeyColumns(ByVal column As Integer) Implements IRecordSet.SetKeyColumns
+        Me.SetKeyColumns(New Integer() {column})
     End Sub
 
-    Public Sub SetIndexColumns(ByVal columns As Integer()) Implements IRecordSet.SetKeyColumns
+    Public Sub SetKeyColumns(ByVal columns As Integer()) Implements IRecordSet.SetKeyColumns
         ' The dictionaries are rebuilt only when the column set changes. Dictionaries of other
         ' widths are kept, and a length outside 1 to 3 records the columns without creating any
         ' dictionary.
@@ -172,8 +172,8 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub SortOn(ByVal column As Integer) Implements IRecordReader.SortBy
-        SortOn(New Integer() {column})
+    Public Sub SortBy(ByVal column As Integer) Implements IRecordReader.SortBy
+        SortBy(New Integer() {column})
     End Sub
 
     Public Sub AddField(ByVal column As ColumnDefinition, ByVal clearKey As Boolean) Implements IRecordReader.AddField
@@ -186,7 +186,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         RecordCore.AddField(_fields, _fieldIndexMap, _trackedFields, RecordCore.NewField(id, dataType, size, isKey), False)
     End Sub
 
-    Public Sub AddRow(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal deferred As Boolean) Implements IRecordReader.Store
+    Public Sub Store(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal deferred As Boolean) Implements IRecordReader.Store
         ' The tracker is released on both exit paths. Exceptions are rethrown wrapped, with the
         ' original kept as InnerException.
         Dim locked As Boolean
@@ -259,7 +259,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnRowInserted(ByVal index As Integer, ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer)
     End Sub
 
-    Public Function FindRow(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
+    Public Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
         ' A Nothing value returns Nothing without calling Match.
         If value Is Nothing Then
             Return Nothing
@@ -297,7 +297,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' Unlike Reset, this keeps column definitions, the filter and the index dictionaries, which
     ''' are emptied but not dropped.
     ''' </summary>
-    Public Overridable Sub Empty() Implements IRecordReader.ClearRows
+    Public Overridable Sub ClearRows() Implements IRecordReader.ClearRows
         Dim locked As Boolean
         If _trackingEnabled Then
             locked = _changeTracker.TryLock()
@@ -433,8 +433,8 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         Else
             _currentIndex = index
         End If
-        ' _currentRow holds the Clone result, not the stored row. Current returns the stored row
-        ' at _currentIndex, and Last returns this clone.
+        ' _currentRow holds the Clone result, not the stored row. StoredRow returns the stored row
+        ' at _currentIndex, and EditedRow returns this clone.
         _currentRow = CType(_rows(_currentIndex).Clone(), ValueSequence)
         Return _currentRow
     End Function
@@ -456,7 +456,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub BeginIndexing() Implements IRecordSet.BeginUpdate
+    Public Sub BeginIndexing() Implements IRecordSet.BeginIndexing
         ' This Enter of Update is matched by the Leave in EndIndexing, so calls must come in pairs.
         If _trackingEnabled Then
             _changeTracker.Enter(GameData.AccountStatus.Update)
@@ -482,7 +482,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnIndexesRebuilt()
     End Sub
 
-    Public Sub EndIndexing() Implements IRecordSet.EndUpdate
+    Public Sub EndIndexing() Implements IRecordSet.EndIndexing
         If _filterMap IsNot Nothing Then
             _filterMap.Reset()
             _filterMap = Nothing
@@ -498,7 +498,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         _allowRemove = allowRemove
     End Sub
 
-    Public ReadOnly Property GetIndexPairs(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.FlaggedColumns
+    Public ReadOnly Property FlaggedColumns(ByVal safe As Boolean) As DisposableDictionary(Of Integer, Integer()) Implements IRecordSet.FlaggedColumns
         Get
             ' Without safe or tracking, this returns the live map, which may be Nothing. Otherwise it
             ' returns a clone taken under shared access.
@@ -557,7 +557,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Property IsOpen() As Boolean Implements IRecordSet.IsLockEnabled
+    Public Property IsLockEnabled() As Boolean Implements IRecordSet.IsLockEnabled
         Get
             Return _isOpen
         End Get
@@ -626,7 +626,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Public Sub ClearFlags() Implements IRecordSet.ReleaseOwnership
+    Public Sub ReleaseOwnership() Implements IRecordSet.ReleaseOwnership
         ' This also discards the tracked-field entries written for key columns by AddField.
         If _flagMap IsNot Nothing Then
             _flagMap.Reset()
@@ -650,13 +650,13 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End With
     End Function
 
-    Public ReadOnly Property Current() As ValueSequence Implements IRecordSet.StoredRow
+    Public ReadOnly Property StoredRow() As ValueSequence Implements IRecordSet.StoredRow
         Get
             Return _rows(_currentIndex)
         End Get
     End Property
 
-    Public ReadOnly Property Last() As ValueSequence Implements IRecordSet.EditedRow
+    Public ReadOnly Property EditedRow() As ValueSequence Implements IRecordSet.EditedRow
         Get
             Return _currentRow
         End Get
@@ -666,7 +666,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     ''' <summary>
     ''' Sorts the rows on the columns and rebuilds the row positions.
     ''' </summary>
-    Private Sub SortOn(ByVal columns As Integer())
+    Private Sub SortBy(ByVal columns As Integer())
         RecordCore.SetSort(_rows, _fields, columns, _sortColumns, _rowComparer)
         If _indexState IsNot Nothing Then
             RebuildIndexes()
@@ -723,7 +723,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
     End Function
 
     Public Function Read(ByVal index As Integer) As ValueSequence Implements IRecordReader.Read
-        Return RowAt(index)
+        Return GetRow(index)
     End Function
 
     Public Sub ReadBatch(ByVal indexes As Integer(), ByVal flags As Boolean(), ByVal start As Integer, ByVal count As Integer) Implements IRecordReader.ReadBatch

@@ -34,7 +34,7 @@ Partial Friend Class RecordSetBase
         End Get
     End Property
 
-    Public ReadOnly Property FieldIndex(ByVal fieldId As Short, ByVal keyId As Short) As Integer Implements IRecordReader.FindKeyIndex
+    Public ReadOnly Property FindKeyIndex(ByVal fieldId As Short, ByVal keyId As Short) As Integer Implements IRecordReader.FindKeyIndex
         Get
             Return RecordCore.FieldIndex(_fieldIndexMap, fieldId, keyId)
         End Get
@@ -46,13 +46,13 @@ Partial Friend Class RecordSetBase
         End Get
     End Property
 
-    Public ReadOnly Property RowCount As Integer Implements IRecordReader.Length
+    Public ReadOnly Property Length As Integer Implements IRecordReader.Length
         Get
             Return _rows.Count
         End Get
     End Property
 
-    Public ReadOnly Property RowAt(ByVal index As Integer) As ValueSequence Implements IRecordReader.GetRow
+    Public ReadOnly Property GetRow(ByVal index As Integer) As ValueSequence Implements IRecordReader.GetRow
         Get
             Return _rows(index)
         End Get
@@ -90,7 +90,7 @@ Partial Friend Class RecordSetBase
         AddField(RecordCore.NewField(fieldId, dataType, keyId, tracked), False)
     End Sub
 
-    Public Sub AddRow(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
+    Public Sub Store(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal replace As Boolean) Implements IRecordReader.Store
         _rows.Add(row)
     End Sub
 
@@ -102,12 +102,12 @@ Partial Friend Class RecordSetBase
         RecordCore.RemoveRows(_rows, start, count, dispose, Nothing, Nothing)
     End Sub
 
-    Public Overridable Sub Empty() Implements IRecordReader.ClearRows
+    Public Overridable Sub ClearRows() Implements IRecordReader.ClearRows
         RemoveRange(0, _rows.Count, True)
     End Sub
 
     Public Overridable Sub Reset(ByVal clearAll As Boolean) Implements IRecordReader.Reset
-        Empty()
+        ClearRows()
         _sortColumns = Nothing
         _rowComparer = Nothing
         _fields.Reset()
@@ -115,11 +115,11 @@ Partial Friend Class RecordSetBase
         _label = Nothing
     End Sub
 
-    Public Sub SortOn(ByVal index As Integer) Implements IRecordReader.SortBy
+    Public Sub SortBy(ByVal index As Integer) Implements IRecordReader.SortBy
         RecordCore.SetSort(_rows, _fields, New Integer() {index}, _sortColumns, _rowComparer)
     End Sub
 
-    Public Function FindRow(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
+    Public Function Search(ByVal value As Object, ByVal column As Integer) As ValueSequence Implements IRecordReader.Search
         If value Is Nothing Then
             Return Nothing
         End If
@@ -151,7 +151,7 @@ Partial Friend Class RecordSetBase
     End Function
 
     Public Function Read(ByVal index As Integer) As ValueSequence Implements IRecordReader.Read
-        Return RowAt(index)
+        Return GetRow(index)
     End Function
 
     Public Sub ReadBatch(ByVal indexes As Integer(), ByVal flags As Boolean(), ByVal start As Integer, ByVal count As Integer) Implements IRecordReader.ReadBatch

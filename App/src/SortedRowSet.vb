@@ -465,7 +465,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End Set
     End Property
 
-    Public Sub BeginIndexing() Implements IRecordSet.BeginUpdate
+    Public Sub BeginIndexing() Implements IRecordSet.BeginIndexing
         If _isLockingOn Then
             ' This Update hold is ended in EndIndexing.
             _lockManager.Enter(GameData.AccountStatus.Update)
@@ -490,7 +490,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     Protected Overridable Sub OnIndexRebuilt()
     End Sub
 
-    Public Sub EndIndexing() Implements IRecordSet.EndUpdate
+    Public Sub EndIndexing() Implements IRecordSet.EndIndexing
         If _pendingIndex IsNot Nothing Then
             _pendingIndex.Reset()
             _pendingIndex = Nothing
