@@ -212,7 +212,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
             End If
             _rows.Add(row)
             If _indexState IsNot Nothing Then
-                OnRowAdded(row, notify, validate, position, deferred)
+                OnRowStored(row, notify, validate, position, deferred)
             End If
         Catch ex As Exception
             If _trackingEnabled Then
@@ -225,7 +225,7 @@ Partial Friend Class IndexedRowSet(Of TKey1, TKey2, TKey3)
         End If
     End Sub
 
-    Protected Overridable Sub OnRowAdded(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal deferred As Boolean)
+    Protected Overridable Sub OnRowStored(ByVal row As ValueSequence, ByVal notify As Boolean, ByVal validate As Boolean, ByVal position As Integer, ByVal deferred As Boolean)
     End Sub
 
     Protected Overridable Function GetKeyedRowId(ByVal row As ValueSequence, ByVal rowId As Integer, ByVal replace As Boolean) As Integer

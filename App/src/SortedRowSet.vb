@@ -180,7 +180,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
             ' on entry.
             rowId = row.RowId
             If _filterColumns IsNot Nothing Then
-                AddKeys(row, rowId)
+                AddRowKeys(row, rowId)
             End If
             If _indexState IsNot Nothing Then
                 With _indexState
@@ -691,7 +691,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
     ''' <summary>
     ''' Adds the row's key values, mapped to its id (which an override of GetKeyedRowId may change).
     ''' </summary>
-    Private Sub AddKeys(ByVal row As ValueSequence, ByVal rowId As Integer)
+    Private Sub AddRowKeys(ByVal row As ValueSequence, ByVal rowId As Integer)
         RecordCore.SetKey(_filterColumns, row, GetKeyedRowId(row, rowId, False), False, _singleIndex, _pairIndex, _tripleIndex)
     End Sub
 
@@ -763,7 +763,7 @@ Partial Friend Class SortedRowSet(Of TKey1, TKey2, TKey3)
         End If
         Try
             If _filterColumns IsNot Nothing Then
-                AddKeys(row, row.RowId)
+                AddRowKeys(row, row.RowId)
             End If
             _rows.Insert(index, row)
             If _indexState IsNot Nothing Then
