@@ -161,7 +161,7 @@ Public Class SetupDialogTests
         Using form As New Form(), box As New FilteredTextBox()
             form.Controls.Add(box)
             form.Show()
-            box.lqc(ArrayHelpers.InputValidator.Digits)
+            box.SetInputType(ArrayHelpers.InputValidator.Digits)
             box.Text = "12"
             box.Text = "1a"
             Assert.Equal("12", box.Text)

@@ -10,15 +10,15 @@ Partial Friend Class BaseUserControl
     ''' <summary>
     ''' The wizard that hosts this page; Nothing while the page is in no wizard.
     ''' </summary>
-    Public Function GetSetupSettings() As IWizardStep
-        Return TryCast(Me.FindForm(), IWizardStep)
+    Public Function GetWizard() As IWizardHost
+        Return TryCast(Me.FindForm(), IWizardHost)
     End Function
 
 
     ''' <summary>
     ''' The host of this page, late bound (the wizard, which holds the port setting page).
     ''' </summary>
-    Public Function lqm() As Object
+    Public Function GetHostForm() As Object
         Return Me.FindForm()
     End Function
 

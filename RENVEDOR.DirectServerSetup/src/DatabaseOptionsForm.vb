@@ -31,7 +31,7 @@ Friend Class DatabaseOptionsForm
     ''' The install folder typed here is the database folder that DatabasePathPanel shows.
     ''' </summary>
     Private Sub txtDataBaseDirectory_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDataBaseDirectory.TextChanged
-        Me.GetSetupSettings().Values()(AppConfig.DatabaseFolderKey) = txtDataBaseDirectory.Text
+        Me.GetWizard().Values()(AppConfig.DatabaseFolderKey) = txtDataBaseDirectory.Text
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click

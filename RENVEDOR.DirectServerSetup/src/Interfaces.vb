@@ -23,7 +23,7 @@ End Interface
 ''' <summary>
 ''' The wizard as its pages see it.
 ''' </summary>
-Friend Interface IWizardStep
+Friend Interface IWizardHost
     ''' <summary>
     ''' The wizard's string settings.
     ''' </summary>

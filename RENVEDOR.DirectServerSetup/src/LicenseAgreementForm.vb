@@ -80,7 +80,7 @@ Partial Class LicenseAgreementForm
         Else
             mContentsType = LicenseAgreementState.Declined
         End If
-        Me.GetSetupSettings().UpdateButtons()
+        Me.GetWizard().UpdateButtons()
     End Sub
 
     ''' <summary>

@@ -41,14 +41,14 @@ Friend Class NetworkSettingsForm
         chkPublicUPnPPort.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.PublicUPnPPort)
 
         ' The input filters are attached before the user can type into either box.
-        txtDomain.lqc(CType(3, ArrayHelpers.InputValidator))
-        txtPort.lqc(CType(1, ArrayHelpers.InputValidator))
+        txtDomain.SetInputType(CType(3, ArrayHelpers.InputValidator))
+        txtPort.SetInputType(CType(1, ArrayHelpers.InputValidator))
 
         Dim portNames As ManagedArrayList(Of String)
         Dim portList As js
         Dim i As Integer
 
-        portList = CType(Me.lqm().objPortSettingPage.GetList(AppConfig.kza), js)
+        portList = CType(Me.GetHostForm().objPortSettingPage.GetList(AppConfig.kza), js)
         ' The list is sized to Count up front, so SetItemAtIndex fills every index from 0 to Count - 1.
         ' An empty portList leaves cmbDsn empty.
         portNames = New ManagedArrayList(Of String)(DirectCast(portList, jt).Count, False, False)

@@ -173,7 +173,7 @@ End Class
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Friend Class WizardForm
     Inherits System.Windows.Forms.Form
-    Implements IWizardStep
+    Implements IWizardHost
 
     Private components As System.ComponentModel.IContainer
     Friend WithEvents btnNext As System.Windows.Forms.Button
@@ -392,7 +392,7 @@ Friend Class FilteredTextBox
         If Not Char.IsControl(e.KeyChar) Then
             ' A nonzero message id means the character is rejected. It is dropped here before it
             ' reaches the text, and the flag stays False.
-            messageId = MessageBoxHelper.ShowMessage(e.KeyChar, _inputType, _allowedChars, _extraChars)
+            messageId = MessageBoxHelper.CheckInput(e.KeyChar, _inputType, _allowedChars, _extraChars)
             _isKeyInput = True
             If messageId <> 0 Then
                 _isKeyInput = False
@@ -418,7 +418,7 @@ Friend Class FilteredTextBox
         ' Nothing, which the TextBox shows as empty text.
         If Not _isKeyInput Then
             If _inputType > 0 Then
-                messageId = MessageBoxHelper.ShowMessage(Me.Text, _inputType, _allowedChars, _extraChars)
+                messageId = MessageBoxHelper.CheckInput(Me.Text, _inputType, _allowedChars, _extraChars)
                 If messageId <> 0 Then
                     Me.Text = _lastText
                     Me.SelectionStart = Me.TextLength

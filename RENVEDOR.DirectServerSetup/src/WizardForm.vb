@@ -1,7 +1,7 @@
 Partial Friend Class WizardForm
 
     ''' <summary>
-    ''' The saved port lists that NetworkSettingsForm reads through lqm().
+    ''' The saved port lists that NetworkSettingsForm reads through GetHostForm().
     ''' </summary>
     Public ReadOnly objPortSettingPage As New PortSettingPage
 
@@ -27,7 +27,7 @@ Partial Friend Class WizardForm
         End If
     End Sub
 
-    Public Function Values() As DisposingDictionary(Of String, String) Implements IWizardStep.Values
+    Public Function Values() As DisposingDictionary(Of String, String) Implements IWizardHost.Values
         Return _stringValues
     End Function
 
@@ -83,7 +83,7 @@ Partial Friend Class WizardForm
         UpdateButtons()
     End Sub
 
-    Public Sub UpdateButtons() Implements IWizardStep.UpdateButtons
+    Public Sub UpdateButtons() Implements IWizardHost.UpdateButtons
         btnNext.Enabled = DirectCast(Panel2.Controls(0), BaseUserControl).CanMoveNext()
     End Sub
 
