@@ -11,7 +11,7 @@ Imports Xunit
 Public Class SetupDialogTests
     Inherits SetupSettingsTest
 
-    ''' <summary>Saves the folder as the database folder, which makes SetupConfig.lbg() True.</summary>
+    ''' <summary>Saves the folder as the database folder, which makes SetupConfig.HoldsDatabase() True.</summary>
     Private Sub SaveDatabaseFolder(ByVal databaseFolder As String)
         Save(SetupConfig.DatabaseFolderKey & vbTab & databaseFolder)
     End Sub
@@ -31,7 +31,7 @@ Public Class SetupDialogTests
     <Fact>
     Public Sub ModeSelectOffersTheChoicesOfTheConflict()
         SaveDatabaseFolder(Folder)
-        Using form As New ModeSelectForm(ArrayHelpers.gb.DB_CRASH)
+        Using form As New ModeSelectForm(ArrayHelpers.ConflictState.DB_CRASH)
             form.Show()
             Assert.Equal("Select mode", form.Text)
             Assert.Equal("D5 crash conflict", form.txtMessage.Text)
@@ -43,7 +43,7 @@ Public Class SetupDialogTests
             Assert.True(form.IsDisposed)
         End Using
         File.Delete(SetupConfig.SettingsFilePath)
-        Using form As New ModeSelectForm(ArrayHelpers.gb.RECEIVE_NORMAL)
+        Using form As New ModeSelectForm(ArrayHelpers.ConflictState.RECEIVE_NORMAL)
             form.Show()
             Assert.Equal("R1 warn modified data", form.txtMessage.Text)
             Assert.Equal({"Stop DB disk", "Reinstall"}, {form.rdbMode1.Text, form.rdbMode2.Text})

@@ -28,7 +28,7 @@ Public Class SetupPageTests
 
     <Fact>
     Public Sub NextWalksThroughEveryPageAndFinishSavesTheChoices()
-        Save("PortList" & SetupConfig.kza & vbTab & "80,dev")
+        Save("PortList" & SetupConfig.PortListId & vbTab & "80,dev")
         Dim licence As LicenseAgreementForm
         Dim stream As Stream
         Using wizard As New WizardForm()
@@ -172,7 +172,7 @@ Public Class SetupPageTests
 
     <Fact>
     Public Sub NetworkPageSortsThePortListAndFiltersItsBoxes()
-        Save("PortList" & SetupConfig.kza & vbTab & "80,b;81,a")
+        Save("PortList" & SetupConfig.PortListId & vbTab & "80,b;81,a")
         Using wizard As New WizardForm(), page As New NetworkSettingsForm()
             wizard.Panel2.Controls.Add(page)
             wizard.Show()

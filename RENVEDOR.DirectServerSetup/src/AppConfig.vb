@@ -19,9 +19,9 @@ Friend Class AppConfig
     ''' <summary>
     ''' The list id of the port settings.
     ''' </summary>
-    Public Const kza As Integer = 1
+    Public Const PortListId As Integer = 1
 
-    Public Enum nf As Short
+    Public Enum ConfigKind As Short
         None = 0
     End Enum
 
@@ -58,7 +58,7 @@ Friend Class AppConfig
     ''' <summary>
     ''' True when this machine holds the database, that is, a database folder is saved.
     ''' </summary>
-    Public Shared Function lbg() As Boolean
+    Public Shared Function HoldsDatabase() As Boolean
         Return GetSetting(DatabaseFolderKey) <> String.Empty
     End Function
 

@@ -45,7 +45,7 @@ Friend Class ArrayHelpers
     ''' <summary>
     ''' Conflict state of the database. 0 is none of them.
     ''' </summary>
-    Public Enum gb As Short
+    Public Enum ConflictState As Short
         None = 0
         DB_RECOVERY = 1
         DB_RECOVERY_FULL = 2
@@ -86,7 +86,7 @@ Friend Class ArrayHelpers
     ''' <summary>
     ''' Connection type.
     ''' </summary>
-    Public Enum bt As Short
+    Public Enum ConnectionType As Short
         None = 0
         LocalNetwork = 1
         Internet = 2
@@ -141,11 +141,11 @@ Friend Class ArrayHelpers
     End Function
 
     ''' <summary>
-    ''' The saved port data: the saved port list (AppConfig.kza) as UTF-8 bytes. Nothing when none
+    ''' The saved port data: the saved port list (AppConfig.PortListId) as UTF-8 bytes. Nothing when none
     ''' is saved.
     ''' </summary>
-    Public Shared Function aha() As Byte()
-        Dim data As String = AppConfig.GetSetting("PortList" & AppConfig.kza)
+    Public Shared Function GetPortData() As Byte()
+        Dim data As String = AppConfig.GetSetting("PortList" & AppConfig.PortListId)
         If data = String.Empty Then
             Return Nothing
         End If

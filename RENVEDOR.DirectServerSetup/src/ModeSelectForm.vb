@@ -2,8 +2,8 @@ Imports RENVEDOR.Common
 
 Friend Class ModeSelectForm
 
-    Private conflictState As ArrayHelpers.gb
-    Private configKind As AppConfig.nf
+    Private conflictState As ArrayHelpers.ConflictState
+    Private configKind As AppConfig.ConfigKind
     Private messageTitle As String
     Private messageDetail As String
 
@@ -19,7 +19,7 @@ Friend Class ModeSelectForm
     ''' <summary>
     ''' A dialog for one conflict state; the chosen mode is the checked rdbMode.
     ''' </summary>
-    Public Sub New(ByVal state As ArrayHelpers.gb)
+    Public Sub New(ByVal state As ArrayHelpers.ConflictState)
         Me.New()
         conflictState = state
     End Sub
@@ -35,37 +35,37 @@ Friend Class ModeSelectForm
 
         Me.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 619S)
 
-        ' When AppConfig.lbg() is true, rdbMode1 always offers Insert_DB and the conflict choices
+        ' When AppConfig.HoldsDatabase() is true, rdbMode1 always offers Insert_DB and the conflict choices
         ' go on rdbMode2 and rdbMode3. Otherwise the choices start at rdbMode1.
-        If AppConfig.lbg() Then
+        If AppConfig.HoldsDatabase() Then
             rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Insert_DB)
 
             ' rdbMode3 is only ever made visible here, never hidden. States that do not set it
             ' keep its designer visibility.
-            If conflictState = ArrayHelpers.gb.DB_RECOVERY OrElse conflictState = ArrayHelpers.gb.DB_RECOVERY_FULL Then
+            If conflictState = ArrayHelpers.ConflictState.DB_RECOVERY OrElse conflictState = ArrayHelpers.ConflictState.DB_RECOVERY_FULL Then
                 resId = RENVEDORDefine.LangMessageIds.D2_RecoveryConflict
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_NOT_STARTED Then
+            ElseIf conflictState = ArrayHelpers.ConflictState.DB_NOT_STARTED Then
                 resId = RENVEDORDefine.LangMessageIds.D4_BeforeCrashConflict
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_CRASH Then
+            ElseIf conflictState = ArrayHelpers.ConflictState.DB_CRASH Then
                 resId = RENVEDORDefine.LangMessageIds.D5_CrashConflict
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_DISCONNECT Then
+            ElseIf conflictState = ArrayHelpers.ConflictState.DB_DISCONNECT Then
                 resId = RENVEDORDefine.LangMessageIds.D1_DbDisconnectConflict
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.RECEIVE_NORMAL Then
+            ElseIf conflictState = ArrayHelpers.ConflictState.RECEIVE_NORMAL Then
                 resId = RENVEDORDefine.LangMessageIds.R1_WarnModifiedData
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
-            ElseIf conflictState = ArrayHelpers.gb.CREATE_DEFAULT_GROUP Then
+            ElseIf conflictState = ArrayHelpers.ConflictState.CREATE_DEFAULT_GROUP Then
                 resId = RENVEDORDefine.LangMessageIds.CREATE_DEFAULT_GROUP
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.cancel_insert)
@@ -74,25 +74,25 @@ Friend Class ModeSelectForm
         Else
             ' This branch has no case for DB_NOT_STARTED. For that state, or any state not listed,
             ' resId keeps its default of zero and the radio captions keep their designer text.
-            If conflictState = ArrayHelpers.gb.DB_RECOVERY OrElse conflictState = ArrayHelpers.gb.DB_RECOVERY_FULL Then
+            If conflictState = ArrayHelpers.ConflictState.DB_RECOVERY OrElse conflictState = ArrayHelpers.ConflictState.DB_RECOVERY_FULL Then
                 resId = RENVEDORDefine.LangMessageIds.D2_RecoveryConflictForClient
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_CRASH Then
+            ElseIf conflictState = ArrayHelpers.ConflictState.DB_CRASH Then
                 resId = RENVEDORDefine.LangMessageIds.D5_CorruptionConflictForClient
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_DISCONNECT Then
+            ElseIf conflictState = ArrayHelpers.ConflictState.DB_DISCONNECT Then
                 resId = RENVEDORDefine.LangMessageIds.D1_DbDisconnectConflictForClient
                 rdbMode3.Visible = True
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
-            ElseIf conflictState = ArrayHelpers.gb.RECEIVE_NORMAL Then
+            ElseIf conflictState = ArrayHelpers.ConflictState.RECEIVE_NORMAL Then
                 resId = RENVEDORDefine.LangMessageIds.R1_WarnModifiedData
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
-            ElseIf conflictState = ArrayHelpers.gb.CREATE_DEFAULT_GROUP Then
+            ElseIf conflictState = ArrayHelpers.ConflictState.CREATE_DEFAULT_GROUP Then
                 resId = RENVEDORDefine.LangMessageIds.CREATE_DEFAULT_GROUP
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.cancel_insert)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)

@@ -13,7 +13,7 @@ Friend Class NetworkSettingsForm
     Private isDnsRemoved As Boolean
     Private dnsHost As String
     Private dnsPort As Short
-    Private connectionType As ArrayHelpers.bt
+    Private connectionType As ArrayHelpers.ConnectionType
 
     Public Sub New()
 
@@ -45,28 +45,28 @@ Friend Class NetworkSettingsForm
         txtPort.SetInputType(CType(1, ArrayHelpers.InputValidator))
 
         Dim portNames As ManagedArrayList(Of String)
-        Dim portList As js
+        Dim portList As SavedList
         Dim i As Integer
 
-        portList = CType(Me.GetHostForm().objPortSettingPage.GetList(AppConfig.kza), js)
+        portList = CType(Me.GetHostForm().objPortSettingPage.GetList(AppConfig.PortListId), SavedList)
         ' The list is sized to Count up front, so SetItemAtIndex fills every index from 0 to Count - 1.
         ' An empty portList leaves cmbDsn empty.
-        portNames = New ManagedArrayList(Of String)(DirectCast(portList, jt).Count, False, False)
+        portNames = New ManagedArrayList(Of String)(DirectCast(portList, ICountedList).Count, False, False)
 
-        For i = 0 To DirectCast(portList, jt).Count - 1
-            portNames.SetItemAtIndex(portList.GetItem(i).rl(1), i)
+        For i = 0 To DirectCast(portList, ICountedList).Count - 1
+            portNames.SetItemAtIndex(portList.GetItem(i).GetColumn(1), i)
         Next
 
         ' The sort must come before AddRange, because the combo shows items in the order it
         ' receives them.
-        portNames.SortItems(New k())
+        portNames.SortItems(New TextComparer())
 
         If portNames.Count > 0 Then
             cmbDsn.Items.AddRange(portNames.ToTrimmedArray())
         End If
 
         ' portData is loaded only after the combo is filled.
-        portData = ArrayHelpers.aha()
+        portData = ArrayHelpers.GetPortData()
     End Sub
 
 End Class

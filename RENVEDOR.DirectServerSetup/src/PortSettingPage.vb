@@ -4,8 +4,8 @@
 ''' </summary>
 Friend Class PortSettingPage
 
-    Public Function GetList(ByVal listId As Integer) As js
-        Return New js(AppConfig.GetSetting("PortList" & listId))
+    Public Function GetList(ByVal listId As Integer) As SavedList
+        Return New SavedList(AppConfig.GetSetting("PortList" & listId))
     End Function
 
 End Class
@@ -13,15 +13,15 @@ End Class
 ''' <summary>
 ''' A list that tells its row count.
 ''' </summary>
-Friend Interface jt
+Friend Interface ICountedList
     ReadOnly Property Count() As Integer
 End Interface
 
 ''' <summary>
 ''' The rows of a saved list; an empty text gives no rows.
 ''' </summary>
-Friend Class js
-    Implements jt
+Friend Class SavedList
+    Implements ICountedList
 
     Private _rows() As Row
 
@@ -35,7 +35,7 @@ Friend Class js
         ''' <summary>
         ''' The text of a column; String.Empty past the last one.
         ''' </summary>
-        Public Function rl(ByVal column As Integer) As String
+        Public Function GetColumn(ByVal column As Integer) As String
             If column < _columns.Length Then
                 Return _columns(column)
             End If
@@ -51,7 +51,7 @@ Friend Class js
         Next
     End Sub
 
-    Public ReadOnly Property Count() As Integer Implements jt.Count
+    Public ReadOnly Property Count() As Integer Implements ICountedList.Count
         Get
             Return _rows.Length
         End Get
@@ -66,7 +66,7 @@ End Class
 ''' <summary>
 ''' Sorts texts in ascending order.
 ''' </summary>
-Friend Class k
+Friend Class TextComparer
     Implements IComparer(Of String)
 
     Public Function Compare(ByVal x As String, ByVal y As String) As Integer Implements IComparer(Of String).Compare
