@@ -53,7 +53,7 @@ Partial Class FileListForm
                     ElseIf (eachConfig.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
                         oIoFindFileSize = ArrayHelpers.TextIndex.Folder
                     End If
-                    oSubItem.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.FileAndFolder, CShort(oIoFindFileSize))
+                    oSubItem.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.FileAndFolder, oIoFindFileSize)
                     oListitem.SubItems.Add(oSubItem)
 
                     oSubItem = New ListViewItem.ListViewSubItem

@@ -27,13 +27,13 @@ Friend Class ModeSelectForm
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim resId As RENVEDORDefine.LangMessageIds
         Dim msgInfo As ArrayHelpers.RequestInfo
-        ' Severity stays 1 when msgInfo.ResultType is 1 or less, or matches none of the cases below.
-        Dim severity As ApplicationInfo.MessageSeverity = CType(1, ApplicationInfo.MessageSeverity)
+        ' Severity stays Information when ResultType is Normal or less, or matches no case below.
+        Dim severity As ApplicationInfo.MessageSeverity = ApplicationInfo.MessageSeverity.Information
         MyBase.OnLoad(e)
 
         Me.Icon = ApplicationInfo.GetAppIcon()
 
-        Me.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 619S)
+        Me.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.SelectMode)
 
         ' When AppConfig.HoldsDatabase() is true, rdbMode1 always offers Insert_DB and the conflict choices
         ' go on rdbMode2 and rdbMode3. Otherwise the choices start at rdbMode1.
@@ -99,36 +99,35 @@ Friend Class ModeSelectForm
             End If
         End If
 
-        ' CShort throws OverflowException if resId lies outside the Short range.
-        msgInfo = CType(Localizer.GetResource(CType(5, ArrayHelpers.ResourceKey), CShort(resId), CType(0, ArrayHelpers.DataKind), -1, 0S), ArrayHelpers.RequestInfo)
+        msgInfo = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Message, resId, ArrayHelpers.DataKind.Default, -1, 0S), ArrayHelpers.RequestInfo)
 
         txtMessage.Text = Localizer.GetResource(resId)
         ' A vertical scroll bar lets long localized messages be read in full.
         txtMessage.ScrollBars = ScrollBars.Vertical
 
-        ' ResultType picks both the severity and the icon on rdbMode1. For example, 2 gives severity 4
-        ' and image 2, and 5 gives severity 3 and image 4. Both 3 and 4 give severity 2, but they
-        ' use images 3 and 6. Values above 5 set no image.
-        If msgInfo.ResultType <= 1 Then
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 1S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.ResultType = CType(2, ArrayHelpers.ResultCode) Then
-            severity = CType(4, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 2S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.ResultType = CType(3, ArrayHelpers.ResultCode) Then
-            severity = CType(2, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 3S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.ResultType = CType(4, ArrayHelpers.ResultCode) Then
-            severity = CType(2, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 6S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.ResultType = CType(5, ArrayHelpers.ResultCode) Then
-            severity = CType(3, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 4S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
+        ' ResultType picks both the severity and the icon on rdbMode1. For example, Error gives image
+        ' 2, and Warning gives image 4. Question and Confirm both give the Question severity, but
+        ' they use images 3 and 6. Values above Warning set no image.
+        If msgInfo.ResultType <= ArrayHelpers.ResultCode.Normal Then
+            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 1S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = ArrayHelpers.ResultCode.Error Then
+            severity = ApplicationInfo.MessageSeverity.Error
+            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 2S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = ArrayHelpers.ResultCode.Question Then
+            severity = ApplicationInfo.MessageSeverity.Question
+            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 3S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = ArrayHelpers.ResultCode.Confirm Then
+            severity = ApplicationInfo.MessageSeverity.Question
+            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 6S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = ArrayHelpers.ResultCode.Warning Then
+            severity = ApplicationInfo.MessageSeverity.Warning
+            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 4S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
         End If
         ' Checking rdbMode1 means one option is always selected when the form opens.
         rdbMode1.Checked = True
 
-        btnSelect2.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 16S) & BlobStrings.BlobText002()
-        btnSelect1.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 47S)
+        btnSelect2.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.OK) & BlobStrings.BlobText002()
+        btnSelect1.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Cancel)
         GroupBox1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.install_Immediately)
 
         ' This runs last, so the severity reflects the ResultType result above.

@@ -41,8 +41,8 @@ Friend Class NetworkSettingsForm
         chkPublicUPnPPort.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.PublicUPnPPort)
 
         ' The input filters are attached before the user can type into either box.
-        txtDomain.SetInputType(CType(3, ArrayHelpers.InputValidator))
-        txtPort.SetInputType(CType(1, ArrayHelpers.InputValidator))
+        txtDomain.SetInputType(ArrayHelpers.InputValidator.HostName)
+        txtPort.SetInputType(ArrayHelpers.InputValidator.Digits)
 
         Dim portNames As ManagedArrayList(Of String)
         Dim portList As SavedList
@@ -51,9 +51,9 @@ Friend Class NetworkSettingsForm
         portList = CType(Me.GetHostForm().objPortSettingPage.GetList(AppConfig.PortListId), SavedList)
         ' The list is sized to Count up front, so SetItemAtIndex fills every index from 0 to Count - 1.
         ' An empty portList leaves cmbDsn empty.
-        portNames = New ManagedArrayList(Of String)(DirectCast(portList, ICountedList).Count, False, False)
+        portNames = New ManagedArrayList(Of String)(portList.Count, False, False)
 
-        For i = 0 To DirectCast(portList, ICountedList).Count - 1
+        For i = 0 To portList.Count - 1
             portNames.SetItemAtIndex(portList.GetItem(i).GetColumn(1), i)
         Next
 

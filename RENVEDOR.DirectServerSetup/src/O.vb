@@ -119,9 +119,9 @@ Partial Friend Class BackupInfoForm
         ColumnHeader3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.FileDate)
         ColumnHeader4.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Size)
         Me.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.AddBackupDirectory)
-        btnOK.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.OK) & DirectCast(BlobStrings.BlobText018(), String)
+        btnOK.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.OK) & BlobStrings.BlobText018()
         btnCancel.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Cancel)
-        btnChange.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Change) & DirectCast(BlobStrings.BlobText019(), String)
+        btnChange.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Change) & BlobStrings.BlobText019()
         Label1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.BackupFiles)
         ' _backupRecord must be set before the form loads, because its timestamp is read here.
         lblBackupDateTime.Text = DirectCast(ObjectHelper.ConvertValue(_backupRecord.BackupTimestamp, RENVEDORDefine.DataTypes.DateTime), Date).ToString(ArrayHelpers.DateTimeFormat)
@@ -219,8 +219,8 @@ Partial Friend Class WizardForm
         ' ArrayHelpers.DataKind.Default and 0 select the image variant passed to the localizer.
         picTitle.Image = Localizer.GetResource(RENVEDOR.DirectServerSetup.Define2.ImageIds.WizardTitle, ArrayHelpers.DataKind.Default, 0)
         btnCancel.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Cancel)
-        btnNext.Text = DirectCast(BlobStrings.BlobText008(), String) & Localizer.GetResource(RENVEDORDefine.LangResourceIds.Next) & DirectCast(BlobStrings.BlobText009(), String)
-        btnBack.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Back) & DirectCast(BlobStrings.BlobText007(), String)
+        btnNext.Text = BlobStrings.BlobText008() & Localizer.GetResource(RENVEDORDefine.LangResourceIds.Next) & BlobStrings.BlobText009()
+        btnBack.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Back) & BlobStrings.BlobText007()
         lblTitle.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.WizardTitle)
         txtDescription.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.WizardDescription)
         typePanel.Initialize(0)
@@ -305,10 +305,10 @@ Partial Friend Class MessageDialogForm
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim info As ArrayHelpers.RequestInfo
         Dim severity As ApplicationInfo.MessageSeverity = ApplicationInfo.MessageSeverity.Information
-        info = Localizer.GetResource(ArrayHelpers.ResourceKey.Message, CShort(_messageId), ArrayHelpers.DataKind.Default, -1, 0)
+        info = Localizer.GetResource(ArrayHelpers.ResourceKey.Message, _messageId, ArrayHelpers.DataKind.Default, -1, 0)
         MyBase.OnLoad(e)
         Me.Icon = ApplicationInfo.GetAppIcon()
-        Me.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, 15)
+        Me.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Check)
         ' A message resource with no result type of its own falls back to the code given to this
         ' dialog.
         If info.ResultType = ArrayHelpers.ResultCode.None Then info.ResultType = _resultCode
@@ -339,15 +339,15 @@ Partial Friend Class MessageDialogForm
         If _buttons = Microsoft.VisualBasic.MsgBoxStyle.OkOnly Then
             btnSelect2.Visible = True
             btnSelect2.DialogResult = System.Windows.Forms.DialogResult.OK
-            btnSelect2.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, 16) & DirectCast(BlobStrings.BlobText002(), String)
+            btnSelect2.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.OK) & BlobStrings.BlobText002()
             btnSelect2.Focus()
         ElseIf _buttons = Microsoft.VisualBasic.MsgBoxStyle.YesNo Then
             btnSelect1.Visible = True
             btnSelect2.Visible = True
             btnSelect1.DialogResult = System.Windows.Forms.DialogResult.Yes
             btnSelect2.DialogResult = System.Windows.Forms.DialogResult.No
-            btnSelect1.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, 17) & DirectCast(BlobStrings.BlobText003(), String)
-            btnSelect2.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, 18) & DirectCast(BlobStrings.BlobText004(), String)
+            btnSelect1.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Yes) & BlobStrings.BlobText003()
+            btnSelect2.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.No) & BlobStrings.BlobText004()
             ' A DefaultButton of 0 focuses Yes. Any other value focuses No.
             If info.DefaultButton = 0 Then
                 btnSelect1.Focus()
@@ -394,7 +394,7 @@ Friend Class FilteredTextBox
             ' reaches the text, and the flag stays False.
             messageId = MessageBoxHelper.CheckInput(e.KeyChar, _inputType, _allowedChars, _extraChars)
             _isKeyInput = True
-            If messageId <> 0 Then
+            If messageId <> RENVEDORDefine.LangMessageIds.None Then
                 _isKeyInput = False
                 e.Handled = True
                 MyBase.OnKeyPress(e)
@@ -417,9 +417,9 @@ Friend Class FilteredTextBox
         ' restored text is checked again. Before any change has been accepted, _lastText is
         ' Nothing, which the TextBox shows as empty text.
         If Not _isKeyInput Then
-            If _inputType > 0 Then
+            If _inputType > ArrayHelpers.InputValidator.None Then
                 messageId = MessageBoxHelper.CheckInput(Me.Text, _inputType, _allowedChars, _extraChars)
-                If messageId <> 0 Then
+                If messageId <> RENVEDORDefine.LangMessageIds.None Then
                     Me.Text = _lastText
                     Me.SelectionStart = Me.TextLength
                     Return
@@ -520,8 +520,8 @@ Friend Class CachedStrings
     ''' <summary>
     ''' These are read once, when the class is first used, and never change afterwards.
     ''' </summary>
-    Private Shared ReadOnly _cachedText1 As String = DirectCast(BlobStrings.BlobText000(), String)
-    Private Shared ReadOnly _cachedText2 As String = DirectCast(BlobStrings.BlobText001(), String)
+    Private Shared ReadOnly _cachedText1 As String = BlobStrings.BlobText000()
+    Private Shared ReadOnly _cachedText2 As String = BlobStrings.BlobText001()
 
     Public Sub New()
     End Sub
