@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 
 Imports RENVEDOR.Common.RENVEDORDefine
-Imports RENVEDOR.DirectServerSetup.Define2
+Imports RENVEDOR.DirectServerSetup.SetupDefine
 
 Partial Class ItemListForm
     Inherits System.Windows.Forms.Form

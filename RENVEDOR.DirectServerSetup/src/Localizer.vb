@@ -115,7 +115,7 @@ Friend Class Localizer
         Return GetResource(key, id)
     End Function
 
-    Public Shared Function GetResource(ByVal id As Define2.ImageIds, ByVal kind As ArrayHelpers.DataKind, ByVal index As Integer) As Image
+    Public Shared Function GetResource(ByVal id As SetupDefine.ImageIds, ByVal kind As ArrayHelpers.DataKind, ByVal index As Integer) As Image
         Return CreateImage()
     End Function
 

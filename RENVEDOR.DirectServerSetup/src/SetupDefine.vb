@@ -1,4 +1,4 @@
-Friend Class Define2
+Friend Class SetupDefine
     ''' <summary>
     ''' Values fall in separate ranges by group: 1 to 6, from 10001, and from 15001. Keep a new
     ''' entry inside its group's range.

@@ -217,7 +217,7 @@ Partial Friend Class WizardForm
         Me.Icon = ApplicationInfo.GetAppIcon()
         Me.Text = AppConfig.ProductName
         ' ArrayHelpers.DataKind.Default and 0 select the image variant passed to the localizer.
-        picTitle.Image = Localizer.GetResource(RENVEDOR.DirectServerSetup.Define2.ImageIds.WizardTitle, ArrayHelpers.DataKind.Default, 0)
+        picTitle.Image = Localizer.GetResource(SetupDefine.ImageIds.WizardTitle, ArrayHelpers.DataKind.Default, 0)
         btnCancel.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Cancel)
         btnNext.Text = BlobStrings.BlobText008() & Localizer.GetResource(RENVEDORDefine.LangResourceIds.Next) & BlobStrings.BlobText009()
         btnBack.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Back) & BlobStrings.BlobText007()
