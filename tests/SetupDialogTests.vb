@@ -114,13 +114,13 @@ Public Class SetupDialogTests
 
     <Fact>
     Public Sub ConnectionInfoPutsTheAccountByMode()
-        Dim contents As New SetupConfig.SetupState With {.Account = "bob", .Password = "pw", .TargetPath = "/tmp"}
-        Using form As New ConnectionInfoForm(ConnectionInfoForm.ConnectionInfoMode.Single, contents)
+        Dim contents As New SetupConfig.ConnectionInfo With {.Account = "bob", .Password = "pw", .TargetPath = "/tmp"}
+        Using form As New ConnectionInfoForm(ConnectionInfoForm.ConnectionInfoMode.AddShare, contents)
             form.Show()
             Assert.Equal({"Add directory to share", "User name", "Password", "bob", "pw"},
                          {form.Text, form.Label3.Text, form.Label4.Text, form.txtUser.Text, form.txtPassword.Text})
         End Using
-        Using form As New ConnectionInfoForm(ConnectionInfoForm.ConnectionInfoMode.Triple, contents)
+        Using form As New ConnectionInfoForm(ConnectionInfoForm.ConnectionInfoMode.SyncDownFolder, contents)
             form.Show()
             Assert.Equal({"Select sync down folder", "None", "User name", "", "bob", "/tmp"},
                          {form.Text, form.Label3.Text, form.Label4.Text, form.txtUser.Text, form.txtPassword.Text, form.txtDirectoryChange.Text})

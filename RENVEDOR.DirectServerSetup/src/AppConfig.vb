@@ -30,7 +30,7 @@ Friend Class AppConfig
         Public Files() As String
     End Structure
 
-    Public Structure SetupState
+    Public Structure ConnectionInfo
         Public Account As String
         Public Password As String
         Public TargetPath As String

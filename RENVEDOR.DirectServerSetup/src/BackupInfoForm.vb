@@ -22,7 +22,7 @@ Partial Friend Class BackupInfoForm
     ''' record's.
     ''' </summary>
     Private Sub btnChange_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnChange.Click
-        Dim contents As New AppConfig.SetupState
+        Dim contents As New AppConfig.ConnectionInfo
         Dim folder As String
         If _backupRecord.Files IsNot Nothing AndAlso _backupRecord.Files.Length > 0 Then
             contents.TargetPath = System.IO.Path.GetDirectoryName(_backupRecord.Files(0))

@@ -18,13 +18,13 @@ Partial Class ConnectionInfoForm
     ''' A dialog in the given mode for the given values; after OK, DirectoryContents holds what the
     ''' boxes show.
     ''' </summary>
-    Public Sub New(ByVal mode As ConnectionInfoMode, ByVal contents As AppConfig.SetupState)
+    Public Sub New(ByVal mode As ConnectionInfoMode, ByVal contents As AppConfig.ConnectionInfo)
         Me.New()
-        mWhatKindOfDialogNumber = mode
+        mDialogMode = mode
         mDirectoryContents = contents
     End Sub
 
-    Public ReadOnly Property DirectoryContents() As AppConfig.SetupState
+    Public ReadOnly Property DirectoryContents() As AppConfig.ConnectionInfo
         Get
             Return mDirectoryContents
         End Get
@@ -33,19 +33,19 @@ Partial Class ConnectionInfoForm
     ''' <summary>
     ''' The mode decides the labels, the title and which text boxes receive the account data.
     ''' </summary>
-    Private mWhatKindOfDialogNumber As ConnectionInfoMode
+    Private mDialogMode As ConnectionInfoMode
     ''' <summary>
     ''' OnLoad reads Account, Password, TargetPath and DisplayComment from this, so it must be set
     ''' before the form loads.
     ''' </summary>
-    Private mDirectoryContents As AppConfig.SetupState
+    Private mDirectoryContents As AppConfig.ConnectionInfo
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
 
-        ' Only Single mode labels the boxes as user name and password. Other modes relabel them as
+        ' Only AddShare mode labels the boxes as user name and password. Other modes relabel them as
         ' none and user name.
-        If (mWhatKindOfDialogNumber = ConnectionInfoMode.[Single]) Then
+        If (mDialogMode = ConnectionInfoMode.AddShare) Then
             Label3.Text = Localizer.GetResource(LangResourceIds.UserName)
             Label4.Text = Localizer.GetResource(LangResourceIds.Password)
         Else
@@ -59,11 +59,11 @@ Partial Class ConnectionInfoForm
         Me.Button1.Text = String.Concat(Localizer.GetResource(LangResourceIds.Browse), BlobStrings.BlobText046())
         lblDirectory.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Directory, LangResourceIds.UpdateDateTime)
         ' Default and Dual both fall through to the change-directory title.
-        If (mWhatKindOfDialogNumber = ConnectionInfoMode.[Single]) Then
+        If (mDialogMode = ConnectionInfoMode.AddShare) Then
             Me.Text = Localizer.GetResource(LangResourceIds.AddDirectoryToShare)
-        ElseIf (mWhatKindOfDialogNumber = ConnectionInfoMode.Triple) Then
+        ElseIf (mDialogMode = ConnectionInfoMode.SyncDownFolder) Then
             Me.Text = Localizer.GetResource(LangResourceIds.SelectSyncDownFolder)
-        ElseIf (mWhatKindOfDialogNumber = ConnectionInfoMode.Quad) Then
+        ElseIf (mDialogMode = ConnectionInfoMode.SyncUpFolder) Then
             Me.Text = Localizer.GetResource(LangResourceIds.SelectSyncUpFolder)
         Else
             Me.Text = Localizer.GetResource(LangResourceIds.DirectoryChange)
@@ -73,9 +73,9 @@ Partial Class ConnectionInfoForm
         Me.MaximizeBox = False
 
 
-        ' Outside Single mode, the account goes into txtPassword, which is labelled user name
+        ' Outside AddShare mode, the account goes into txtPassword, which is labelled user name
         ' above. txtUser keeps its designer text.
-        If (mWhatKindOfDialogNumber = ConnectionInfoMode.[Single]) Then
+        If (mDialogMode = ConnectionInfoMode.AddShare) Then
             txtUser.Text = mDirectoryContents.Account
             txtPassword.Text = mDirectoryContents.Password
         Else
@@ -90,7 +90,7 @@ Partial Class ConnectionInfoForm
     ''' OK reads the boxes back the way OnLoad filled them.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
-        If (mWhatKindOfDialogNumber = ConnectionInfoMode.[Single]) Then
+        If (mDialogMode = ConnectionInfoMode.AddShare) Then
             mDirectoryContents.Account = txtUser.Text
             mDirectoryContents.Password = txtPassword.Text
         Else
@@ -109,14 +109,14 @@ Partial Class ConnectionInfoForm
     End Sub
 
     ''' <summary>
-    ''' The values are compared directly against mWhatKindOfDialogNumber, so renumbering changes
+    ''' The values are compared directly against mDialogMode, so renumbering changes
     ''' which captions and fields each dialog uses.
     ''' </summary>
     Public Enum ConnectionInfoMode As Short
         [Default] = 0
-        [Single] = 1
+        AddShare = 1
         Dual = 2
-        Triple = 3
-        Quad = 4
+        SyncDownFolder = 3
+        SyncUpFolder = 4
     End Enum
 End Class

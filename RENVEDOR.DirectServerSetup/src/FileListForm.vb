@@ -34,37 +34,37 @@ Partial Class FileListForm
         btnOK.Text = String.Concat(Localizer.GetResource(LangResourceIds.OK), BlobStrings.BlobText018())
         btnCancel.Text = Localizer.GetResource(LangResourceIds.Cancel)
 
-        Dim oFileSharingExportConfig As ManagedArrayList(Of ArrayHelpers.ShareEntry)
-        Dim oIoFindFileSize As ArrayHelpers.TextIndex
-        oFileSharingExportConfig = SetupReserve.GetShareEntries()
-        For iCounter As Integer = 0 To oFileSharingExportConfig.Count - 1
-            Dim eachConfig As ArrayHelpers.ShareEntry = oFileSharingExportConfig.Item(iCounter)
-            If (eachConfig.Kind = ArrayHelpers.EntryKind.File) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
-                If (ObjectHelper.IsMatch(eachConfig.Info, ArrayHelpers.FilePattern1)) OrElse (ObjectHelper.IsMatch(eachConfig.Info, ArrayHelpers.FilePattern2)) Then
+        Dim oShareEntries As ManagedArrayList(Of ArrayHelpers.ShareEntry)
+        Dim oKindText As ArrayHelpers.TextIndex
+        oShareEntries = SetupReserve.GetShareEntries()
+        For iCounter As Integer = 0 To oShareEntries.Count - 1
+            Dim eachEntry As ArrayHelpers.ShareEntry = oShareEntries.Item(iCounter)
+            If (eachEntry.Kind = ArrayHelpers.EntryKind.File) OrElse (eachEntry.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachEntry.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
+                If (ObjectHelper.IsMatch(eachEntry.Info, ArrayHelpers.FilePattern1)) OrElse (ObjectHelper.IsMatch(eachEntry.Info, ArrayHelpers.FilePattern2)) Then
                     Dim oListitem As New ListViewItem
-                    oListitem.Text = eachConfig.Name
+                    oListitem.Text = eachEntry.Name
                     Dim oSubItem As New ListViewItem.ListViewSubItem
-                    ' oIoFindFileSize is declared outside the loop. The outer kind check
+                    ' oKindText is declared outside the loop. The outer kind check
                     ' guarantees that one branch assigns it on every pass, so no value carries
                     ' over from the previous entry. Folder and shared folder share the folder
                     ' label.
-                    If eachConfig.Kind = ArrayHelpers.EntryKind.File Then
-                        oIoFindFileSize = ArrayHelpers.TextIndex.File
-                    ElseIf (eachConfig.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachConfig.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
-                        oIoFindFileSize = ArrayHelpers.TextIndex.Folder
+                    If eachEntry.Kind = ArrayHelpers.EntryKind.File Then
+                        oKindText = ArrayHelpers.TextIndex.File
+                    ElseIf (eachEntry.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachEntry.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
+                        oKindText = ArrayHelpers.TextIndex.Folder
                     End If
-                    oSubItem.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.FileAndFolder, oIoFindFileSize)
+                    oSubItem.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.FileAndFolder, oKindText)
                     oListitem.SubItems.Add(oSubItem)
 
                     oSubItem = New ListViewItem.ListViewSubItem
                     ' Size is divided by 1,000,000 before rounding. For example, a Size of
                     ' 2,500,000 becomes 2.5 before RoundSize and SizeFormat apply.
-                    oSubItem.Text = ObjectHelper.RoundSize(eachConfig.Size / 1000000.0).ToString(ArrayHelpers.SizeFormat)
+                    oSubItem.Text = ObjectHelper.RoundSize(eachEntry.Size / 1000000.0).ToString(ArrayHelpers.SizeFormat)
                     oListitem.SubItems.Add(oSubItem)
 
                     oSubItem = New ListViewItem.ListViewSubItem
                     ' The last column holds the Info text that matched the pattern filter above.
-                    oSubItem.Text = eachConfig.Info
+                    oSubItem.Text = eachEntry.Info
 
                     oListitem.SubItems.Add(oSubItem)
                     ListView1.Items.Add(oListitem)

@@ -15,7 +15,7 @@ Partial Class LicenseAgreementForm
 #Region "Member Variable"
 
 #Region "いくつかのメソッド間で相互に参照する変数"
-    Private mContentsType As LicenseAgreementState
+    Private mAgreementState As LicenseAgreementState
 
     ''' <summary>
     ''' The stream is held across methods and released in OnHandleDestroyed.
@@ -62,9 +62,9 @@ Partial Class LicenseAgreementForm
             Return
         End If
         mStream = New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read)
-        mContentsType = LicenseAgreementState.Opened
+        mAgreementState = LicenseAgreementState.Opened
         rtxDocument.LoadFile(mStream, RichTextBoxStreamType.PlainText)
-        mContentsType = LicenseAgreementState.Reading
+        mAgreementState = LicenseAgreementState.Reading
     End Sub
 
     ''' <summary>
@@ -76,9 +76,9 @@ Partial Class LicenseAgreementForm
 
     Private Sub rdbAgree_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdbAgree.CheckedChanged
         If rdbAgree.Checked Then
-            mContentsType = LicenseAgreementState.Accepted
+            mAgreementState = LicenseAgreementState.Accepted
         Else
-            mContentsType = LicenseAgreementState.Declined
+            mAgreementState = LicenseAgreementState.Declined
         End If
         Me.GetWizard().UpdateButtons()
     End Sub

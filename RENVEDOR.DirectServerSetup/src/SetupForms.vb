@@ -254,7 +254,7 @@ Partial Friend Class WizardForm
     Protected Overrides Sub OnShown(ByVal e As EventArgs)
         MyBase.OnShown(e)
         Dim handle As IntPtr
-        Dim info As WindowApi.FlashInfo
+        Dim info As WindowApi.WindowPlacement
         If AppConfig.IsAutoStarted() Then
             handle = Me.Handle
             ' A nonzero return means the placement was read. A minimized window is restored to

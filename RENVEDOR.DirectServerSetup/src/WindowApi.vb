@@ -13,7 +13,7 @@ Friend Class WindowApi
     ''' Laid out as the window placement record.
     ''' </summary>
     <StructLayout(LayoutKind.Sequential)>
-    Public Structure FlashInfo
+    Public Structure WindowPlacement
         Public Length As Integer
         Public Flags As Integer
         Public ShowCommand As Integer
@@ -31,7 +31,7 @@ Friend Class WindowApi
     End Structure
 
     <DllImport("user32.dll")>
-    Private Shared Function GetWindowPlacement(ByVal hWnd As IntPtr, ByRef info As FlashInfo) As Boolean
+    Private Shared Function GetWindowPlacement(ByVal hWnd As IntPtr, ByRef info As WindowPlacement) As Boolean
     End Function
 
     <DllImport("user32.dll")>
@@ -52,8 +52,8 @@ Friend Class WindowApi
     ''' <summary>
     ''' Nonzero when the placement was read.
     ''' </summary>
-    Public Shared Function GetPlacement(ByVal hWnd As IntPtr, ByRef info As FlashInfo) As Integer
-        info.Length = Marshal.SizeOf(GetType(FlashInfo))
+    Public Shared Function GetPlacement(ByVal hWnd As IntPtr, ByRef info As WindowPlacement) As Integer
+        info.Length = Marshal.SizeOf(GetType(WindowPlacement))
         Try
             If GetWindowPlacement(hWnd, info) Then
                 Return 1
