@@ -31,7 +31,7 @@ Public Class SetupDialogTests
     <Fact>
     Public Sub ModeSelectOffersTheChoicesOfTheConflict()
         SaveDatabaseFolder(Folder)
-        Using form As New ModeSelectForm(ArrayHelpers.ConflictState.DB_CRASH)
+        Using form As New ModeSelectForm(SetupTypes.ConflictState.DB_CRASH)
             form.Show()
             Assert.Equal("Select mode", form.Text)
             Assert.Equal("D5 crash conflict", form.txtMessage.Text)
@@ -43,7 +43,7 @@ Public Class SetupDialogTests
             Assert.True(form.IsDisposed)
         End Using
         File.Delete(SetupConfig.SettingsFilePath)
-        Using form As New ModeSelectForm(ArrayHelpers.ConflictState.RECEIVE_NORMAL)
+        Using form As New ModeSelectForm(SetupTypes.ConflictState.RECEIVE_NORMAL)
             form.Show()
             Assert.Equal("R1 warn modified data", form.txtMessage.Text)
             Assert.Equal({"Stop DB disk", "Reinstall"}, {form.rdbMode1.Text, form.rdbMode2.Text})
@@ -57,13 +57,13 @@ Public Class SetupDialogTests
         Dim state As Object = Nothing
         Using form As New ProgressForm(Sub(s)
                                            state = s
-                                           DirectCast(s, IProgressReporter).Finish(ArrayHelpers.WorkResult.Succeeded)
+                                           DirectCast(s, IProgressReporter).Finish(SetupTypes.WorkResult.Succeeded)
                                        End Sub, False)
             Using ActOn(Of ProgressForm)(Nothing)
                 form.ShowDialog()
             End Using
             Assert.Same(form, state)
-            Assert.Equal(ArrayHelpers.WorkResult.Succeeded, form.Result)
+            Assert.Equal(SetupTypes.WorkResult.Succeeded, form.Result)
         End Using
         Dim log As New StringWriter()
         Dim listener As New TextWriterTraceListener(log)
@@ -73,7 +73,7 @@ Public Class SetupDialogTests
                 Using ActOn(Of ProgressForm)(Nothing)
                     form.ShowDialog()
                 End Using
-                Assert.Equal(ArrayHelpers.WorkResult.Failed, form.Result)
+                Assert.Equal(SetupTypes.WorkResult.Failed, form.Result)
             End Using
             listener.Flush()
             Assert.Contains("ThreadPoolError", log.ToString())
@@ -139,7 +139,7 @@ Public Class SetupDialogTests
         File.WriteAllText(Path.Combine(other, "y.db"), "y")
         Using form As New BackupInfoForm(record)
             form.Show()
-            Assert.Equal(New Date(2020, 1, 2, 3, 4, 5).ToString(ArrayHelpers.DateTimeFormat), form.lblBackupDateTime.Text)
+            Assert.Equal(New Date(2020, 1, 2, 3, 4, 5).ToString(SetupTypes.DateTimeFormat), form.lblBackupDateTime.Text)
             Assert.Equal(1, form.ListView1.Items.Count)
             Assert.Equal(record.Files(0), form.ListView1.Items(0).SubItems(1).Text)
             Dim shownPath As String = Nothing
@@ -161,7 +161,7 @@ Public Class SetupDialogTests
         Using form As New Form(), box As New FilteredTextBox()
             form.Controls.Add(box)
             form.Show()
-            box.SetInputType(ArrayHelpers.InputValidator.Digits)
+            box.SetInputType(SetupTypes.InputType.Digits)
             box.Text = "12"
             box.Text = "1a"
             Assert.Equal("12", box.Text)

@@ -104,7 +104,7 @@ Public Class SetupPageTests
 
     <Fact>
     Public Sub OptionPanelOffersTheExportSettingOnlyWhenItsFileExists()
-        Dim exportFile As String = SetupReserve.GetBaseFolder(True) & ConfigReader.ExportSettingFileName
+        Dim exportFile As String = SetupHelper.GetBaseFolder(True) & ConfigReader.ExportSettingFileName
         File.Delete(exportFile)
         Using form = Host(New OptionPanel()), page = DirectCast(form.Controls(0), OptionPanel)
             Assert.Equal({"Confirm install on image", "Not confirm install on image", "Set export setting"},
@@ -151,7 +151,7 @@ Public Class SetupPageTests
             Assert.True(page.chkScrambleFile.Checked)
             Assert.False(page.rdbInclude.Enabled OrElse page.rdbNotInclude.Enabled)
             Assert.True(page.btnClearEncryptFile.Enabled)
-            Assert.Equal("1" & ArrayHelpers.UnitSuffix, page.Label3.Text)
+            Assert.Equal("1" & SetupTypes.UnitSuffix, page.Label3.Text)
             page.btnClearEncryptFile.PerformClick()
             Assert.True(page.txtEncryptFile.Text = String.Empty AndAlso page.rdbInclude.Enabled AndAlso Not page.btnClearEncryptFile.Enabled)
         End Using
@@ -160,7 +160,7 @@ Public Class SetupPageTests
             Assert.True(page.rdbHex.Checked AndAlso page.rdbNotInclude.Checked)
             Assert.True(page.rdbInclude.Enabled AndAlso page.rdbNotInclude.Enabled)
             Assert.False(page.btnClearEncryptFile.Enabled OrElse page.chkScrambleFile.Checked)
-            Assert.Equal("0" & ArrayHelpers.UnitSuffix, page.Label3.Text)
+            Assert.Equal("0" & SetupTypes.UnitSuffix, page.Label3.Text)
             page.rdbNotEncrypt.Checked = True
             Assert.False(page.txtEncryptKey.Enabled)
         End Using

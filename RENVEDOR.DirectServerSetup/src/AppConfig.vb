@@ -41,7 +41,7 @@ Friend Class AppConfig
     ''' Set by SetupMain from the command line; tests can set them too.
     ''' </summary>
     Friend Shared AutoStarted As Boolean
-    Friend Shared SettingsFilePath As String = SetupReserve.GetBaseFolder(True) & SettingsFileName
+    Friend Shared SettingsFilePath As String = SetupHelper.GetBaseFolder(True) & SettingsFileName
 
     Public Shared Function IsAutoStarted() As Boolean
         Return AutoStarted

@@ -5,7 +5,7 @@ Partial Friend Class ApplicationInfo
     ''' </summary>
     Public Shared Function GetAppIcon() As System.Drawing.Icon
         If Not _isLoaded Then
-            _icon = SetupPlaceholder.ToIcon(DirectCast(Localizer.GetResource(SetupDefine.ImageIds.Setup32, ArrayHelpers.DataKind.Default, 0), Bitmap))
+            _icon = IconHelper.ToIcon(DirectCast(Localizer.GetResource(SetupDefine.ImageIds.Setup32, SetupTypes.DataKind.Default, 0), Bitmap))
             _title = AppConfig.ProductName
             _isLoaded = True
         End If

@@ -39,7 +39,7 @@ Partial Friend Class BackupInfoForm
         _backupRecord.Files = System.IO.Directory.GetFiles(folder)
         Array.Sort(_backupRecord.Files)
         _backupRecord.BackupTimestamp = System.IO.Directory.GetLastWriteTime(folder)
-        lblBackupDateTime.Text = _backupRecord.BackupTimestamp.ToString(ArrayHelpers.DateTimeFormat)
+        lblBackupDateTime.Text = _backupRecord.BackupTimestamp.ToString(SetupTypes.DateTimeFormat)
         ShowBackupFiles()
     End Sub
 
@@ -58,7 +58,7 @@ Partial Friend Class BackupInfoForm
             If info.Exists Then
                 item = ListView1.Items.Add(lblBackupDateTime.Text)
                 item.SubItems.Add(path)
-                item.SubItems.Add(info.LastWriteTime.ToString(ArrayHelpers.DateTimeFormat))
+                item.SubItems.Add(info.LastWriteTime.ToString(SetupTypes.DateTimeFormat))
                 item.SubItems.Add(info.Length.ToString())
             End If
         Next

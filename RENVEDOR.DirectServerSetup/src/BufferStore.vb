@@ -8,7 +8,7 @@ Friend Class BufferStore
     Protected _bufferList As New CloneableList(Of Byte())(False)
 
     Public Sub New()
-        Me.Capacity = ArrayHelpers.GetDefaultSize(False)
+        Me.Capacity = SetupTypes.GetDefaultSize(False)
     End Sub
     Public Sub New(ByVal bufSize As Integer)
         ' Runs the default setup first, so the list and default size exist before Capacity is

@@ -57,7 +57,7 @@ Partial Class ConnectionInfoForm
         btnOK.Text = String.Concat(Localizer.GetResource(LangResourceIds.OK), BlobStrings.BlobText018())
         btnCancel.Text = Localizer.GetResource(LangResourceIds.Cancel)
         Me.Button1.Text = String.Concat(Localizer.GetResource(LangResourceIds.Browse), BlobStrings.BlobText046())
-        lblDirectory.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Directory, LangResourceIds.UpdateDateTime)
+        lblDirectory.Text = Localizer.GetResource(SetupTypes.ResourceKey.Directory, LangResourceIds.UpdateDateTime)
         ' Default and Dual both fall through to the change-directory title.
         If (mDialogMode = ConnectionInfoMode.AddShare) Then
             Me.Text = Localizer.GetResource(LangResourceIds.AddDirectoryToShare)

@@ -33,7 +33,7 @@ Partial Class EncryptionOptionsForm2
         rdbNormal.Text = Localizer.GetResource(LangResourceIds.NormalEncryption)
         rdbNotEncrypt.Text = Localizer.GetResource(LangResourceIds.NotDataEncrypt)
         Button1.Text = Localizer.GetResource(LangResourceIds.Browse)
-        Label3.Text = SetupReserve.FormatValue(ConfigReader.GetScrambleFile(False), -2, False) & ArrayHelpers.UnitSuffix
+        Label3.Text = SetupHelper.FormatValue(ConfigReader.GetScrambleFile(False), -2, False) & SetupTypes.UnitSuffix
         chkClearEncrypt.Checked = ConfigReader.GetClearEncrypt(False)
         ' Key format 0 selects hex and 1 selects keyword; any other value leaves both radio
         ' buttons as the designer set them.

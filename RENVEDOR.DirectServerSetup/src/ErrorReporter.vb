@@ -3,7 +3,7 @@
 ''' </summary>
 Friend Class ErrorReporter
 
-    Public Shared Sub Report(ByVal kind As ArrayHelpers.ErrorKind, ByVal item As RENVEDOR.Common.RENVEDORDefine.ItemIds, ByVal message As String)
+    Public Shared Sub Report(ByVal kind As SetupTypes.ErrorKind, ByVal item As RENVEDOR.Common.RENVEDORDefine.ItemIds, ByVal message As String)
         System.Diagnostics.Trace.WriteLine(String.Format("{0} {1}: {2}", kind, item, message))
     End Sub
 

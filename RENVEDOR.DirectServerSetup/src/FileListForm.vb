@@ -30,17 +30,17 @@ Partial Class FileListForm
         ColumnHeader4.Text = Localizer.GetResource(LangResourceIds.UpdateDateTime)
 
         Me.Text = Localizer.GetResource(LangResourceIds.SelectFileFromServer)
-        Me.Icon = SetupPlaceholder.ToIcon(DirectCast(Localizer.GetResource(ImageIds.EXEIcon, ArrayHelpers.DataKind.Normal, 0), Bitmap))
+        Me.Icon = IconHelper.ToIcon(DirectCast(Localizer.GetResource(ImageIds.EXEIcon, SetupTypes.DataKind.Normal, 0), Bitmap))
         btnOK.Text = String.Concat(Localizer.GetResource(LangResourceIds.OK), BlobStrings.BlobText018())
         btnCancel.Text = Localizer.GetResource(LangResourceIds.Cancel)
 
-        Dim oShareEntries As ManagedArrayList(Of ArrayHelpers.ShareEntry)
-        Dim oKindText As ArrayHelpers.TextIndex
-        oShareEntries = SetupReserve.GetShareEntries()
+        Dim oShareEntries As ManagedArrayList(Of SetupTypes.ShareEntry)
+        Dim oKindText As SetupTypes.TextIndex
+        oShareEntries = SetupHelper.GetShareEntries()
         For iCounter As Integer = 0 To oShareEntries.Count - 1
-            Dim eachEntry As ArrayHelpers.ShareEntry = oShareEntries.Item(iCounter)
-            If (eachEntry.Kind = ArrayHelpers.EntryKind.File) OrElse (eachEntry.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachEntry.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
-                If (ObjectHelper.IsMatch(eachEntry.Info, ArrayHelpers.FilePattern1)) OrElse (ObjectHelper.IsMatch(eachEntry.Info, ArrayHelpers.FilePattern2)) Then
+            Dim eachEntry As SetupTypes.ShareEntry = oShareEntries.Item(iCounter)
+            If (eachEntry.Kind = SetupTypes.EntryKind.File) OrElse (eachEntry.Kind = SetupTypes.EntryKind.Folder) OrElse (eachEntry.Kind = SetupTypes.EntryKind.SharedFolder) Then
+                If (ObjectHelper.IsMatch(eachEntry.Info, SetupTypes.FilePattern1)) OrElse (ObjectHelper.IsMatch(eachEntry.Info, SetupTypes.FilePattern2)) Then
                     Dim oListitem As New ListViewItem
                     oListitem.Text = eachEntry.Name
                     Dim oSubItem As New ListViewItem.ListViewSubItem
@@ -48,18 +48,18 @@ Partial Class FileListForm
                     ' guarantees that one branch assigns it on every pass, so no value carries
                     ' over from the previous entry. Folder and shared folder share the folder
                     ' label.
-                    If eachEntry.Kind = ArrayHelpers.EntryKind.File Then
-                        oKindText = ArrayHelpers.TextIndex.File
-                    ElseIf (eachEntry.Kind = ArrayHelpers.EntryKind.Folder) OrElse (eachEntry.Kind = ArrayHelpers.EntryKind.SharedFolder) Then
-                        oKindText = ArrayHelpers.TextIndex.Folder
+                    If eachEntry.Kind = SetupTypes.EntryKind.File Then
+                        oKindText = SetupTypes.TextIndex.File
+                    ElseIf (eachEntry.Kind = SetupTypes.EntryKind.Folder) OrElse (eachEntry.Kind = SetupTypes.EntryKind.SharedFolder) Then
+                        oKindText = SetupTypes.TextIndex.Folder
                     End If
-                    oSubItem.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.FileAndFolder, oKindText)
+                    oSubItem.Text = Localizer.GetResource(SetupTypes.ResourceKey.FileAndFolder, oKindText)
                     oListitem.SubItems.Add(oSubItem)
 
                     oSubItem = New ListViewItem.ListViewSubItem
                     ' Size is divided by 1,000,000 before rounding. For example, a Size of
                     ' 2,500,000 becomes 2.5 before RoundSize and SizeFormat apply.
-                    oSubItem.Text = ObjectHelper.RoundSize(eachEntry.Size / 1000000.0).ToString(ArrayHelpers.SizeFormat)
+                    oSubItem.Text = ObjectHelper.RoundSize(eachEntry.Size / 1000000.0).ToString(SetupTypes.SizeFormat)
                     oListitem.SubItems.Add(oSubItem)
 
                     oSubItem = New ListViewItem.ListViewSubItem

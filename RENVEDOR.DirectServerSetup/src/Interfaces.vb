@@ -41,7 +41,7 @@ Friend Interface IProgressReporter
     ''' <summary>
     ''' Ends the work with its result and closes the dialog.
     ''' </summary>
-    Sub Finish(ByVal result As ArrayHelpers.WorkResult)
+    Sub Finish(ByVal result As SetupTypes.WorkResult)
 End Interface
 
 Friend Interface IBinaryFile

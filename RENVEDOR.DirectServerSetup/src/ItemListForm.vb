@@ -32,14 +32,14 @@ Partial Class ItemListForm
         Me.ColumnHeader3.Text = Localizer.GetResource(LangResourceIds.Size)
         Me.ColumnHeader4.Text = Localizer.GetResource(LangResourceIds.UpdateDateTime)
         Me.Text = Localizer.GetResource(LangResourceIds.SelectOneOfTheFiles)
-        Me.Icon = SetupPlaceholder.ToIcon(DirectCast(Localizer.GetResource(ImageIds.ListIcon, ArrayHelpers.DataKind.Normal, 0), Bitmap))
+        Me.Icon = IconHelper.ToIcon(DirectCast(Localizer.GetResource(ImageIds.ListIcon, SetupTypes.DataKind.Normal, 0), Bitmap))
         Me.btnOK.Text = String.Concat(Localizer.GetResource(LangResourceIds.OK), BlobStrings.BlobText018())
         Me.btnCancel.Text = Localizer.GetResource(LangResourceIds.Cancel)
 
         Dim oListitem As ListViewItem
-        Dim oItemList As ManagedArrayList(Of ArrayHelpers.ListEntry) = ListHelper.GetEntries()
+        Dim oItemList As ManagedArrayList(Of SetupTypes.ListEntry) = ListHelper.GetEntries()
         For iCounter As Integer = 0 To oItemList.Count - 1
-            Dim eachItem As ArrayHelpers.ListEntry = oItemList.Item(iCounter)
+            Dim eachItem As SetupTypes.ListEntry = oItemList.Item(iCounter)
             ' A new ListViewItem is created on each pass, so rows never share an instance even
             ' though the variable is reused.
             oListitem = New ListViewItem

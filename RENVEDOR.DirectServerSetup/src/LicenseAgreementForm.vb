@@ -57,8 +57,8 @@ Partial Class LicenseAgreementForm
     ''' leaves the box empty.
     ''' </summary>
     Private Sub LoadDocument()
-        Dim path As String = SetupReserve.GetBaseFolder(True) & DocumentFileName
-        If Not SetupReserve.FileExists(path) Then
+        Dim path As String = SetupHelper.GetBaseFolder(True) & DocumentFileName
+        If Not SetupHelper.FileExists(path) Then
             Return
         End If
         mStream = New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read)

@@ -13,18 +13,18 @@ Friend Class Localizer
 
     Private Shared _texts As Dictionary(Of Short, String)
     Private Shared _messages As Dictionary(Of Short, String)
-    Private Shared _requestInfos As Dictionary(Of Short, ArrayHelpers.RequestInfo)
+    Private Shared _requestInfos As Dictionary(Of Short, SetupTypes.RequestInfo)
 
     Private Shared Sub LoadTable()
         Dim line As String
         Dim fields() As String
-        Dim info As ArrayHelpers.RequestInfo
+        Dim info As SetupTypes.RequestInfo
         If _texts IsNot Nothing Then
             Return
         End If
         Dim texts As New Dictionary(Of Short, String)
         Dim messages As New Dictionary(Of Short, String)
-        Dim infos As New Dictionary(Of Short, ArrayHelpers.RequestInfo)
+        Dim infos As New Dictionary(Of Short, SetupTypes.RequestInfo)
         Using reader As New StreamReader(GetType(RENVEDORDefine).Assembly.GetManifestResourceStream("RENVEDOR.Common.LangText.txt"), System.Text.Encoding.UTF8)
             line = reader.ReadLine()
             Do While line IsNot Nothing
@@ -34,7 +34,7 @@ Friend Class Localizer
                         texts(CShort(fields(1))) = fields(2)
                     ElseIf fields(0) = "Message" Then
                         messages(CShort(fields(1))) = fields(2)
-                        info = New ArrayHelpers.RequestInfo
+                        info = New SetupTypes.RequestInfo
                         If fields.Length >= 5 Then
                             info.ResultType = ToResultCode(fields(3))
                             info.DefaultButton = CShort(fields(4))
@@ -50,18 +50,18 @@ Friend Class Localizer
         _texts = texts
     End Sub
 
-    Private Shared Function ToResultCode(ByVal icon As String) As ArrayHelpers.ResultCode
+    Private Shared Function ToResultCode(ByVal icon As String) As SetupTypes.ResultCode
         Select Case icon
             Case "Information"
-                Return ArrayHelpers.ResultCode.Normal
+                Return SetupTypes.ResultCode.Normal
             Case "Question"
-                Return ArrayHelpers.ResultCode.Question
+                Return SetupTypes.ResultCode.Question
             Case "Warning"
-                Return ArrayHelpers.ResultCode.Warning
+                Return SetupTypes.ResultCode.Warning
             Case "Error"
-                Return ArrayHelpers.ResultCode.Error
+                Return SetupTypes.ResultCode.Error
         End Select
-        Return ArrayHelpers.ResultCode.None
+        Return SetupTypes.ResultCode.None
     End Function
 
     Private Shared Function FindText(ByVal table As Dictionary(Of Short, String), ByVal id As Short) As String
@@ -90,9 +90,9 @@ Friend Class Localizer
     ''' Text by number. Text, Directory and FileAndFolder read the text table by LangResourceIds
     ''' number; Message reads the message text.
     ''' </summary>
-    Public Shared Function GetResource(ByVal key As ArrayHelpers.ResourceKey, ByVal id As Short) As String
+    Public Shared Function GetResource(ByVal key As SetupTypes.ResourceKey, ByVal id As Short) As String
         LoadTable()
-        If key = ArrayHelpers.ResourceKey.Message Then
+        If key = SetupTypes.ResourceKey.Message Then
             Return FindText(_messages, id)
         End If
         Return FindText(_texts, id)
@@ -102,20 +102,20 @@ Friend Class Localizer
     ''' Message gives the boxed RequestInfo of the message; Image a blank Bitmap; the other keys
     ''' their text. lang -1 is the current language.
     ''' </summary>
-    Public Shared Function GetResource(ByVal key As ArrayHelpers.ResourceKey, ByVal id As Short, ByVal kind As ArrayHelpers.DataKind, ByVal lang As Short, ByVal index As Short) As Object
-        Dim info As ArrayHelpers.RequestInfo = Nothing
-        If key = ArrayHelpers.ResourceKey.Image Then
+    Public Shared Function GetResource(ByVal key As SetupTypes.ResourceKey, ByVal id As Short, ByVal kind As SetupTypes.DataKind, ByVal lang As Short, ByVal index As Short) As Object
+        Dim info As SetupTypes.RequestInfo = Nothing
+        If key = SetupTypes.ResourceKey.Image Then
             Return CreateImage()
         End If
         LoadTable()
-        If key = ArrayHelpers.ResourceKey.Message Then
+        If key = SetupTypes.ResourceKey.Message Then
             _requestInfos.TryGetValue(id, info)
             Return info
         End If
         Return GetResource(key, id)
     End Function
 
-    Public Shared Function GetResource(ByVal id As SetupDefine.ImageIds, ByVal kind As ArrayHelpers.DataKind, ByVal index As Integer) As Image
+    Public Shared Function GetResource(ByVal id As SetupDefine.ImageIds, ByVal kind As SetupTypes.DataKind, ByVal index As Integer) As Image
         Return CreateImage()
     End Function
 

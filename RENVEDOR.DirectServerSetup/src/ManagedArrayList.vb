@@ -54,7 +54,7 @@ Friend Class ManagedArrayList(Of T)
                 ' Example with a block size of 16: the length goes 16, then 32, then 48.
                 If (Me._blockSize = 0) Then
                     Me._growthLevel += 1
-                    growBy = ArrayHelpers.GetGrowthStep() * Me._growthLevel * Me._growthLevel
+                    growBy = SetupTypes.GetGrowthStep() * Me._growthLevel * Me._growthLevel
                 Else
                     growBy = Me._blockSize
                 End If
@@ -80,7 +80,7 @@ Friend Class ManagedArrayList(Of T)
                 Dim growBy As Integer
                 If (Me._blockSize = 0) Then
                     Me._growthLevel += 1
-                    growBy = ArrayHelpers.GetGrowthStep() * Me._growthLevel * Me._growthLevel
+                    growBy = SetupTypes.GetGrowthStep() * Me._growthLevel * Me._growthLevel
                 Else
                     growBy = Me._blockSize
 
@@ -129,7 +129,7 @@ Friend Class ManagedArrayList(Of T)
 
                 ' Squared shrinking applies only when no block size is set.
                 If Me._growable AndAlso Me._blockSize = 0 AndAlso Me._growthLevel > 0 Then
-                    If (Me._count - 1) <= CInt(capacity - (ArrayHelpers.GetGrowthStep() * Me._growthLevel * Me._growthLevel)) Then
+                    If (Me._count - 1) <= CInt(capacity - (SetupTypes.GetGrowthStep() * Me._growthLevel * Me._growthLevel)) Then
                         ReDim Preserve Me._items(Me._count - 2)
                         Me._growthLevel -= 1
                     End If
@@ -137,7 +137,7 @@ Friend Class ManagedArrayList(Of T)
                     If Me._growable Then
 
                         If (Me._blockSize = 0) Then
-                            blockStep = ArrayHelpers.GetGrowthStep()
+                            blockStep = SetupTypes.GetGrowthStep()
 
                         Else
                             blockStep = Me._blockSize

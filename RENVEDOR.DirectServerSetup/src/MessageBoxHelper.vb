@@ -26,12 +26,12 @@ Friend Class MessageBoxHelper
     ''' 0 when the character is allowed for the input type, else the complaint's message id.
     ''' Type 0 allows every character.
     ''' </summary>
-    Public Shared Function CheckInput(ByVal c As Char, ByVal type As ArrayHelpers.InputValidator, ByVal allowed As String, ByVal extra As String) As RENVEDORDefine.LangMessageIds
+    Public Shared Function CheckInput(ByVal c As Char, ByVal type As SetupTypes.InputType, ByVal allowed As String, ByVal extra As String) As RENVEDORDefine.LangMessageIds
         Dim isAllowed As Boolean
         Select Case type
-            Case ArrayHelpers.InputValidator.Digits
+            Case SetupTypes.InputType.Digits
                 isAllowed = Char.IsDigit(c)
-            Case ArrayHelpers.InputValidator.HostName
+            Case SetupTypes.InputType.HostName
                 isAllowed = Char.IsLetterOrDigit(c) OrElse HostNameChars.IndexOf(c) >= 0
             Case Else
                 isAllowed = True
@@ -45,7 +45,7 @@ Friend Class MessageBoxHelper
     ''' <summary>
     ''' The same check for every character of a text; an empty text is allowed.
     ''' </summary>
-    Public Shared Function CheckInput(ByVal s As String, ByVal type As ArrayHelpers.InputValidator, ByVal allowed As String, ByVal extra As String) As RENVEDORDefine.LangMessageIds
+    Public Shared Function CheckInput(ByVal s As String, ByVal type As SetupTypes.InputType, ByVal allowed As String, ByVal extra As String) As RENVEDORDefine.LangMessageIds
         Dim messageId As RENVEDORDefine.LangMessageIds
         For Each c As Char In If(s, String.Empty)
             messageId = CheckInput(c, type, allowed, extra)

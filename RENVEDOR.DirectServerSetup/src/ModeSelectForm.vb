@@ -2,7 +2,7 @@ Imports RENVEDOR.Common
 
 Friend Class ModeSelectForm
 
-    Private conflictState As ArrayHelpers.ConflictState
+    Private conflictState As SetupTypes.ConflictState
     Private configKind As AppConfig.ConfigKind
     Private messageTitle As String
     Private messageDetail As String
@@ -19,21 +19,21 @@ Friend Class ModeSelectForm
     ''' <summary>
     ''' A dialog for one conflict state; the chosen mode is the checked rdbMode.
     ''' </summary>
-    Public Sub New(ByVal state As ArrayHelpers.ConflictState)
+    Public Sub New(ByVal state As SetupTypes.ConflictState)
         Me.New()
         conflictState = state
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim resId As RENVEDORDefine.LangMessageIds
-        Dim msgInfo As ArrayHelpers.RequestInfo
+        Dim msgInfo As SetupTypes.RequestInfo
         ' Severity stays Information when ResultType is Normal or less, or matches no case below.
         Dim severity As ApplicationInfo.MessageSeverity = ApplicationInfo.MessageSeverity.Information
         MyBase.OnLoad(e)
 
         Me.Icon = ApplicationInfo.GetAppIcon()
 
-        Me.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.SelectMode)
+        Me.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.SelectMode)
 
         ' When AppConfig.HoldsDatabase() is true, rdbMode1 always offers Insert_DB and the conflict choices
         ' go on rdbMode2 and rdbMode3. Otherwise the choices start at rdbMode1.
@@ -42,30 +42,30 @@ Friend Class ModeSelectForm
 
             ' rdbMode3 is only ever made visible here, never hidden. States that do not set it
             ' keep its designer visibility.
-            If conflictState = ArrayHelpers.ConflictState.DB_RECOVERY OrElse conflictState = ArrayHelpers.ConflictState.DB_RECOVERY_FULL Then
+            If conflictState = SetupTypes.ConflictState.DB_RECOVERY OrElse conflictState = SetupTypes.ConflictState.DB_RECOVERY_FULL Then
                 resId = RENVEDORDefine.LangMessageIds.D2_RecoveryConflict
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.ConflictState.DB_NOT_STARTED Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_NOT_STARTED Then
                 resId = RENVEDORDefine.LangMessageIds.D4_BeforeCrashConflict
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.ConflictState.DB_CRASH Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_CRASH Then
                 resId = RENVEDORDefine.LangMessageIds.D5_CrashConflict
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.ConflictState.DB_DISCONNECT Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_DISCONNECT Then
                 resId = RENVEDORDefine.LangMessageIds.D1_DbDisconnectConflict
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.ConflictState.RECEIVE_NORMAL Then
+            ElseIf conflictState = SetupTypes.ConflictState.RECEIVE_NORMAL Then
                 resId = RENVEDORDefine.LangMessageIds.R1_WarnModifiedData
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
-            ElseIf conflictState = ArrayHelpers.ConflictState.CREATE_DEFAULT_GROUP Then
+            ElseIf conflictState = SetupTypes.ConflictState.CREATE_DEFAULT_GROUP Then
                 resId = RENVEDORDefine.LangMessageIds.CREATE_DEFAULT_GROUP
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.cancel_insert)
@@ -74,32 +74,32 @@ Friend Class ModeSelectForm
         Else
             ' This branch has no case for DB_NOT_STARTED. For that state, or any state not listed,
             ' resId keeps its default of zero and the radio captions keep their designer text.
-            If conflictState = ArrayHelpers.ConflictState.DB_RECOVERY OrElse conflictState = ArrayHelpers.ConflictState.DB_RECOVERY_FULL Then
+            If conflictState = SetupTypes.ConflictState.DB_RECOVERY OrElse conflictState = SetupTypes.ConflictState.DB_RECOVERY_FULL Then
                 resId = RENVEDORDefine.LangMessageIds.D2_RecoveryConflictForClient
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.ConflictState.DB_CRASH Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_CRASH Then
                 resId = RENVEDORDefine.LangMessageIds.D5_CorruptionConflictForClient
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.ConflictState.DB_DISCONNECT Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_DISCONNECT Then
                 resId = RENVEDORDefine.LangMessageIds.D1_DbDisconnectConflictForClient
                 rdbMode3.Visible = True
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
-            ElseIf conflictState = ArrayHelpers.ConflictState.RECEIVE_NORMAL Then
+            ElseIf conflictState = SetupTypes.ConflictState.RECEIVE_NORMAL Then
                 resId = RENVEDORDefine.LangMessageIds.R1_WarnModifiedData
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
-            ElseIf conflictState = ArrayHelpers.ConflictState.CREATE_DEFAULT_GROUP Then
+            ElseIf conflictState = SetupTypes.ConflictState.CREATE_DEFAULT_GROUP Then
                 resId = RENVEDORDefine.LangMessageIds.CREATE_DEFAULT_GROUP
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.cancel_insert)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             End If
         End If
 
-        msgInfo = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Message, resId, ArrayHelpers.DataKind.Default, -1, 0S), ArrayHelpers.RequestInfo)
+        msgInfo = CType(Localizer.GetResource(SetupTypes.ResourceKey.Message, resId, SetupTypes.DataKind.Default, -1, 0S), SetupTypes.RequestInfo)
 
         txtMessage.Text = Localizer.GetResource(resId)
         ' A vertical scroll bar lets long localized messages be read in full.
@@ -108,26 +108,26 @@ Friend Class ModeSelectForm
         ' ResultType picks both the severity and the icon on rdbMode1. For example, Error gives image
         ' 2, and Warning gives image 4. Question and Confirm both give the Question severity, but
         ' they use images 3 and 6. Values above Warning set no image.
-        If msgInfo.ResultType <= ArrayHelpers.ResultCode.Normal Then
-            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 1S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
-        ElseIf msgInfo.ResultType = ArrayHelpers.ResultCode.Error Then
+        If msgInfo.ResultType <= SetupTypes.ResultCode.Normal Then
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 1S, SetupTypes.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = SetupTypes.ResultCode.Error Then
             severity = ApplicationInfo.MessageSeverity.Error
-            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 2S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
-        ElseIf msgInfo.ResultType = ArrayHelpers.ResultCode.Question Then
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 2S, SetupTypes.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = SetupTypes.ResultCode.Question Then
             severity = ApplicationInfo.MessageSeverity.Question
-            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 3S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
-        ElseIf msgInfo.ResultType = ArrayHelpers.ResultCode.Confirm Then
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 3S, SetupTypes.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = SetupTypes.ResultCode.Confirm Then
             severity = ApplicationInfo.MessageSeverity.Question
-            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 6S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
-        ElseIf msgInfo.ResultType = ArrayHelpers.ResultCode.Warning Then
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 6S, SetupTypes.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = SetupTypes.ResultCode.Warning Then
             severity = ApplicationInfo.MessageSeverity.Warning
-            rdbMode1.Image = CType(Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 4S, ArrayHelpers.DataKind.Default, -1, 0S), Image)
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 4S, SetupTypes.DataKind.Default, -1, 0S), Image)
         End If
         ' Checking rdbMode1 means one option is always selected when the form opens.
         rdbMode1.Checked = True
 
-        btnSelect2.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.OK) & BlobStrings.BlobText002()
-        btnSelect1.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Cancel)
+        btnSelect2.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.OK) & BlobStrings.BlobText002()
+        btnSelect1.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Cancel)
         GroupBox1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.install_Immediately)
 
         ' This runs last, so the severity reflects the ResultType result above.

@@ -13,7 +13,7 @@ Friend Class NetworkSettingsForm
     Private isDnsRemoved As Boolean
     Private dnsHost As String
     Private dnsPort As Short
-    Private connectionType As ArrayHelpers.ConnectionType
+    Private connectionType As SetupTypes.ConnectionType
 
     Public Sub New()
 
@@ -41,8 +41,8 @@ Friend Class NetworkSettingsForm
         chkPublicUPnPPort.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.PublicUPnPPort)
 
         ' The input filters are attached before the user can type into either box.
-        txtDomain.SetInputType(ArrayHelpers.InputValidator.HostName)
-        txtPort.SetInputType(ArrayHelpers.InputValidator.Digits)
+        txtDomain.SetInputType(SetupTypes.InputType.HostName)
+        txtPort.SetInputType(SetupTypes.InputType.Digits)
 
         Dim portNames As ManagedArrayList(Of String)
         Dim portList As SavedList
@@ -66,7 +66,7 @@ Friend Class NetworkSettingsForm
         End If
 
         ' portData is loaded only after the combo is filled.
-        portData = ArrayHelpers.GetPortData()
+        portData = SetupTypes.GetPortData()
     End Sub
 
 End Class

@@ -21,7 +21,7 @@ Partial Class OptionPanel
 
         ' The export-setting option is enabled only when the export settings file exists. The path
         ' is built by plain concatenation, so the base folder must end with a separator.
-        RadioButton3.Enabled = SetupReserve.FileExists(SetupReserve.GetBaseFolder(True) + ConfigReader.ExportSettingFileName)
+        RadioButton3.Enabled = SetupHelper.FileExists(SetupHelper.GetBaseFolder(True) + ConfigReader.ExportSettingFileName)
     End Sub
     
 

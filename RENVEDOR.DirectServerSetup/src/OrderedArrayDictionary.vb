@@ -18,7 +18,7 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
     ''' When False, the array is resized to fit on every Append and every removal.
     ''' </summary>
     Private _growable As Boolean = True
-    Private _entries() As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+    Private _entries() As SetupTypes.KeyValueSlot(Of TKey, TValue)
     Private _count As Integer
 
     Public ReadOnly Property EntryCount() As Integer Implements IKeyedStore(Of TKey, TValue).Count
@@ -71,11 +71,11 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
             ' 140. The added amount is 10, 40 and 90.
             If Me._count >= capacity Then
                 Me._growthLevel += 1
-                ReDim Preserve Me._entries(Me._count + ArrayHelpers.GetGrowthStep() * Me._growthLevel * Me._growthLevel - 1)
+                ReDim Preserve Me._entries(Me._count + SetupTypes.GetGrowthStep() * Me._growthLevel * Me._growthLevel - 1)
             End If
         End If
 
-        Dim entry As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+        Dim entry As SetupTypes.KeyValueSlot(Of TKey, TValue)
         entry.Key = key
         entry.Value = value
         Me._entries(Me._count) = entry
@@ -112,14 +112,14 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
                     ' Shrinks to exactly the remaining count once it fits inside the previous
                     ' level's size. Example, with step 10, length 50 and level 2: this happens
                     ' when 10 or fewer entries remain.
-                    If (Me._count - 1) <= CInt(capacity - (ArrayHelpers.GetGrowthStep() * Me._growthLevel * Me._growthLevel)) Then
+                    If (Me._count - 1) <= CInt(capacity - (SetupTypes.GetGrowthStep() * Me._growthLevel * Me._growthLevel)) Then
                         ReDim Preserve Me._entries(Me._count - 2)
                         Me._growthLevel -= 1
                     End If
                 Else
                     ' A fixed store always shrinks to fit. A growable store at level 0 shrinks
                     ' only when the remaining count is a multiple of the step.
-                    If (Not Me._growable OrElse (((Me._count - 1) Mod ArrayHelpers.GetGrowthStep()) = 0)) Then
+                    If (Not Me._growable OrElse (((Me._count - 1) Mod SetupTypes.GetGrowthStep()) = 0)) Then
                         ReDim Preserve Me._entries(Me._count - 2)
                         Me._growthLevel = 0
                     End If
@@ -167,7 +167,7 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
     ''' <summary>
     ''' Uses the caller's array itself, so writes through ValueAt are seen by the caller.
     ''' </summary>
-    Public Sub New(ByVal source() As ArrayHelpers.KeyValueSlot(Of TKey, TValue), ByVal disposeValues As Boolean)
+    Public Sub New(ByVal source() As SetupTypes.KeyValueSlot(Of TKey, TValue), ByVal disposeValues As Boolean)
         Me._entries = source
         Me._count = source.Length
         Me._growable = False
@@ -176,7 +176,7 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
     ''' <summary>
     ''' Takes every field as given, and Clone relies on this to keep the same state.
     ''' </summary>
-    Public Sub New(ByVal data() As ArrayHelpers.KeyValueSlot(Of TKey, TValue), ByVal count As Integer, ByVal growable As Boolean, ByVal disposeValues As Boolean)
+    Public Sub New(ByVal data() As SetupTypes.KeyValueSlot(Of TKey, TValue), ByVal count As Integer, ByVal growable As Boolean, ByVal disposeValues As Boolean)
         Me._entries = data
         Me._count = count
         Me._growable = growable
@@ -208,10 +208,10 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
             Else
                 ' Array.Clone copies slots only, so both stores share the same values, which only
                 ' this one disposes.
-                Return New OrderedArrayDictionary(Of TKey, TValue)(DirectCast(Me._entries.Clone, ArrayHelpers.KeyValueSlot(Of TKey, TValue)()), Me._count, Me._growable, False)
+                Return New OrderedArrayDictionary(Of TKey, TValue)(DirectCast(Me._entries.Clone, SetupTypes.KeyValueSlot(Of TKey, TValue)()), Me._count, Me._growable, False)
             End If
         Else
-            Dim copies(Me._count - 1) As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+            Dim copies(Me._count - 1) As SetupTypes.KeyValueSlot(Of TKey, TValue)
             For idx = 0 To (Me._count - 1)
                 copies(idx).Key = Me._entries(idx).Key
                 If (Me._entries(idx).Value IsNot Nothing) Then
@@ -273,11 +273,11 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
         Implements IEnumerator(Of KeyValuePair(Of TKey, TValue))
 
         Private _position As Integer = -1
-        Private _entries() As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+        Private _entries() As SetupTypes.KeyValueSlot(Of TKey, TValue)
         Private _count As Integer
         Private _disposed As Boolean = False
 
-        Public Sub New(ByVal entries() As ArrayHelpers.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
+        Public Sub New(ByVal entries() As SetupTypes.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
             Me._entries = entries
             Me._count = count
         End Sub
@@ -332,10 +332,10 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
         Implements IEnumerator
 
         Private _position As Integer = -1
-        Private _entries() As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+        Private _entries() As SetupTypes.KeyValueSlot(Of TKey, TValue)
         Private _count As Integer
 
-        Public Sub New(ByVal source() As ArrayHelpers.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
+        Public Sub New(ByVal source() As SetupTypes.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
             Me._entries = source
             Me._count = count
         End Sub
@@ -363,10 +363,10 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
     Private Class KeySequence
         Implements IEnumerable(Of TKey)
 
-        Private _entries() As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+        Private _entries() As SetupTypes.KeyValueSlot(Of TKey, TValue)
         Private _count As Integer
 
-        Public Sub New(ByVal data() As ArrayHelpers.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
+        Public Sub New(ByVal data() As SetupTypes.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
             Me._entries = data
             Me._count = count
         End Sub
@@ -385,11 +385,11 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
         Implements IEnumerator(Of TKey)
 
         Private _position As Integer = -1
-        Private _entries() As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+        Private _entries() As SetupTypes.KeyValueSlot(Of TKey, TValue)
         Private _count As Integer
         Private _disposed As Boolean = False
 
-        Public Sub New(ByVal data() As ArrayHelpers.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
+        Public Sub New(ByVal data() As SetupTypes.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
             Me._entries = data
             Me._count = count
         End Sub
@@ -440,10 +440,10 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
         Implements IEnumerator
 
         Private _position As Integer = -1
-        Private _entries() As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+        Private _entries() As SetupTypes.KeyValueSlot(Of TKey, TValue)
         Private _count As Integer
 
-        Public Sub New(ByVal source() As ArrayHelpers.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
+        Public Sub New(ByVal source() As SetupTypes.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
             Me._entries = source
             Me._count = count
         End Sub
@@ -474,10 +474,10 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
     Private Class ValueSequence
         Implements IEnumerable(Of TValue)
 
-        Private _entries() As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+        Private _entries() As SetupTypes.KeyValueSlot(Of TKey, TValue)
         Private _count As Integer
 
-        Public Sub New(ByVal data() As ArrayHelpers.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
+        Public Sub New(ByVal data() As SetupTypes.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
             Me._entries = data
             Me._count = count
         End Sub
@@ -496,11 +496,11 @@ Friend Class OrderedArrayDictionary(Of TKey, TValue)
         Implements IEnumerator(Of TValue)
 
         Private _position As Integer = -1
-        Private _entries() As ArrayHelpers.KeyValueSlot(Of TKey, TValue)
+        Private _entries() As SetupTypes.KeyValueSlot(Of TKey, TValue)
         Private _count As Integer
         Private _disposed As Boolean = False
 
-        Public Sub New(ByVal data() As ArrayHelpers.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
+        Public Sub New(ByVal data() As SetupTypes.KeyValueSlot(Of TKey, TValue), ByVal count As Integer)
             Me._entries = data
             Me._count = count
         End Sub

@@ -10,7 +10,7 @@ Partial Friend Class ProgressForm
         _canCancel = canCancel
     End Sub
 
-    Public ReadOnly Property Result() As ArrayHelpers.WorkResult
+    Public ReadOnly Property Result() As SetupTypes.WorkResult
         Get
             Return _result
         End Get
@@ -19,7 +19,7 @@ Partial Friend Class ProgressForm
     ''' <summary>
     ''' Records the result and closes the form on its own thread.
     ''' </summary>
-    Public Sub Finish(ByVal result As ArrayHelpers.WorkResult) Implements IProgressReporter.Finish
+    Public Sub Finish(ByVal result As SetupTypes.WorkResult) Implements IProgressReporter.Finish
         Me.Invoke(New MethodInvoker(Sub()
                                         _result = result
                                         Me.Close()

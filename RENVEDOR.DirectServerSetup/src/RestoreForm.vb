@@ -17,7 +17,7 @@ Partial Friend Class RestoreForm
         _backupRecords.SortItems(New BackupDateComparer())
         ListView1.Items.Clear()
         For index As Integer = 0 To _backupRecords.Count - 1
-            ListView1.Items.Add(_backupRecords(index).BackupTimestamp.ToString(ArrayHelpers.DateTimeFormat))
+            ListView1.Items.Add(_backupRecords(index).BackupTimestamp.ToString(SetupTypes.DateTimeFormat))
         Next
     End Sub
 

@@ -124,7 +124,7 @@ Partial Friend Class BackupInfoForm
         btnChange.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Change) & BlobStrings.BlobText019()
         Label1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.BackupFiles)
         ' _backupRecord must be set before the form loads, because its timestamp is read here.
-        lblBackupDateTime.Text = DirectCast(ObjectHelper.ConvertValue(_backupRecord.BackupTimestamp, RENVEDORDefine.DataTypes.DateTime), Date).ToString(ArrayHelpers.DateTimeFormat)
+        lblBackupDateTime.Text = DirectCast(ObjectHelper.ConvertValue(_backupRecord.BackupTimestamp, RENVEDORDefine.DataTypes.DateTime), Date).ToString(SetupTypes.DateTimeFormat)
         ' The backup files are listed only after the column headers have their text.
         ShowBackupFiles()
     End Sub
@@ -216,8 +216,8 @@ Partial Friend Class WizardForm
         Dim typePanel As New InstallTypePanel
         Me.Icon = ApplicationInfo.GetAppIcon()
         Me.Text = AppConfig.ProductName
-        ' ArrayHelpers.DataKind.Default and 0 select the image variant passed to the localizer.
-        picTitle.Image = Localizer.GetResource(SetupDefine.ImageIds.WizardTitle, ArrayHelpers.DataKind.Default, 0)
+        ' SetupTypes.DataKind.Default and 0 select the image variant passed to the localizer.
+        picTitle.Image = Localizer.GetResource(SetupDefine.ImageIds.WizardTitle, SetupTypes.DataKind.Default, 0)
         btnCancel.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Cancel)
         btnNext.Text = BlobStrings.BlobText008() & Localizer.GetResource(RENVEDORDefine.LangResourceIds.Next) & BlobStrings.BlobText009()
         btnBack.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Back) & BlobStrings.BlobText007()
@@ -283,7 +283,7 @@ Partial Friend Class MessageDialogForm
     Friend _iconPictureBox As System.Windows.Forms.PictureBox
     Friend WithEvents btnSelect1 As System.Windows.Forms.Button
 
-    Private _resultCode As ArrayHelpers.ResultCode
+    Private _resultCode As SetupTypes.ResultCode
     Private _buttons As Microsoft.VisualBasic.MsgBoxStyle
     Private _messageId As RENVEDORDefine.LangMessageIds
 
@@ -303,51 +303,51 @@ Partial Friend Class MessageDialogForm
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        Dim info As ArrayHelpers.RequestInfo
+        Dim info As SetupTypes.RequestInfo
         Dim severity As ApplicationInfo.MessageSeverity = ApplicationInfo.MessageSeverity.Information
-        info = Localizer.GetResource(ArrayHelpers.ResourceKey.Message, _messageId, ArrayHelpers.DataKind.Default, -1, 0)
+        info = Localizer.GetResource(SetupTypes.ResourceKey.Message, _messageId, SetupTypes.DataKind.Default, -1, 0)
         MyBase.OnLoad(e)
         Me.Icon = ApplicationInfo.GetAppIcon()
-        Me.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Check)
+        Me.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Check)
         ' A message resource with no result type of its own falls back to the code given to this
         ' dialog.
-        If info.ResultType = ArrayHelpers.ResultCode.None Then info.ResultType = _resultCode
+        If info.ResultType = SetupTypes.ResultCode.None Then info.ResultType = _resultCode
         _messageTextBox.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         ' Severity stays Information for Normal and lower codes. Only the OkOnly style changes the
         ' icon within that range.
-        If info.ResultType <= ArrayHelpers.ResultCode.Normal Then
+        If info.ResultType <= SetupTypes.ResultCode.Normal Then
             If _buttons = Microsoft.VisualBasic.MsgBoxStyle.OkOnly Then
-                _iconPictureBox.Image = Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 1, ArrayHelpers.DataKind.Default, -1, 0)
+                _iconPictureBox.Image = Localizer.GetResource(SetupTypes.ResourceKey.Image, 1, SetupTypes.DataKind.Default, -1, 0)
             Else
-                _iconPictureBox.Image = Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 2, ArrayHelpers.DataKind.Default, -1, 0)
+                _iconPictureBox.Image = Localizer.GetResource(SetupTypes.ResourceKey.Image, 2, SetupTypes.DataKind.Default, -1, 0)
             End If
-        ElseIf info.ResultType = ArrayHelpers.ResultCode.Error Then
+        ElseIf info.ResultType = SetupTypes.ResultCode.Error Then
             severity = ApplicationInfo.MessageSeverity.Error
-            _iconPictureBox.Image = Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 2, ArrayHelpers.DataKind.Default, -1, 0)
-        ElseIf info.ResultType = ArrayHelpers.ResultCode.Question Then
+            _iconPictureBox.Image = Localizer.GetResource(SetupTypes.ResourceKey.Image, 2, SetupTypes.DataKind.Default, -1, 0)
+        ElseIf info.ResultType = SetupTypes.ResultCode.Question Then
             severity = ApplicationInfo.MessageSeverity.Question
-            _iconPictureBox.Image = Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 3, ArrayHelpers.DataKind.Default, -1, 0)
-        ElseIf info.ResultType = ArrayHelpers.ResultCode.Confirm Then
+            _iconPictureBox.Image = Localizer.GetResource(SetupTypes.ResourceKey.Image, 3, SetupTypes.DataKind.Default, -1, 0)
+        ElseIf info.ResultType = SetupTypes.ResultCode.Confirm Then
             severity = ApplicationInfo.MessageSeverity.Question
-            _iconPictureBox.Image = Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 6, ArrayHelpers.DataKind.Default, -1, 0)
-        ElseIf info.ResultType = ArrayHelpers.ResultCode.Warning Then
+            _iconPictureBox.Image = Localizer.GetResource(SetupTypes.ResourceKey.Image, 6, SetupTypes.DataKind.Default, -1, 0)
+        ElseIf info.ResultType = SetupTypes.ResultCode.Warning Then
             severity = ApplicationInfo.MessageSeverity.Warning
-            _iconPictureBox.Image = Localizer.GetResource(ArrayHelpers.ResourceKey.Image, 4, ArrayHelpers.DataKind.Default, -1, 0)
+            _iconPictureBox.Image = Localizer.GetResource(SetupTypes.ResourceKey.Image, 4, SetupTypes.DataKind.Default, -1, 0)
         End If
         ' An OK-only box uses btnSelect2 as its single button. Button styles other than OkOnly and
         ' YesNo show no button from here.
         If _buttons = Microsoft.VisualBasic.MsgBoxStyle.OkOnly Then
             btnSelect2.Visible = True
             btnSelect2.DialogResult = System.Windows.Forms.DialogResult.OK
-            btnSelect2.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.OK) & BlobStrings.BlobText002()
+            btnSelect2.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.OK) & BlobStrings.BlobText002()
             btnSelect2.Focus()
         ElseIf _buttons = Microsoft.VisualBasic.MsgBoxStyle.YesNo Then
             btnSelect1.Visible = True
             btnSelect2.Visible = True
             btnSelect1.DialogResult = System.Windows.Forms.DialogResult.Yes
             btnSelect2.DialogResult = System.Windows.Forms.DialogResult.No
-            btnSelect1.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Yes) & BlobStrings.BlobText003()
-            btnSelect2.Text = Localizer.GetResource(ArrayHelpers.ResourceKey.Text, RENVEDORDefine.LangResourceIds.No) & BlobStrings.BlobText004()
+            btnSelect1.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Yes) & BlobStrings.BlobText003()
+            btnSelect2.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.No) & BlobStrings.BlobText004()
             ' A DefaultButton of 0 focuses Yes. Any other value focuses No.
             If info.DefaultButton = 0 Then
                 btnSelect1.Focus()
@@ -376,7 +376,7 @@ Friend Class FilteredTextBox
 
     Private _isKeyInput As Boolean
     Private _lastText As String
-    Private _inputType As ArrayHelpers.InputValidator
+    Private _inputType As SetupTypes.InputType
     Private _allowedChars As String = String.Empty
     Private _extraChars As String = String.Empty
 
@@ -400,7 +400,7 @@ Friend Class FilteredTextBox
                 MyBase.OnKeyPress(e)
                 Return
             End If
-        ElseIf e.KeyChar = ArrayHelpers.BackspaceChar Then
+        ElseIf e.KeyChar = SetupTypes.BackspaceChar Then
             _isKeyInput = True
         End If
         MyBase.OnKeyPress(e)
@@ -417,7 +417,7 @@ Friend Class FilteredTextBox
         ' restored text is checked again. Before any change has been accepted, _lastText is
         ' Nothing, which the TextBox shows as empty text.
         If Not _isKeyInput Then
-            If _inputType > ArrayHelpers.InputValidator.None Then
+            If _inputType > SetupTypes.InputType.None Then
                 messageId = MessageBoxHelper.CheckInput(Me.Text, _inputType, _allowedChars, _extraChars)
                 If messageId <> RENVEDORDefine.LangMessageIds.None Then
                     Me.Text = _lastText
@@ -470,7 +470,7 @@ Partial Friend Class ProgressForm
 
     Private _canCancel As Boolean = True
     Private _workCallback As System.Threading.WaitCallback
-    Private _result As ArrayHelpers.WorkResult
+    Private _result As SetupTypes.WorkResult
 
     Public Sub New()
         InitializeComponent()
@@ -505,12 +505,12 @@ Partial Friend Class ProgressForm
             ' already has a window. The form itself is passed as the work item's state. A refused
             ' queue or a thrown exception both end with Failed and close the form.
             If System.Threading.ThreadPool.QueueUserWorkItem(_workCallback, Me) = False Then
-                _result = ArrayHelpers.WorkResult.Failed
+                _result = SetupTypes.WorkResult.Failed
                 Me.Close()
             End If
         Catch ex
-            ErrorReporter.Report(ArrayHelpers.ErrorKind.ThreadPoolError, RENVEDORDefine.ItemIds.WorkerThread, ex.Message)
-            _result = ArrayHelpers.WorkResult.Failed
+            ErrorReporter.Report(SetupTypes.ErrorKind.ThreadPoolError, RENVEDORDefine.ItemIds.WorkerThread, ex.Message)
+            _result = SetupTypes.WorkResult.Failed
             Me.Close()
         End Try
     End Sub

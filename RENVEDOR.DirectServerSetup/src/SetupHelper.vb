@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Has no state of its own, and constructing it does nothing.
 ''' </summary>
-Friend Class SetupReserve
+Friend Class SetupHelper
 
     Public Sub New()
 
@@ -42,9 +42,9 @@ Friend Class SetupReserve
     ''' The entries of the server's share: the files and folders of the saved database folder, or
     ''' of the base folder when none is saved. Info is the entry's full path; a folder has Size 0.
     ''' </summary>
-    Public Shared Function GetShareEntries() As ManagedArrayList(Of ArrayHelpers.ShareEntry)
-        Dim entries As New ManagedArrayList(Of ArrayHelpers.ShareEntry)(False)
-        Dim entry As ArrayHelpers.ShareEntry
+    Public Shared Function GetShareEntries() As ManagedArrayList(Of SetupTypes.ShareEntry)
+        Dim entries As New ManagedArrayList(Of SetupTypes.ShareEntry)(False)
+        Dim entry As SetupTypes.ShareEntry
         Dim folder As String = AppConfig.GetSetting(AppConfig.DatabaseFolderKey)
         If folder = String.Empty Then
             folder = GetBaseFolder(False)
@@ -53,14 +53,14 @@ Friend Class SetupReserve
             Return entries
         End If
         For Each info As System.IO.FileSystemInfo In New System.IO.DirectoryInfo(folder).GetFileSystemInfos()
-            entry = New ArrayHelpers.ShareEntry
+            entry = New SetupTypes.ShareEntry
             entry.Name = info.Name
             entry.Info = info.FullName
             If TypeOf info Is System.IO.FileInfo Then
-                entry.Kind = ArrayHelpers.EntryKind.File
+                entry.Kind = SetupTypes.EntryKind.File
                 entry.Size = DirectCast(info, System.IO.FileInfo).Length
             Else
-                entry.Kind = ArrayHelpers.EntryKind.Folder
+                entry.Kind = SetupTypes.EntryKind.Folder
             End If
             entries.Append(entry)
         Next

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Has no state of its own, and constructing it does nothing.
 ''' </summary>
-Friend Class SetupPlaceholder
+Friend Class IconHelper
 
     Public Sub New()
 

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Shared enums, structures, constants and sizes of the setup program.
 ''' </summary>
-Friend Class ArrayHelpers
+Friend Class SetupTypes
 
     ''' <summary>
     ''' The kind of resource the localizer reads. Text, Directory and FileAndFolder all read the
@@ -35,7 +35,7 @@ Friend Class ArrayHelpers
     ''' <summary>
     ''' 0 accepts every character; the others limit what a FilteredTextBox takes.
     ''' </summary>
-    Public Enum InputValidator As Short
+    Public Enum InputType As Short
         None = 0
         Digits = 1
         Alphanumeric = 2
