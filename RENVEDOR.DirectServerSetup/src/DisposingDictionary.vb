@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' Dictionary that can dispose its values on removal. When DisposeValues is True, every value must
 ''' implement IDisposable, or DirectCast throws InvalidCastException.
@@ -46,12 +43,11 @@ Friend Class DisposingDictionary(Of TKey, TValue)
     ''' copy disposes its clones as this dictionary disposes its values.
     ''' </summary>
     Public Function Clone() As Object Implements IKeyedStore(Of TKey, TValue).Clone
-        Dim source As DisposingDictionary(Of TKey, TValue) = Me
         Dim checkedFirst As Boolean
         Dim hasCloneable As Boolean
         Dim copy As New DisposingDictionary(Of TKey, TValue)(False)
         Dim pair As KeyValuePair(Of TKey, TValue)
-        For Each pair In source
+        For Each pair In Me
             If Not checkedFirst AndAlso Not pair.Value Is Nothing Then
                 checkedFirst = True
                 If TypeOf pair.Value Is ICloneable Then

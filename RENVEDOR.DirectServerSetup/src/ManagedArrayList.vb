@@ -1,5 +1,3 @@
-Imports System.Runtime.CompilerServices
-
 ''' <summary>
 ''' Array-backed list. It grows by GetGrowthStep() times the level squared, or by a fixed _blockSize
 ''' when that is nonzero.

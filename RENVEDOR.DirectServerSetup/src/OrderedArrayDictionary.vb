@@ -1,6 +1,3 @@
-Imports System.ServiceProcess
-Imports System.Management
-
 ''' <summary>
 ''' Keeps entries in insertion order inside an array that can be longer than _count. Lookup scans
 ''' linearly, and Append does not reject a duplicate key.

@@ -44,9 +44,6 @@ Friend Class SetupDefine
 
     End Enum
 
-    ''' <summary>
-    ''' None = 0 is also the value of an unset LangIds field.
-    ''' </summary>
     Public Enum LangIds As Short
         None = 0
         ENG = 1

@@ -51,8 +51,6 @@ Partial Friend Class RestoreForm
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' MyBase.Dispose runs in Finally, so the base control is released even if disposing the
-        ' components throws.
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
@@ -517,9 +515,6 @@ Partial Friend Class ProgressForm
 End Class
 
 Friend Class CachedStrings
-    ''' <summary>
-    ''' These are read once, when the class is first used, and never change afterwards.
-    ''' </summary>
     Private Shared ReadOnly _cachedText1 As String = BlobStrings.BlobText000()
     Private Shared ReadOnly _cachedText2 As String = BlobStrings.BlobText001()
 
@@ -533,8 +528,6 @@ Friend Class SessionHolder
     Private _syncLock As SyncLockHolder
 
     Public Sub New()
-        ' The lock holder is created in the constructor, so it exists before any member can use
-        ' it.
         _syncLock = New SyncLockHolder()
     End Sub
 End Class
