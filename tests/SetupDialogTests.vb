@@ -126,7 +126,7 @@ Public Class SetupDialogTests
                          {form.Text, form.Label3.Text, form.Label4.Text, form.txtUser.Text, form.txtPassword.Text, form.txtDirectoryChange.Text})
             form.txtPassword.Text = "ann"
             form.btnOK.PerformClick()
-            Assert.Equal("ann", form.DirectoryContents.Account)
+            Assert.Equal("ann", form.ConnectionInfo.Account)
         End Using
     End Sub
 

@@ -31,7 +31,7 @@ Partial Friend Class BackupInfoForm
             If dialog.ShowDialog(Me) <> DialogResult.OK Then
                 Return
             End If
-            folder = dialog.DirectoryContents.TargetPath
+            folder = dialog.ConnectionInfo.TargetPath
         End Using
         If Not System.IO.Directory.Exists(folder) Then
             Return

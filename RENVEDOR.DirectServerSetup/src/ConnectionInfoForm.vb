@@ -15,18 +15,18 @@ Partial Class ConnectionInfoForm
     End Sub
 
     ''' <summary>
-    ''' A dialog in the given mode for the given values; after OK, DirectoryContents holds what the
+    ''' A dialog in the given mode for the given values; after OK, ConnectionInfo holds what the
     ''' boxes show.
     ''' </summary>
     Public Sub New(ByVal mode As ConnectionInfoMode, ByVal contents As AppConfig.ConnectionInfo)
         Me.New()
         mDialogMode = mode
-        mDirectoryContents = contents
+        mConnectionInfo = contents
     End Sub
 
-    Public ReadOnly Property DirectoryContents() As AppConfig.ConnectionInfo
+    Public ReadOnly Property ConnectionInfo() As AppConfig.ConnectionInfo
         Get
-            Return mDirectoryContents
+            Return mConnectionInfo
         End Get
     End Property
 
@@ -38,7 +38,7 @@ Partial Class ConnectionInfoForm
     ''' OnLoad reads Account, Password, TargetPath and DisplayComment from this, so it must be set
     ''' before the form loads.
     ''' </summary>
-    Private mDirectoryContents As AppConfig.ConnectionInfo
+    Private mConnectionInfo As AppConfig.ConnectionInfo
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
@@ -76,13 +76,13 @@ Partial Class ConnectionInfoForm
         ' Outside AddShare mode, the account goes into txtPassword, which is labelled user name
         ' above. txtUser keeps its designer text.
         If (mDialogMode = ConnectionInfoMode.AddShare) Then
-            txtUser.Text = mDirectoryContents.Account
-            txtPassword.Text = mDirectoryContents.Password
+            txtUser.Text = mConnectionInfo.Account
+            txtPassword.Text = mConnectionInfo.Password
         Else
-            txtPassword.Text = mDirectoryContents.Account
+            txtPassword.Text = mConnectionInfo.Account
         End If
-        txtDirectoryChange.Text = mDirectoryContents.TargetPath
-        txtDisplayComment.Text = Me.mDirectoryContents.DisplayComment
+        txtDirectoryChange.Text = mConnectionInfo.TargetPath
+        txtDisplayComment.Text = Me.mConnectionInfo.DisplayComment
 
     End Sub
 
@@ -91,13 +91,13 @@ Partial Class ConnectionInfoForm
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         If (mDialogMode = ConnectionInfoMode.AddShare) Then
-            mDirectoryContents.Account = txtUser.Text
-            mDirectoryContents.Password = txtPassword.Text
+            mConnectionInfo.Account = txtUser.Text
+            mConnectionInfo.Password = txtPassword.Text
         Else
-            mDirectoryContents.Account = txtPassword.Text
+            mConnectionInfo.Account = txtPassword.Text
         End If
-        mDirectoryContents.TargetPath = txtDirectoryChange.Text
-        mDirectoryContents.DisplayComment = txtDisplayComment.Text
+        mConnectionInfo.TargetPath = txtDirectoryChange.Text
+        mConnectionInfo.DisplayComment = txtDisplayComment.Text
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click

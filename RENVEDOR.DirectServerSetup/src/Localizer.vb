@@ -4,7 +4,7 @@ Imports RENVEDOR.Common
 ''' <summary>
 ''' Texts, message definitions and images by id. Texts and messages come from the one text table
 ''' of RENVEDOR.Common (LangText.txt), read once on first use; only English ships. Images are
-''' blank placeholders made in code. An unknown id gives String.Empty, a default RequestInfo or a
+''' blank placeholders made in code. An unknown id gives String.Empty, a default MessageInfo or a
 ''' blank image.
 ''' </summary>
 Friend Class Localizer
@@ -13,18 +13,18 @@ Friend Class Localizer
 
     Private Shared _texts As Dictionary(Of Short, String)
     Private Shared _messages As Dictionary(Of Short, String)
-    Private Shared _requestInfos As Dictionary(Of Short, SetupTypes.RequestInfo)
+    Private Shared _messageInfos As Dictionary(Of Short, SetupTypes.MessageInfo)
 
     Private Shared Sub LoadTable()
         Dim line As String
         Dim fields() As String
-        Dim info As SetupTypes.RequestInfo
+        Dim info As SetupTypes.MessageInfo
         If _texts IsNot Nothing Then
             Return
         End If
         Dim texts As New Dictionary(Of Short, String)
         Dim messages As New Dictionary(Of Short, String)
-        Dim infos As New Dictionary(Of Short, SetupTypes.RequestInfo)
+        Dim infos As New Dictionary(Of Short, SetupTypes.MessageInfo)
         Using reader As New StreamReader(GetType(RENVEDORDefine).Assembly.GetManifestResourceStream("RENVEDOR.Common.LangText.txt"), System.Text.Encoding.UTF8)
             line = reader.ReadLine()
             Do While line IsNot Nothing
@@ -34,7 +34,7 @@ Friend Class Localizer
                         texts(CShort(fields(1))) = fields(2)
                     ElseIf fields(0) = "Message" Then
                         messages(CShort(fields(1))) = fields(2)
-                        info = New SetupTypes.RequestInfo
+                        info = New SetupTypes.MessageInfo
                         If fields.Length >= 5 Then
                             info.ResultType = ToResultCode(fields(3))
                             info.DefaultButton = CShort(fields(4))
@@ -46,7 +46,7 @@ Friend Class Localizer
             Loop
         End Using
         _messages = messages
-        _requestInfos = infos
+        _messageInfos = infos
         _texts = texts
     End Sub
 
@@ -99,17 +99,17 @@ Friend Class Localizer
     End Function
 
     ''' <summary>
-    ''' Message gives the boxed RequestInfo of the message; Image a blank Bitmap; the other keys
+    ''' Message gives the boxed MessageInfo of the message; Image a blank Bitmap; the other keys
     ''' their text. lang -1 is the current language.
     ''' </summary>
     Public Shared Function GetResource(ByVal key As SetupTypes.ResourceKey, ByVal id As Short, ByVal kind As SetupTypes.DataKind, ByVal lang As Short, ByVal index As Short) As Object
-        Dim info As SetupTypes.RequestInfo = Nothing
+        Dim info As SetupTypes.MessageInfo = Nothing
         If key = SetupTypes.ResourceKey.Image Then
             Return CreateImage()
         End If
         LoadTable()
         If key = SetupTypes.ResourceKey.Message Then
-            _requestInfos.TryGetValue(id, info)
+            _messageInfos.TryGetValue(id, info)
             Return info
         End If
         Return GetResource(key, id)

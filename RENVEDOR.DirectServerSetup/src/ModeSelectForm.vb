@@ -26,7 +26,7 @@ Friend Class ModeSelectForm
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim resId As RENVEDORDefine.LangMessageIds
-        Dim msgInfo As SetupTypes.RequestInfo
+        Dim msgInfo As SetupTypes.MessageInfo
         ' Severity stays Information when ResultType is Normal or less, or matches no case below.
         Dim severity As ApplicationInfo.MessageSeverity = ApplicationInfo.MessageSeverity.Information
         MyBase.OnLoad(e)
@@ -99,7 +99,7 @@ Friend Class ModeSelectForm
             End If
         End If
 
-        msgInfo = CType(Localizer.GetResource(SetupTypes.ResourceKey.Message, resId, SetupTypes.DataKind.Default, -1, 0S), SetupTypes.RequestInfo)
+        msgInfo = CType(Localizer.GetResource(SetupTypes.ResourceKey.Message, resId, SetupTypes.DataKind.Default, -1, 0S), SetupTypes.MessageInfo)
 
         txtMessage.Text = Localizer.GetResource(resId)
         ' A vertical scroll bar lets long localized messages be read in full.

@@ -301,7 +301,7 @@ Partial Friend Class MessageDialogForm
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        Dim info As SetupTypes.RequestInfo
+        Dim info As SetupTypes.MessageInfo
         Dim severity As ApplicationInfo.MessageSeverity = ApplicationInfo.MessageSeverity.Information
         info = Localizer.GetResource(SetupTypes.ResourceKey.Message, _messageId, SetupTypes.DataKind.Default, -1, 0)
         MyBase.OnLoad(e)

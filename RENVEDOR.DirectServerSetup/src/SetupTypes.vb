@@ -100,7 +100,7 @@ Friend Class SetupTypes
     ''' <summary>
     ''' Result type and default button of a message definition. DefaultButton 0 is the first button.
     ''' </summary>
-    Public Structure RequestInfo
+    Public Structure MessageInfo
         Public ResultType As ResultCode
         Public DefaultButton As Short
     End Structure
