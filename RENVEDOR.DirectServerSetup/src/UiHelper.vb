@@ -19,13 +19,13 @@ Partial Friend Class UiHelper
         Dim type As Integer
         Select Case severity
             Case ApplicationInfo.MessageSeverity.Information
-                type = &H40
+                type = MessageBoxIcon.Information
             Case ApplicationInfo.MessageSeverity.Question
-                type = &H20
+                type = MessageBoxIcon.Question
             Case ApplicationInfo.MessageSeverity.Warning
-                type = &H30
+                type = MessageBoxIcon.Warning
             Case ApplicationInfo.MessageSeverity.Error, ApplicationInfo.MessageSeverity.Critical
-                type = &H10
+                type = MessageBoxIcon.Error
             Case Else
                 Return
         End Select
