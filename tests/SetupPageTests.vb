@@ -28,7 +28,7 @@ Public Class SetupPageTests
 
     <Fact>
     Public Sub NextWalksThroughEveryPageAndFinishSavesTheChoices()
-        Save("PortList" & SetupConfig.kza & vbTab & "80,dev")
+        Save("PortList" & SetupConfig.PortListId & vbTab & "80,dev")
         Dim licence As LicenseAgreementForm
         Dim stream As Stream
         Using wizard As New WizardForm()
@@ -104,7 +104,7 @@ Public Class SetupPageTests
 
     <Fact>
     Public Sub OptionPanelOffersTheExportSettingOnlyWhenItsFileExists()
-        Dim exportFile As String = SetupReserve.GetBaseFolder(True) & ConfigReader.ExportSettingFileName
+        Dim exportFile As String = SetupHelper.GetBaseFolder(True) & ConfigReader.ExportSettingFileName
         File.Delete(exportFile)
         Using form = Host(New OptionPanel()), page = DirectCast(form.Controls(0), OptionPanel)
             Assert.Equal({"Confirm install on image", "Not confirm install on image", "Set export setting"},
@@ -151,7 +151,7 @@ Public Class SetupPageTests
             Assert.True(page.chkScrambleFile.Checked)
             Assert.False(page.rdbInclude.Enabled OrElse page.rdbNotInclude.Enabled)
             Assert.True(page.btnClearEncryptFile.Enabled)
-            Assert.Equal("1" & ArrayHelpers.UnitSuffix, page.Label3.Text)
+            Assert.Equal("1" & SetupTypes.UnitSuffix, page.Label3.Text)
             page.btnClearEncryptFile.PerformClick()
             Assert.True(page.txtEncryptFile.Text = String.Empty AndAlso page.rdbInclude.Enabled AndAlso Not page.btnClearEncryptFile.Enabled)
         End Using
@@ -160,7 +160,7 @@ Public Class SetupPageTests
             Assert.True(page.rdbHex.Checked AndAlso page.rdbNotInclude.Checked)
             Assert.True(page.rdbInclude.Enabled AndAlso page.rdbNotInclude.Enabled)
             Assert.False(page.btnClearEncryptFile.Enabled OrElse page.chkScrambleFile.Checked)
-            Assert.Equal("0" & ArrayHelpers.UnitSuffix, page.Label3.Text)
+            Assert.Equal("0" & SetupTypes.UnitSuffix, page.Label3.Text)
             page.rdbNotEncrypt.Checked = True
             Assert.False(page.txtEncryptKey.Enabled)
         End Using
@@ -172,7 +172,7 @@ Public Class SetupPageTests
 
     <Fact>
     Public Sub NetworkPageSortsThePortListAndFiltersItsBoxes()
-        Save("PortList" & SetupConfig.kza & vbTab & "80,b;81,a")
+        Save("PortList" & SetupConfig.PortListId & vbTab & "80,b;81,a")
         Using wizard As New WizardForm(), page As New NetworkSettingsForm()
             wizard.Panel2.Controls.Add(page)
             wizard.Show()

@@ -19,9 +19,9 @@ Friend Class AppConfig
     ''' <summary>
     ''' The list id of the port settings.
     ''' </summary>
-    Public Const kza As Integer = 1
+    Public Const PortListId As Integer = 1
 
-    Public Enum nf As Short
+    Public Enum ConfigKind As Short
         None = 0
     End Enum
 
@@ -30,7 +30,7 @@ Friend Class AppConfig
         Public Files() As String
     End Structure
 
-    Public Structure SetupState
+    Public Structure ConnectionInfo
         Public Account As String
         Public Password As String
         Public TargetPath As String
@@ -41,7 +41,7 @@ Friend Class AppConfig
     ''' Set by SetupMain from the command line; tests can set them too.
     ''' </summary>
     Friend Shared AutoStarted As Boolean
-    Friend Shared SettingsFilePath As String = SetupReserve.GetBaseFolder(True) & SettingsFileName
+    Friend Shared SettingsFilePath As String = SetupHelper.GetBaseFolder(True) & SettingsFileName
 
     Public Shared Function IsAutoStarted() As Boolean
         Return AutoStarted
@@ -58,7 +58,7 @@ Friend Class AppConfig
     ''' <summary>
     ''' True when this machine holds the database, that is, a database folder is saved.
     ''' </summary>
-    Public Shared Function lbg() As Boolean
+    Public Shared Function HoldsDatabase() As Boolean
         Return GetSetting(DatabaseFolderKey) <> String.Empty
     End Function
 

@@ -22,7 +22,7 @@ Partial Friend Class BackupInfoForm
     ''' record's.
     ''' </summary>
     Private Sub btnChange_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnChange.Click
-        Dim contents As New AppConfig.SetupState
+        Dim contents As New AppConfig.ConnectionInfo
         Dim folder As String
         If _backupRecord.Files IsNot Nothing AndAlso _backupRecord.Files.Length > 0 Then
             contents.TargetPath = System.IO.Path.GetDirectoryName(_backupRecord.Files(0))
@@ -31,7 +31,7 @@ Partial Friend Class BackupInfoForm
             If dialog.ShowDialog(Me) <> DialogResult.OK Then
                 Return
             End If
-            folder = dialog.DirectoryContents.TargetPath
+            folder = dialog.ConnectionInfo.TargetPath
         End Using
         If Not System.IO.Directory.Exists(folder) Then
             Return
@@ -39,7 +39,7 @@ Partial Friend Class BackupInfoForm
         _backupRecord.Files = System.IO.Directory.GetFiles(folder)
         Array.Sort(_backupRecord.Files)
         _backupRecord.BackupTimestamp = System.IO.Directory.GetLastWriteTime(folder)
-        lblBackupDateTime.Text = _backupRecord.BackupTimestamp.ToString(ArrayHelpers.DateTimeFormat)
+        lblBackupDateTime.Text = _backupRecord.BackupTimestamp.ToString(SetupTypes.DateTimeFormat)
         ShowBackupFiles()
     End Sub
 
@@ -58,7 +58,7 @@ Partial Friend Class BackupInfoForm
             If info.Exists Then
                 item = ListView1.Items.Add(lblBackupDateTime.Text)
                 item.SubItems.Add(path)
-                item.SubItems.Add(info.LastWriteTime.ToString(ArrayHelpers.DateTimeFormat))
+                item.SubItems.Add(info.LastWriteTime.ToString(SetupTypes.DateTimeFormat))
                 item.SubItems.Add(info.Length.ToString())
             End If
         Next

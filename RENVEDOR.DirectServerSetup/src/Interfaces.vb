@@ -23,7 +23,7 @@ End Interface
 ''' <summary>
 ''' The wizard as its pages see it.
 ''' </summary>
-Friend Interface IWizardStep
+Friend Interface IWizardHost
     ''' <summary>
     ''' The wizard's string settings.
     ''' </summary>
@@ -41,7 +41,7 @@ Friend Interface IProgressReporter
     ''' <summary>
     ''' Ends the work with its result and closes the dialog.
     ''' </summary>
-    Sub Finish(ByVal result As ArrayHelpers.WorkResult)
+    Sub Finish(ByVal result As SetupTypes.WorkResult)
 End Interface
 
 Friend Interface IBinaryFile

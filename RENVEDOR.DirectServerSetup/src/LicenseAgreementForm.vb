@@ -15,7 +15,7 @@ Partial Class LicenseAgreementForm
 #Region "Member Variable"
 
 #Region "いくつかのメソッド間で相互に参照する変数"
-    Private mContentsType As LicenseAgreementState
+    Private mAgreementState As LicenseAgreementState
 
     ''' <summary>
     ''' The stream is held across methods and released in OnHandleDestroyed.
@@ -57,14 +57,14 @@ Partial Class LicenseAgreementForm
     ''' leaves the box empty.
     ''' </summary>
     Private Sub LoadDocument()
-        Dim path As String = SetupReserve.GetBaseFolder(True) & DocumentFileName
-        If Not SetupReserve.FileExists(path) Then
+        Dim path As String = SetupHelper.GetBaseFolder(True) & DocumentFileName
+        If Not SetupHelper.FileExists(path) Then
             Return
         End If
         mStream = New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read)
-        mContentsType = LicenseAgreementState.Opened
+        mAgreementState = LicenseAgreementState.Opened
         rtxDocument.LoadFile(mStream, RichTextBoxStreamType.PlainText)
-        mContentsType = LicenseAgreementState.Reading
+        mAgreementState = LicenseAgreementState.Reading
     End Sub
 
     ''' <summary>
@@ -76,11 +76,11 @@ Partial Class LicenseAgreementForm
 
     Private Sub rdbAgree_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdbAgree.CheckedChanged
         If rdbAgree.Checked Then
-            mContentsType = LicenseAgreementState.Accepted
+            mAgreementState = LicenseAgreementState.Accepted
         Else
-            mContentsType = LicenseAgreementState.Declined
+            mAgreementState = LicenseAgreementState.Declined
         End If
-        Me.GetSetupSettings().UpdateButtons()
+        Me.GetWizard().UpdateButtons()
     End Sub
 
     ''' <summary>

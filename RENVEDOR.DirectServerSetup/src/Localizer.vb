@@ -4,7 +4,7 @@ Imports RENVEDOR.Common
 ''' <summary>
 ''' Texts, message definitions and images by id. Texts and messages come from the one text table
 ''' of RENVEDOR.Common (LangText.txt), read once on first use; only English ships. Images are
-''' blank placeholders made in code. An unknown id gives String.Empty, a default RequestInfo or a
+''' blank placeholders made in code. An unknown id gives String.Empty, a default MessageInfo or a
 ''' blank image.
 ''' </summary>
 Friend Class Localizer
@@ -13,18 +13,18 @@ Friend Class Localizer
 
     Private Shared _texts As Dictionary(Of Short, String)
     Private Shared _messages As Dictionary(Of Short, String)
-    Private Shared _requestInfos As Dictionary(Of Short, ArrayHelpers.RequestInfo)
+    Private Shared _messageInfos As Dictionary(Of Short, SetupTypes.MessageInfo)
 
     Private Shared Sub LoadTable()
         Dim line As String
         Dim fields() As String
-        Dim info As ArrayHelpers.RequestInfo
+        Dim info As SetupTypes.MessageInfo
         If _texts IsNot Nothing Then
             Return
         End If
         Dim texts As New Dictionary(Of Short, String)
         Dim messages As New Dictionary(Of Short, String)
-        Dim infos As New Dictionary(Of Short, ArrayHelpers.RequestInfo)
+        Dim infos As New Dictionary(Of Short, SetupTypes.MessageInfo)
         Using reader As New StreamReader(GetType(RENVEDORDefine).Assembly.GetManifestResourceStream("RENVEDOR.Common.LangText.txt"), System.Text.Encoding.UTF8)
             line = reader.ReadLine()
             Do While line IsNot Nothing
@@ -34,7 +34,7 @@ Friend Class Localizer
                         texts(CShort(fields(1))) = fields(2)
                     ElseIf fields(0) = "Message" Then
                         messages(CShort(fields(1))) = fields(2)
-                        info = New ArrayHelpers.RequestInfo
+                        info = New SetupTypes.MessageInfo
                         If fields.Length >= 5 Then
                             info.ResultType = ToResultCode(fields(3))
                             info.DefaultButton = CShort(fields(4))
@@ -46,22 +46,22 @@ Friend Class Localizer
             Loop
         End Using
         _messages = messages
-        _requestInfos = infos
+        _messageInfos = infos
         _texts = texts
     End Sub
 
-    Private Shared Function ToResultCode(ByVal icon As String) As ArrayHelpers.ResultCode
+    Private Shared Function ToResultCode(ByVal icon As String) As SetupTypes.ResultCode
         Select Case icon
             Case "Information"
-                Return ArrayHelpers.ResultCode.Normal
+                Return SetupTypes.ResultCode.Normal
             Case "Question"
-                Return ArrayHelpers.ResultCode.Question
+                Return SetupTypes.ResultCode.Question
             Case "Warning"
-                Return ArrayHelpers.ResultCode.Warning
+                Return SetupTypes.ResultCode.Warning
             Case "Error"
-                Return ArrayHelpers.ResultCode.Error
+                Return SetupTypes.ResultCode.Error
         End Select
-        Return ArrayHelpers.ResultCode.None
+        Return SetupTypes.ResultCode.None
     End Function
 
     Private Shared Function FindText(ByVal table As Dictionary(Of Short, String), ByVal id As Short) As String
@@ -90,32 +90,32 @@ Friend Class Localizer
     ''' Text by number. Text, Directory and FileAndFolder read the text table by LangResourceIds
     ''' number; Message reads the message text.
     ''' </summary>
-    Public Shared Function GetResource(ByVal key As ArrayHelpers.ResourceKey, ByVal id As Short) As String
+    Public Shared Function GetResource(ByVal key As SetupTypes.ResourceKey, ByVal id As Short) As String
         LoadTable()
-        If key = ArrayHelpers.ResourceKey.Message Then
+        If key = SetupTypes.ResourceKey.Message Then
             Return FindText(_messages, id)
         End If
         Return FindText(_texts, id)
     End Function
 
     ''' <summary>
-    ''' Message gives the boxed RequestInfo of the message; Image a blank Bitmap; the other keys
+    ''' Message gives the boxed MessageInfo of the message; Image a blank Bitmap; the other keys
     ''' their text. lang -1 is the current language.
     ''' </summary>
-    Public Shared Function GetResource(ByVal key As ArrayHelpers.ResourceKey, ByVal id As Short, ByVal kind As ArrayHelpers.DataKind, ByVal lang As Short, ByVal index As Short) As Object
-        Dim info As ArrayHelpers.RequestInfo = Nothing
-        If key = ArrayHelpers.ResourceKey.Image Then
+    Public Shared Function GetResource(ByVal key As SetupTypes.ResourceKey, ByVal id As Short, ByVal kind As SetupTypes.DataKind, ByVal lang As Short, ByVal index As Short) As Object
+        Dim info As SetupTypes.MessageInfo = Nothing
+        If key = SetupTypes.ResourceKey.Image Then
             Return CreateImage()
         End If
         LoadTable()
-        If key = ArrayHelpers.ResourceKey.Message Then
-            _requestInfos.TryGetValue(id, info)
+        If key = SetupTypes.ResourceKey.Message Then
+            _messageInfos.TryGetValue(id, info)
             Return info
         End If
         Return GetResource(key, id)
     End Function
 
-    Public Shared Function GetResource(ByVal id As Define2.ImageIds, ByVal kind As ArrayHelpers.DataKind, ByVal index As Integer) As Image
+    Public Shared Function GetResource(ByVal id As SetupDefine.ImageIds, ByVal kind As SetupTypes.DataKind, ByVal index As Integer) As Image
         Return CreateImage()
     End Function
 

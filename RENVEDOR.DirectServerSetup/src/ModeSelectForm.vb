@@ -2,8 +2,8 @@ Imports RENVEDOR.Common
 
 Friend Class ModeSelectForm
 
-    Private conflictState As ArrayHelpers.gb
-    Private configKind As AppConfig.nf
+    Private conflictState As SetupTypes.ConflictState
+    Private configKind As AppConfig.ConfigKind
     Private messageTitle As String
     Private messageDetail As String
 
@@ -19,53 +19,53 @@ Friend Class ModeSelectForm
     ''' <summary>
     ''' A dialog for one conflict state; the chosen mode is the checked rdbMode.
     ''' </summary>
-    Public Sub New(ByVal state As ArrayHelpers.gb)
+    Public Sub New(ByVal state As SetupTypes.ConflictState)
         Me.New()
         conflictState = state
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim resId As RENVEDORDefine.LangMessageIds
-        Dim msgInfo As ArrayHelpers.RequestInfo
-        ' Severity stays 1 when msgInfo.ResultType is 1 or less, or matches none of the cases below.
-        Dim severity As ApplicationInfo.MessageSeverity = CType(1, ApplicationInfo.MessageSeverity)
+        Dim msgInfo As SetupTypes.MessageInfo
+        ' Severity stays Information when ResultType is Normal or less, or matches no case below.
+        Dim severity As ApplicationInfo.MessageSeverity = ApplicationInfo.MessageSeverity.Information
         MyBase.OnLoad(e)
 
         Me.Icon = ApplicationInfo.GetAppIcon()
 
-        Me.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 619S)
+        Me.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.SelectMode)
 
-        ' When AppConfig.lbg() is true, rdbMode1 always offers Insert_DB and the conflict choices
+        ' When AppConfig.HoldsDatabase() is true, rdbMode1 always offers Insert_DB and the conflict choices
         ' go on rdbMode2 and rdbMode3. Otherwise the choices start at rdbMode1.
-        If AppConfig.lbg() Then
+        If AppConfig.HoldsDatabase() Then
             rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.Insert_DB)
 
             ' rdbMode3 is only ever made visible here, never hidden. States that do not set it
             ' keep its designer visibility.
-            If conflictState = ArrayHelpers.gb.DB_RECOVERY OrElse conflictState = ArrayHelpers.gb.DB_RECOVERY_FULL Then
+            If conflictState = SetupTypes.ConflictState.DB_RECOVERY OrElse conflictState = SetupTypes.ConflictState.DB_RECOVERY_FULL Then
                 resId = RENVEDORDefine.LangMessageIds.D2_RecoveryConflict
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_NOT_STARTED Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_NOT_STARTED Then
                 resId = RENVEDORDefine.LangMessageIds.D4_BeforeCrashConflict
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_CRASH Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_CRASH Then
                 resId = RENVEDORDefine.LangMessageIds.D5_CrashConflict
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_DISCONNECT Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_DISCONNECT Then
                 resId = RENVEDORDefine.LangMessageIds.D1_DbDisconnectConflict
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.RECEIVE_NORMAL Then
+            ElseIf conflictState = SetupTypes.ConflictState.RECEIVE_NORMAL Then
                 resId = RENVEDORDefine.LangMessageIds.R1_WarnModifiedData
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
-            ElseIf conflictState = ArrayHelpers.gb.CREATE_DEFAULT_GROUP Then
+            ElseIf conflictState = SetupTypes.ConflictState.CREATE_DEFAULT_GROUP Then
                 resId = RENVEDORDefine.LangMessageIds.CREATE_DEFAULT_GROUP
                 rdbMode3.Visible = True
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.cancel_insert)
@@ -74,61 +74,60 @@ Friend Class ModeSelectForm
         Else
             ' This branch has no case for DB_NOT_STARTED. For that state, or any state not listed,
             ' resId keeps its default of zero and the radio captions keep their designer text.
-            If conflictState = ArrayHelpers.gb.DB_RECOVERY OrElse conflictState = ArrayHelpers.gb.DB_RECOVERY_FULL Then
+            If conflictState = SetupTypes.ConflictState.DB_RECOVERY OrElse conflictState = SetupTypes.ConflictState.DB_RECOVERY_FULL Then
                 resId = RENVEDORDefine.LangMessageIds.D2_RecoveryConflictForClient
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_CRASH Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_CRASH Then
                 resId = RENVEDORDefine.LangMessageIds.D5_CorruptionConflictForClient
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
-            ElseIf conflictState = ArrayHelpers.gb.DB_DISCONNECT Then
+            ElseIf conflictState = SetupTypes.ConflictState.DB_DISCONNECT Then
                 resId = RENVEDORDefine.LangMessageIds.D1_DbDisconnectConflictForClient
                 rdbMode3.Visible = True
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_insert)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
                 rdbMode3.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
-            ElseIf conflictState = ArrayHelpers.gb.RECEIVE_NORMAL Then
+            ElseIf conflictState = SetupTypes.ConflictState.RECEIVE_NORMAL Then
                 resId = RENVEDORDefine.LangMessageIds.R1_WarnModifiedData
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.reinstall)
-            ElseIf conflictState = ArrayHelpers.gb.CREATE_DEFAULT_GROUP Then
+            ElseIf conflictState = SetupTypes.ConflictState.CREATE_DEFAULT_GROUP Then
                 resId = RENVEDORDefine.LangMessageIds.CREATE_DEFAULT_GROUP
                 rdbMode1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.cancel_insert)
                 rdbMode2.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.stop_db_disk)
             End If
         End If
 
-        ' CShort throws OverflowException if resId lies outside the Short range.
-        msgInfo = CType(Localizer.GetResource(CType(5, ArrayHelpers.ResourceKey), CShort(resId), CType(0, ArrayHelpers.DataKind), -1, 0S), ArrayHelpers.RequestInfo)
+        msgInfo = CType(Localizer.GetResource(SetupTypes.ResourceKey.Message, resId, SetupTypes.DataKind.Default, -1, 0S), SetupTypes.MessageInfo)
 
         txtMessage.Text = Localizer.GetResource(resId)
         ' A vertical scroll bar lets long localized messages be read in full.
         txtMessage.ScrollBars = ScrollBars.Vertical
 
-        ' ResultType picks both the severity and the icon on rdbMode1. For example, 2 gives severity 4
-        ' and image 2, and 5 gives severity 3 and image 4. Both 3 and 4 give severity 2, but they
-        ' use images 3 and 6. Values above 5 set no image.
-        If msgInfo.ResultType <= 1 Then
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 1S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.ResultType = CType(2, ArrayHelpers.ResultCode) Then
-            severity = CType(4, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 2S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.ResultType = CType(3, ArrayHelpers.ResultCode) Then
-            severity = CType(2, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 3S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.ResultType = CType(4, ArrayHelpers.ResultCode) Then
-            severity = CType(2, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 6S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
-        ElseIf msgInfo.ResultType = CType(5, ArrayHelpers.ResultCode) Then
-            severity = CType(3, ApplicationInfo.MessageSeverity)
-            rdbMode1.Image = CType(Localizer.GetResource(CType(101, ArrayHelpers.ResourceKey), 4S, CType(0, ArrayHelpers.DataKind), -1, 0S), Image)
+        ' ResultType picks both the severity and the icon on rdbMode1. For example, Error gives image
+        ' 2, and Warning gives image 4. Question and Confirm both give the Question severity, but
+        ' they use images 3 and 6. Values above Warning set no image.
+        If msgInfo.ResultType <= SetupTypes.ResultCode.Normal Then
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 1S, SetupTypes.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = SetupTypes.ResultCode.Error Then
+            severity = ApplicationInfo.MessageSeverity.Error
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 2S, SetupTypes.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = SetupTypes.ResultCode.Question Then
+            severity = ApplicationInfo.MessageSeverity.Question
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 3S, SetupTypes.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = SetupTypes.ResultCode.Confirm Then
+            severity = ApplicationInfo.MessageSeverity.Question
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 6S, SetupTypes.DataKind.Default, -1, 0S), Image)
+        ElseIf msgInfo.ResultType = SetupTypes.ResultCode.Warning Then
+            severity = ApplicationInfo.MessageSeverity.Warning
+            rdbMode1.Image = CType(Localizer.GetResource(SetupTypes.ResourceKey.Image, 4S, SetupTypes.DataKind.Default, -1, 0S), Image)
         End If
         ' Checking rdbMode1 means one option is always selected when the form opens.
         rdbMode1.Checked = True
 
-        btnSelect2.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 16S) & BlobStrings.BlobText002()
-        btnSelect1.Text = Localizer.GetResource(CType(1, ArrayHelpers.ResourceKey), 47S)
+        btnSelect2.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.OK) & BlobStrings.BlobText002()
+        btnSelect1.Text = Localizer.GetResource(SetupTypes.ResourceKey.Text, RENVEDORDefine.LangResourceIds.Cancel)
         GroupBox1.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.install_Immediately)
 
         ' This runs last, so the severity reflects the ResultType result above.

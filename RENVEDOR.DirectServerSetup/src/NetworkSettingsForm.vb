@@ -13,7 +13,7 @@ Friend Class NetworkSettingsForm
     Private isDnsRemoved As Boolean
     Private dnsHost As String
     Private dnsPort As Short
-    Private connectionType As ArrayHelpers.bt
+    Private connectionType As SetupTypes.ConnectionType
 
     Public Sub New()
 
@@ -41,32 +41,32 @@ Friend Class NetworkSettingsForm
         chkPublicUPnPPort.Text = Localizer.GetResource(RENVEDORDefine.LangResourceIds.PublicUPnPPort)
 
         ' The input filters are attached before the user can type into either box.
-        txtDomain.lqc(CType(3, ArrayHelpers.InputValidator))
-        txtPort.lqc(CType(1, ArrayHelpers.InputValidator))
+        txtDomain.SetInputType(SetupTypes.InputType.HostName)
+        txtPort.SetInputType(SetupTypes.InputType.Digits)
 
         Dim portNames As ManagedArrayList(Of String)
-        Dim portList As js
+        Dim portList As SavedList
         Dim i As Integer
 
-        portList = CType(Me.lqm().objPortSettingPage.GetList(AppConfig.kza), js)
+        portList = CType(Me.GetHostForm().objPortSettingPage.GetList(AppConfig.PortListId), SavedList)
         ' The list is sized to Count up front, so SetItemAtIndex fills every index from 0 to Count - 1.
         ' An empty portList leaves cmbDsn empty.
-        portNames = New ManagedArrayList(Of String)(DirectCast(portList, jt).Count, False, False)
+        portNames = New ManagedArrayList(Of String)(portList.Count, False, False)
 
-        For i = 0 To DirectCast(portList, jt).Count - 1
-            portNames.SetItemAtIndex(portList.GetItem(i).rl(1), i)
+        For i = 0 To portList.Count - 1
+            portNames.SetItemAtIndex(portList.GetItem(i).GetColumn(1), i)
         Next
 
         ' The sort must come before AddRange, because the combo shows items in the order it
         ' receives them.
-        portNames.SortItems(New k())
+        portNames.SortItems(New TextComparer())
 
         If portNames.Count > 0 Then
             cmbDsn.Items.AddRange(portNames.ToTrimmedArray())
         End If
 
         ' portData is loaded only after the combo is filled.
-        portData = ArrayHelpers.aha()
+        portData = SetupTypes.GetPortData()
     End Sub
 
 End Class

@@ -1,4 +1,4 @@
-Friend Class Define2
+Friend Class SetupDefine
     ''' <summary>
     ''' Values fall in separate ranges by group: 1 to 6, from 10001, and from 15001. Keep a new
     ''' entry inside its group's range.
@@ -44,9 +44,6 @@ Friend Class Define2
 
     End Enum
 
-    ''' <summary>
-    ''' None = 0 is also the value of an unset LangIds field.
-    ''' </summary>
     Public Enum LangIds As Short
         None = 0
         ENG = 1
